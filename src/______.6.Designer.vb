@@ -1,0 +1,69 @@
+Namespace RALSATEC
+Partial Class 車輛銷售管理
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents 控制表_dgv As DataGridView
+    Friend WithEvents 明細表_dgv As DataGridView
+    Friend WithEvents 單號_tb As TextBox
+    Friend WithEvents Label0 As Label
+    Friend WithEvents 確認新增_bt As Button
+    Friend WithEvents 查詢_bt As Button
+    Friend WithEvents 刪除_bt As Button
+    Friend WithEvents 新增_bt As Button
+    Friend WithEvents 修改_bt As Button
+    Friend WithEvents Label1 As Label
+    Friend WithEvents 廠牌_tb As TextBox
+    Friend WithEvents Label2 As Label
+    Friend WithEvents 年分_tb As TextBox
+    Friend WithEvents Label3 As Label
+    Friend WithEvents Label4 As Label
+    Friend WithEvents 引擎_tb As TextBox
+    Friend WithEvents Label5 As Label
+    Friend WithEvents 備註_tb As TextBox
+    Friend WithEvents Label6 As Label
+    Friend WithEvents Label7 As Label
+    Friend WithEvents 買入車主名稱_tb As TextBox
+    Friend WithEvents Label8 As Label
+    Friend WithEvents 買入顏色_tb As TextBox
+    Friend WithEvents label As Label
+    Friend WithEvents 買入牌照號碼_tb As TextBox
+    Friend WithEvents Label9 As Label
+    Friend WithEvents 買入車主電話_tb As TextBox
+    Friend WithEvents Label10 As Label
+    Friend WithEvents 買入車主地址_tb As TextBox
+    Friend WithEvents Label11 As Label
+    Friend WithEvents 買入經手人_tb As TextBox
+    Friend WithEvents Label12 As Label
+    Friend WithEvents 進價_tb As TextBox
+    Friend WithEvents Label13 As Label
+    Friend WithEvents 賣出經手人_tb As TextBox
+    Friend WithEvents Label14 As Label
+    Friend WithEvents 售價_tb As TextBox
+    Friend WithEvents Label15 As Label
+    Friend WithEvents 賣出車主地址_tb As TextBox
+    Friend WithEvents Label16 As Label
+    Friend WithEvents 賣出車主電話_tb As TextBox
+    Friend WithEvents Label17 As Label
+    Friend WithEvents Label18 As Label
+    Friend WithEvents 賣出車主名稱_tb As TextBox
+    Friend WithEvents Label19 As Label
+    Friend WithEvents 賣出顏色_tb As TextBox
+    Friend WithEvents Label20 As Label
+    Friend WithEvents 賣出牌照號碼_tb As TextBox
+    Friend WithEvents Label21 As Label
+    Friend WithEvents 總成本_tb As TextBox
+    Friend WithEvents Label22 As Label
+    Friend WithEvents 支出合計_tb As TextBox
+    Friend WithEvents 收支單中新增一筆空白資料_bt As Button
+    Friend WithEvents 申請_bt As Button
+    Friend WithEvents 刪除選中的一筆資料_bt As Button
+    Friend WithEvents Label23 As Label
+    Friend WithEvents 流水號_tb As TextBox
+    Friend WithEvents Panel1 As Panel
+    Friend WithEvents Panel2 As Panel
+    Friend WithEvents 料號_tb As TextBox
+    Friend WithEvents Label24 As Label
+    Friend WithEvents 物料_dgv As DataGridView
+    Friend WithEvents GroupBox1 As GroupBox
+End Class
+End Namespace

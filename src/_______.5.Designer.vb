@@ -1,0 +1,73 @@
+Namespace RALSATEC
+Partial Class 系統使用者管理
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents 修改1_bt As Button
+    Friend WithEvents 大間距1_ch As CheckBox
+    Friend WithEvents 中間距1_ch As CheckBox
+    Friend WithEvents 小間距1_ch As CheckBox
+    Friend WithEvents Label17 As Label
+    Friend WithEvents 處別_cb As ComboBox
+    Friend WithEvents 指定預設權限_bt As Button
+    Friend WithEvents 預設權限_dgv As DataGridView
+    Friend WithEvents 級別_cb As ComboBox
+    Friend WithEvents 導出_bt As Button
+    Friend WithEvents CheckBox21 As CheckBox
+    Friend WithEvents CheckBox77 As CheckBox
+    Friend WithEvents CheckBox76 As CheckBox
+    Friend WithEvents CheckBox17 As CheckBox
+    Friend WithEvents CheckBox16 As CheckBox
+    Friend WithEvents CheckBox7 As CheckBox
+    Friend WithEvents CheckBox15 As CheckBox
+    Friend WithEvents CheckBox113 As CheckBox
+    Friend WithEvents CheckBox112 As CheckBox
+    Friend WithEvents CheckBox111 As CheckBox
+    Friend WithEvents CheckBox89 As CheckBox
+    Friend WithEvents CheckBox23 As CheckBox
+    Friend WithEvents CheckBox22 As CheckBox
+    Friend WithEvents TabPage7 As TabPage
+    Friend WithEvents CheckBox62 As CheckBox
+    Friend WithEvents CheckBox61 As CheckBox
+    Friend WithEvents CheckBox60 As CheckBox
+    Friend WithEvents CheckBox107 As CheckBox
+    Friend WithEvents CheckBox52 As CheckBox
+    Friend WithEvents CheckBox123 As CheckBox
+    Friend WithEvents CheckBox122 As CheckBox
+    Friend WithEvents CheckBox121 As CheckBox
+    Friend WithEvents CheckBox120 As CheckBox
+    Friend WithEvents CheckBox119 As CheckBox
+    Friend WithEvents CheckBox118 As CheckBox
+    Friend WithEvents CheckBox117 As CheckBox
+    Friend WithEvents CheckBox116 As CheckBox
+    Friend WithEvents CheckBox115 As CheckBox
+    Friend WithEvents CheckBox114 As CheckBox
+    Friend WithEvents CheckBox103 As CheckBox
+    Friend WithEvents CheckBox102 As CheckBox
+    Friend WithEvents CheckBox101 As CheckBox
+    Friend WithEvents CheckBox100 As CheckBox
+    Friend WithEvents CheckBox99 As CheckBox
+    Friend WithEvents CheckBox98 As CheckBox
+    Friend WithEvents CheckBox5 As CheckBox
+    Friend WithEvents CheckBox10 As CheckBox
+    Friend WithEvents CheckBox4 As CheckBox
+    Friend WithEvents CheckBox3 As CheckBox
+    Friend WithEvents CheckBox2 As CheckBox
+    Friend WithEvents CheckBox1 As CheckBox
+    Friend WithEvents CheckBox24 As CheckBox
+    Friend WithEvents CheckBox19 As CheckBox
+    Friend WithEvents TabPage4 As TabPage
+    Friend WithEvents Label16 As Label
+    Friend WithEvents 組別_cb As ComboBox
+    Friend WithEvents TabPage5 As TabPage
+    Friend WithEvents 課別_cb As ComboBox
+    Friend WithEvents 查詢_bt As Button
+    Friend WithEvents 隱藏密碼_bt As Button
+    Friend WithEvents 系統權限 As TabControl
+    Friend WithEvents TabPage2 As TabPage
+    Friend WithEvents TabPage6 As TabPage
+    Friend WithEvents Label5 As Label
+    Friend WithEvents Label4 As Label
+    Friend WithEvents 職稱_cb As ComboBox
+    Friend WithEvents 顯示密碼_bt As Button
+End Class
+End Namespace
