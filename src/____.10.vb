@@ -133,7 +133,7 @@ Public Class 登入畫面
         ElseIf 不啟用WEB_cb.Checked = True Then
             不用WEB = True
         End If
-        PA49 = "sql.erp-server.example,12711"
+        PA49 = My.Settings.SQL伺服器
         IP公 = True : IP測1 = True : IP測2 = True : 伺服器區域_cb.Text = "正式" : 公司線路_rb.Checked = True : 測試線路_rb.Checked = False
         內網線路 = True : 確定_rbt.Enabled = True : 取消_rbt.Enabled = True : 刷卡登入_ch.Checked = True
         SQL_系統版本號驗證()
@@ -158,8 +158,8 @@ Public Class 登入畫面
 
     Private Sub IP比對()
         'IP比對-Start
-        If ConnectTest1("sql.erp-server.example,12711", 1.5D) = True Then
-            PA49 = "sql.erp-server.example,12711"
+        If ConnectTest1(My.Settings.SQL伺服器, 1.5D) = True Then
+            PA49 = My.Settings.SQL伺服器
             IP公 = True : IP測1 = True : IP測2 = True : 伺服器區域_cb.Text = "正式" : 公司線路_rb.Checked = True : 測試線路_rb.Checked = False
             內網線路 = True : 確定_rbt.Enabled = True : 取消_rbt.Enabled = True : 刷卡登入_ch.Checked = True
         Else
@@ -181,7 +181,7 @@ Public Class 登入畫面
         '正式
         If 伺服器區域_cb.Text = "正式" Then
             If IP公 Then
-                登入人IP = "sql.erp-server.example,12711"
+                登入人IP = My.Settings.SQL伺服器
                 登入()
                 確定_rbt.Enabled = True : 取消_rbt.Enabled = True : 刷卡登入_ch.Checked = True
                 Dim filename As String = System.IO.Path.Combine(Application.StartupPath, "NOTAUTO.txt")
@@ -198,7 +198,7 @@ Public Class 登入畫面
             '測試
         ElseIf 伺服器區域_cb.Text = "測試" Then
             If IP公 Then
-                登入人IP = "sql.erp-server.example,12711"
+                登入人IP = My.Settings.SQL伺服器
                 資料庫編號 = "99"
                 登入()
                 確定_rbt.Enabled = True : 取消_rbt.Enabled = True : 刷卡登入_ch.Checked = True
@@ -247,8 +247,8 @@ Public Class 登入畫面
         End If
         conn.Close()
 
-        Target = "https://update.erp-server.example/ERP/BRIRETO-ERP/"
-        Target1 = "http://203.0.113.10:8080/ERP/BRIRETO-ERP/"
+        Target = My.Settings.更新位址
+        Target1 = My.Settings.更新位址1
         If 多國語言啟用 Then
 
         Else

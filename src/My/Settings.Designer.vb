@@ -43,6 +43,30 @@ Namespace My
                 Return defaultInstance
             End Get
         End Property
+        
+        <Global.System.Configuration.ApplicationScopedSettingAttribute(),  _
+         Global.System.Configuration.DefaultSettingValueAttribute("127.0.0.1,14330")>  _
+        Public ReadOnly Property SQL伺服器() As String
+            Get
+                Return CType(Me("SQL伺服器"),String)
+            End Get
+        End Property
+        
+        <Global.System.Configuration.ApplicationScopedSettingAttribute(),  _
+         Global.System.Configuration.DefaultSettingValueAttribute("http://127.0.0.1:14380/ERP/BRIRETO-ERP/")>  _
+        Public ReadOnly Property 更新位址() As String
+            Get
+                Return CType(Me("更新位址"),String)
+            End Get
+        End Property
+        
+        <Global.System.Configuration.ApplicationScopedSettingAttribute(),  _
+         Global.System.Configuration.DefaultSettingValueAttribute("http://127.0.0.1:14380/ERP/BRIRETO-ERP/")>  _
+        Public ReadOnly Property 更新位址1() As String
+            Get
+                Return CType(Me("更新位址1"),String)
+            End Get
+        End Property
     End Class
 End Namespace
 

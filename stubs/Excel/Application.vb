@@ -1,10 +1,12 @@
 ' Stand-in for Excel's interop library (Microsoft.Office.Interop.Excel), used because Excel
 ' cannot be had here. Application, Workbooks, Workbook and Sheets keep the workbooks and sheets
 ' in memory; nothing is shown on screen.
+Imports System
 Imports System.Collections.Generic
 Imports System.IO
 Imports System.Runtime.InteropServices
 Imports System.Text
+Imports Microsoft.VisualBasic
 
 Namespace Microsoft.Office.Interop.Excel
 

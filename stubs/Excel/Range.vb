@@ -1,8 +1,10 @@
 ' Stand-in for Excel's interop library (Microsoft.Office.Interop.Excel), used because Excel
 ' cannot be had here. A Range names one or more rectangles of its sheet; what is written to it
 ' goes to the sheet, and formats read back the value last written over the range's first cell.
+Imports System
 Imports System.Collections.Generic
 Imports System.Runtime.InteropServices
+Imports Microsoft.VisualBasic
 
 Namespace Microsoft.Office.Interop.Excel
 

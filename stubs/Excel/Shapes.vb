@@ -1,7 +1,9 @@
 ' Stand-in for Excel's interop library (Microsoft.Office.Interop.Excel), used because Excel
 ' cannot be had here. Text boxes on a sheet keep their place, text and text settings; their text
 ' goes into the export after the cells.
+Imports System
 Imports System.Collections.Generic
+Imports Microsoft.VisualBasic
 
 Namespace Microsoft.Office.Interop.Excel
 

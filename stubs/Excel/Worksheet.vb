@@ -2,12 +2,14 @@
 ' cannot be had here. A Worksheet keeps its cell values keyed by (row, column), its merged
 ' areas, column widths, row heights, hidden columns, and a list of the formats written to its
 ' ranges; ExportAsFixedFormat writes the visible cells as plain text instead of a PDF.
+Imports System
 Imports System.Collections.Generic
 Imports System.Globalization
 Imports System.IO
 Imports System.Linq
 Imports System.Runtime.InteropServices
 Imports System.Text
+Imports Microsoft.VisualBasic
 
 Namespace Microsoft.Office.Interop.Excel
 
@@ -101,7 +103,7 @@ Namespace Microsoft.Office.Interop.Excel
         ' Writes the cells a printout would show, as UTF-8 text: one line per row from row 1 to the
         ' last row with text, the cells of a row from column A separated by tabs. Hidden columns
         ' and the covered part of merged cells are left empty; line breaks inside a cell become
-        ' spaces. The text of text boxes follows the cells, line by line. The folder must exist.
+        ' spaces. The text of each text box follows the cells, line by line. The folder must exist.
         Public Sub ExportAsFixedFormat(Type As XlFixedFormatType, Optional Filename As Object = Nothing,
                                        Optional Quality As Object = Nothing, Optional IncludeDocProperties As Object = Nothing)
             Dim shown As New SortedDictionary(Of Integer, SortedDictionary(Of Integer, String))
@@ -124,7 +126,7 @@ Namespace Microsoft.Office.Interop.Excel
                 lines.Add(String.Join(vbTab, fields))
             Next
             For Each shape In Shapes.List
-                Dim text As String = shape.TextFrame2.TextRange.Text
+                Dim text = shape.TextFrame2.TextRange.Text.TrimEnd(CChar(vbCr), CChar(vbLf))
                 If text <> "" Then lines.AddRange(text.Replace(vbCrLf, vbLf).Replace(vbCr, vbLf).Split(CChar(vbLf)))
             Next
             File.WriteAllLines(CStr(Filename), lines, New UTF8Encoding(False))

@@ -2,7 +2,7 @@
 ' Usage: mono SqlServer.exe PORT DATADIR DBDIR
 '   PORT    TCP port on 127.0.0.1
 '   DATADIR folder holding one SQLite file per catalog (CATALOG.sqlite), created on first use
-'   DBDIR   folder with schema.sql (applied to every new catalog) and then seed.sql
+'   DBDIR   folder whose *.sql files are applied to every new catalog, in name order
 Imports System.IO
 Imports System.Net
 Imports System.Net.Sockets
@@ -43,7 +43,7 @@ Public Module Server
         End Try
     End Sub
 
-    ' Path of a catalog's SQLite file; a new file gets db/schema.sql and db/seed.sql.
+    ' Path of a catalog's SQLite file; a new file gets every db/*.sql file, in name order.
     Public Function CatalogFile(name As String) As String
         Dim safe = String.Join("_", name.Split(Path.GetInvalidFileNameChars()))
         SyncLock CatalogLock
@@ -54,9 +54,10 @@ Public Module Server
             Dim tmp = file & ".new"
             If IO.File.Exists(tmp) Then IO.File.Delete(tmp)
             Using c = OpenSqlite(tmp)
-                For Each part In {"schema.sql", "seed.sql"}
-                    Dim p = Path.Combine(DbDir, part)
-                    If Not IO.File.Exists(p) Then Continue For
+                Dim parts = Directory.GetFiles(DbDir, "*.sql")
+                Array.Sort(parts, StringComparer.Ordinal)
+                For Each p In parts
+                    Dim part = Path.GetFileName(p)
                     For Each stmt In SplitStatements(IO.File.ReadAllText(p))
                         If Session.IsIgnored(stmt) Then Continue For
                         Try
