@@ -3,6 +3,7 @@
 ' goes into the export after the cells.
 Imports System
 Imports System.Collections.Generic
+Imports System.Runtime.InteropServices
 Imports Microsoft.VisualBasic
 
 Namespace Microsoft.Office.Interop.Excel
@@ -27,8 +28,9 @@ Namespace Microsoft.Office.Interop.Excel
 
         ' The shape with this name or number.
         Public Function Range(Index As Object) As ShapeRange
-            If TypeOf Index Is String Then Return New ShapeRange(List.Find(Function(s) s.Name = CStr(Index)))
-            Return New ShapeRange(List(CInt(Index) - 1))
+            Dim shape = If(TypeOf Index Is String, List.Find(Function(s) s.Name = CStr(Index)), List(CInt(Index) - 1))
+            If shape Is Nothing Then Throw New COMException("The item with the specified name wasn't found.")
+            Return New ShapeRange(shape)
         End Function
     End Class
 

@@ -126,7 +126,7 @@ Namespace Microsoft.Office.Interop.Excel
                 lines.Add(String.Join(vbTab, fields))
             Next
             For Each shape In Shapes.List
-                Dim text = shape.TextFrame2.TextRange.Text.TrimEnd(CChar(vbCr), CChar(vbLf))
+                Dim text = If(shape.TextFrame2.TextRange.Text, "").TrimEnd(CChar(vbCr), CChar(vbLf))
                 If text <> "" Then lines.AddRange(text.Replace(vbCrLf, vbLf).Replace(vbCr, vbLf).Split(CChar(vbLf)))
             Next
             File.WriteAllLines(CStr(Filename), lines, New UTF8Encoding(False))
