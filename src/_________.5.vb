@@ -5,6 +5,7 @@ Imports System.Math
 Imports System.Management
 Namespace RALSATEC
 Public Class 系統執行檔版本管理
+    Dim 勤惠小組 As String ' the database whose version is being read
     Private Sub Set_伺服器狀態()
         Dim ds As New DataSet()
         資料庫清單1_dgv.DataSource = Nothing

@@ -1,0 +1,20 @@
+Namespace RALSATEC
+    ' The controls that SQL_業務管理系統 reads of this form; nothing opens it.
+    Public Class 客戶資料表
+        Inherits Form
+        Friend WithEvents 客戶車號_tb As New TextBox
+        Friend WithEvents 客戶名稱_tb As New TextBox
+        Friend WithEvents 供應商編號_tb As New TextBox
+        Friend WithEvents 客戶簡稱_cb As New ComboBox
+        Friend WithEvents 電話1_tb As New TextBox
+        Friend WithEvents 地址_tb As New TextBox
+        Friend WithEvents 負責人_tb As New TextBox
+        Friend WithEvents 負責人電話_tb As New TextBox
+        Friend WithEvents 聯繫人1_tb As New TextBox
+        Friend WithEvents 聯繫電話1_tb As New TextBox
+        Friend WithEvents 信箱1_tb As New TextBox
+        Friend WithEvents 聯繫人2_tb As New TextBox
+        Friend WithEvents 聯繫電話2_tb As New TextBox
+        Friend WithEvents 信箱2_tb As New TextBox
+    End Class
+End Namespace
