@@ -16,6 +16,12 @@ Namespace RALSATEC
             StatusStrip1.Items.AddRange({合計_TSSL, ToolStripProgressBar1})
             MenuStrip1.Items.Add(New ToolStripControlHost(字體_NUD))
             選單("系統", "鎖定視窗", Sub() 鎖定視窗.ShowDialog())
+            ' Official documents (issue 5)
+            選單("章程管理", "公告", Sub() 公告.Show())
+            選單("章程管理", "文件", Sub() 文件.Show())
+            選單("章程管理", "疏文", Sub() 疏文.Show())
+            選單("章程管理", "簽呈", Sub() 簽呈.Show())
+            選單("章程管理", "公函", Sub() 公函.Show())
             Controls.Add(MenuStrip1)
             Controls.Add(StatusStrip1)
             MainMenuStrip = MenuStrip1

@@ -69,8 +69,7 @@ Module SQL_章程管理系統
             SQL2 = " AND (公函控制表.受文者 LIKE N'%" & SQL_文字(PA56) & "%' OR 公函控制表.主旨 LIKE N'%" & SQL_文字(PA56) & "%' OR 公函控制表.說明 LIKE N'%" & SQL_文字(PA56) & "%'
                     Or 公函控制表.正本 Like N'%" & SQL_文字(PA56) & "%'OR 公函控制表.副本 LIKE N'%" & SQL_文字(PA56) & "%')"
         End If
-        ' This query has no 標題 column, unlike the live list.
-        SQL1 = "SELECT 流水號 AS 發文字號,發文日期,承辦人,受文者,速別,密等及解密條件,附件,主旨,說明,正本,副本,已儲存,已作廢,手機 FROM 公函控制表
+        SQL1 = "SELECT 流水號 AS 發文字號,發文日期,承辦人,受文者,速別,密等及解密條件,附件,主旨,說明,正本,副本,已儲存,已作廢,手機,標題 FROM 公函控制表
                 WHERE  已作廢 = 1 " & SQL2 & " 
                 ORDER BY 流水號 DESC"
         CmdSet_For_DGV()

@@ -365,7 +365,7 @@ Public Class 文件
     End Sub
 
     Private Sub 列印_bt_Click(sender As Object, e As EventArgs) Handles 列印_bt.Click
-        SQL_章程管理系統.SQL_通用_控制表鎖定(單號_tb.Text, "公告")
+        SQL_章程管理系統.SQL_通用_控制表鎖定(單號_tb.Text, "文件")
         ' Non-"00" users get the same buttons as a row that has only column 13 set.
         If 登入人級別 <> "00" Then
             刪除_bt.Enabled = False
