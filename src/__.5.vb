@@ -446,7 +446,7 @@ Partial Public Class 簽呈
 
         Dim Dte As DateTime = 選擇日期_dtp.Value
         Dim yearsdiscount As Integer = Dte.Year - 1911
-        xlSheet.Cells(1, 8) = yearsdiscount & "年" & Dte.Month & "月" & Dte.Day & "日"
+        xlSheet.Cells(1, 7) = yearsdiscount & "年" & Dte.Month & "月" & Dte.Day & "日"
 
 
         xlSheet.Cells(2, 1) = "主旨："
@@ -501,7 +501,7 @@ Partial Public Class 簽呈
         ' approvers on row 8. When the description is empty this loop does not run and N2 keeps
         ' its earlier value.
         For b As Integer = 0 To lines.Count - 1
-            xlSheet.Cells(3 + b, 3) = lines(b)
+            xlSheet.Cells(3 + b, 2) = lines(b)
             xlSheet.Cells(3 + b, 10) = lines(b)
             N2 = b + 3
         Next
