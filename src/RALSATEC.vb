@@ -16,6 +16,9 @@ Namespace RALSATEC
             StatusStrip1.Items.AddRange({合計_TSSL, ToolStripProgressBar1})
             MenuStrip1.Items.Add(New ToolStripControlHost(字體_NUD))
             選單("系統", "鎖定視窗", Sub() 鎖定視窗.ShowDialog())
+            ' Temple lamps (issue 10): 燈種編輯, 查看燈位, 連動模組 and 信眾燈位編輯 are opened from these
+            選單("點燈", "燈位基本資料", Sub() 燈位基本資料.Show())
+            選單("點燈", "自動點燈系統", Sub() 自動點燈系統.Show())
             Controls.Add(MenuStrip1)
             Controls.Add(StatusStrip1)
             MainMenuStrip = MenuStrip1

@@ -360,7 +360,9 @@ Public Class 燈位基本資料
 
             If segments(0) = 殿 And segments(1) = 區 And segments(2) = 位 Then
                 DGV選擇 = Index
-                執行1_bt.PerformClick()
+                ' Called from the open 查看燈位 dialog, during which Mono disables this form, so a
+                ' PerformClick would do nothing.
+                執行1_bt_Click(執行1_bt, EventArgs.Empty)
             End If
 
         Next

@@ -112,9 +112,10 @@ Public Class 自動點燈系統
             End If
         Next
         ' Removing from the highest index down keeps the lower indexes in ROW_List pointing at the
-        ' same rows.
+        ' same rows. The rows go from the bound table: under Mono, Rows.RemoveAt on a bound grid
+        ' drops the wrong row.
         For i As Integer = ROW_List.Count - 1 To 0 Step -1
-            控制表_dgv.Rows.RemoveAt(ROW_List(i))
+            CType(控制表_dgv.DataSource, DataTable).Rows.RemoveAt(ROW_List(i))
         Next
         '«««««««««««««««判斷所有點燈記錄««««««««««««««««««««««««««««««««««««««««««««««««««««««««««««««««««««««««
     End Sub
@@ -125,6 +126,8 @@ Public Class 自動點燈系統
     ''' the lamp types for the current year.
     ''' </summary>
     Private Sub Set_清單2()
+        ' Under Mono, clearing the columns under a current cell throws.
+        明細表_dgv.CurrentCell = Nothing
         明細表_dgv.Columns.Clear()
         '################################################################################################################# 
         Dim ds As New DataSet
