@@ -34,11 +34,15 @@ Namespace Tests
 
         <TearDown>
         Public Sub 清除()
+            For Each f In Application.OpenForms.Cast(Of Form).Where(Function(x) x.Visible AndAlso Not TypeOf x Is RALSATEC.RALSATEC).ToList()
+                f.Close()
+            Next
             Dim 無 As Object = Nothing
             For Each 名 In {"燈位基本資料", "燈種編輯", "排序選擇", "自動點燈系統", "連動模組", "查看燈位", "快速加入", "信眾燈位編輯", "查詢視窗", "下拉清單_2"}
                 CallByName(表單, 名, CallType.Set, 無)
             Next
             廟 = False
+            Application.DoEvents()
         End Sub
 
         ' The shown main window is disposed here, not left to the finalizers (which fail under Mono).
