@@ -247,6 +247,10 @@ Public Class 登入畫面
         End If
         conn.Close()
 
+        SQL_系統預設值()
+        If dr.Read = True Then 密碼時限 = dr("密碼重設天數")
+        conn.Close()
+
         Target = My.Settings.更新位址
         Target1 = My.Settings.更新位址1
         If 多國語言啟用 Then
