@@ -175,10 +175,14 @@ Module SQL_Module
 
     End Sub
 
-    Friend Sub AccesCmdSet_For_dr()
+    Friend Sub AccesCmdSet_For_dr(ParamArray 參數() As Object)
 
-        ' A new command is created on each call. Acdr must be read before Access1 is closed.
+        ' A new command is created on each call, with 參數 bound in order to the ? markers of SQL1.
+        ' Acdr must be read before Access1 is closed.
         AccesCmd = New OleDb.OleDbCommand(SQL1, Access1)
+        For Each 值 In 參數
+            AccesCmd.Parameters.AddWithValue("?", 值)
+        Next
         Acdr = AccesCmd.ExecuteReader()
 
     End Sub
