@@ -30,7 +30,7 @@ Partial Public Class 感謝狀
     ''' move down a place, e.g. "壹萬拾貳" gives {"壹","貳"}.
     ''' </summary>
     Private Function SplitString(input As String) As String()
-        Dim delimiters() As String = {"拾", "萬", "仟", "百"}
+        Dim delimiters() As String = {"拾", "萬", "千", "百"}
         Dim result As New List(Of String)()
         Dim splitArray() As String = input.Split(delimiters, StringSplitOptions.RemoveEmptyEntries)
 

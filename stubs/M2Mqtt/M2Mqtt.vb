@@ -7,6 +7,8 @@
 ' A background thread reads the broker's packets and raises MqttMsgPublishReceived on that
 ' thread; IsConnected turns False when the connection ends. Only the members the app calls are here.
 Imports System.IO
+Imports System.Linq
+Imports System.Net
 Imports System.Net.Security
 Imports System.Net.Sockets
 Imports System.Security.Authentication
@@ -40,7 +42,13 @@ Namespace uPLibrary.Networking.M2Mqtt
 
         Public Event MqttMsgPublishReceived(sender As Object, e As MqttMsgPublishEventArgs)
 
-        Public Property IsConnected As Boolean
+        Private connected As Boolean
+
+        Public ReadOnly Property IsConnected As Boolean
+            Get
+                Return connected
+            End Get
+        End Property
 
         Public Sub New(brokerHostName As String, brokerPort As Integer, secure As Boolean, caCert As X509Certificate, clientCert As X509Certificate, sslProtocol As MqttSslProtocols)
             host = brokerHostName
@@ -72,7 +80,7 @@ Namespace uPLibrary.Networking.M2Mqtt
             Dim connack = ReadBody()
             If header <> &H20 OrElse connack.Length < 2 Then Throw New IOException("MQTT: no CONNACK from the broker")
             If connack(1) = 0 Then
-                IsConnected = True
+                connected = True
                 Dim reader As New Thread(AddressOf ReadLoop) With {.IsBackground = True, .Name = "MQTT reader"}
                 reader.Start()
                 pinger = New System.Threading.Timer(Sub() Ping(), Nothing, 30000, 30000)
@@ -117,17 +125,51 @@ Namespace uPLibrary.Networking.M2Mqtt
         End Function
 
         ' Accepts a server certificate for this host that chains to the given CA certificate.
+        ' Mono checks no host name once the chain fails, so that is done here too.
         Private Function CheckServer(sender As Object, cert As X509Certificate, chain As X509Chain, errors As SslPolicyErrors) As Boolean
             If errors = SslPolicyErrors.None Then Return True
             If errors <> SslPolicyErrors.RemoteCertificateChainErrors OrElse caCert Is Nothing Then Return False
             Dim ca As New X509Certificate2(caCert)
+            Dim server As New X509Certificate2(cert)
             Dim own As New X509Chain()
             own.ChainPolicy.RevocationMode = X509RevocationMode.NoCheck
             own.ChainPolicy.VerificationFlags = X509VerificationFlags.AllowUnknownCertificateAuthority
             own.ChainPolicy.ExtraStore.Add(ca)
-            If Not own.Build(New X509Certificate2(cert)) Then Return False
+            If Not own.Build(server) Then Return False
             Dim root = own.ChainElements(own.ChainElements.Count - 1).Certificate
-            Return root.Thumbprint = ca.Thumbprint
+            Return root.Thumbprint = ca.Thumbprint AndAlso NamesHost(server)
+        End Function
+
+        ' True when the host is one of the certificate's DNS or IP subject alternative names, or
+        ' its common name when it has none.
+        Private Function NamesHost(cert As X509Certificate2) As Boolean
+            Dim ext = cert.Extensions("2.5.29.17")
+            If ext Is Nothing Then Return String.Equals(cert.GetNameInfo(X509NameType.SimpleName, False), host, StringComparison.OrdinalIgnoreCase)
+            Dim d = ext.RawData, i = 1
+            DerLength(d, i)
+            While i < d.Length
+                Dim tag = d(i)
+                i += 1
+                Dim value(DerLength(d, i) - 1) As Byte
+                Array.Copy(d, i, value, 0, value.Length)
+                i += value.Length
+                Dim ip As IPAddress = Nothing
+                If tag = &H82 AndAlso String.Equals(Encoding.ASCII.GetString(value), host, StringComparison.OrdinalIgnoreCase) Then Return True
+                If tag = &H87 AndAlso IPAddress.TryParse(host, ip) AndAlso ip.GetAddressBytes().SequenceEqual(value) Then Return True
+            End While
+            Return False
+        End Function
+
+        Private Shared Function DerLength(d As Byte(), ByRef i As Integer) As Integer
+            Dim n As Integer = d(i)
+            i += 1
+            If n < 128 Then Return n
+            Dim length = 0
+            For k = 1 To n And 127
+                length = length * 256 + d(i)
+                i += 1
+            Next
+            Return length
         End Function
 
         Private Function NewId() As UShort
@@ -136,9 +178,9 @@ Namespace uPLibrary.Networking.M2Mqtt
 
         Private Sub Ping()
             Try
-                If IsConnected Then Send(&HC0, New Byte() {})
+                If connected Then Send(&HC0, New Byte() {})
             Catch ex As Exception
-                IsConnected = False
+                connected = False
             End Try
         End Sub
 
@@ -165,7 +207,7 @@ Namespace uPLibrary.Networking.M2Mqtt
                 Loop
             Catch ex As Exception
             End Try
-            IsConnected = False
+            connected = False
             If pinger IsNot Nothing Then pinger.Dispose()
             tcp.Close()
         End Sub
