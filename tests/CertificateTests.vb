@@ -22,8 +22,7 @@ Namespace Tests
             回應(Of Form)(Sub() f.Button1.PerformClick(), Sub(d)
                                                                       If d.Modal Then 對話數 += 1 : d.AcceptButton.PerformClick()
                                                                   End Sub)
-            DirectCast(表單.RALSATEC, Form).Close()
-            Application.DoEvents()
+            關閉全部()
             Assert.AreEqual(1, 對話數)
             Dim 等候 = Stopwatch.StartNew()
             While (Not Directory.Exists(目錄) OrElse Directory.GetFiles(目錄).Length = 之前) AndAlso 等候.ElapsedMilliseconds < 20000

@@ -29,10 +29,7 @@ Namespace Tests
 
         <TearDown>
         Public Sub 關閉()
-            For Each f In Application.OpenForms.Cast(Of Form).ToList()
-                f.Close()
-            Next
-            Application.DoEvents()
+            關閉全部()
             File.Delete(Path.Combine(Application.StartupPath, "TEST.txt"))
             File.Delete(Path.Combine(Application.StartupPath, "NOTAUTO.txt"))
             訊息.Clear()
@@ -89,7 +86,7 @@ Namespace Tests
             鎖定.Show()
             鎖定.Button1.PerformClick()
             Assert.IsEmpty(Application.OpenForms.Cast(Of Form).Where(Function(x) x.Visible))
-            Application.DoEvents()
+            關閉全部()
             Dim 退出次數 = 回應(Of 退出)(Sub() 開啟登入("42"), Sub(x) x.Button1.PerformClick())
             Assert.AreEqual(1, 退出次數)
         End Sub

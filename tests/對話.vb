@@ -21,6 +21,17 @@ Namespace Tests
             Return 次數
         End Function
 
+        ' Closes every open window (closing the main window calls Application.Exit) and lets the
+        ' waiting messages take the quit messages that Exit leaves behind, so the next dialog stays open.
+        Sub 關閉全部()
+            For Each f In Application.OpenForms.Cast(Of Form).ToList()
+                f.Close()
+            Next
+            For i = 1 To 5
+                Application.DoEvents()
+            Next
+        End Sub
+
         ' The default instances of the program's forms, as the program reaches them.
         ReadOnly Property 表單 As Object
             Get
