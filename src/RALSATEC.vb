@@ -18,6 +18,8 @@ Namespace RALSATEC
             選單("系統", "鎖定視窗", Sub() 鎖定視窗.ShowDialog())
             ' 感謝狀 (issue 6)
             選單("公文", "感謝狀", Sub() 感謝狀.Show())
+            ' 測試頁面 (issue 13)
+            選單("系統", "測試頁面", Sub() 測試頁面.Show())
             ' Official documents (issue 5)
             選單("章程管理", "公告", Sub() 公告.Show())
             選單("章程管理", "文件", Sub() 文件.Show())

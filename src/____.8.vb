@@ -8,7 +8,7 @@ Imports System.IO
 Namespace RALSATEC
 Public Class 測試頁面
     Private client As MqttClient
-    Dim endpoint As String = "YOUR_ENDPOINT-ats.iot.ap-southeast-2.amazonaws.com"
+    Dim endpoint As String = My.Settings.MQTT伺服器
     Dim port As Integer = 8883
     Dim topic As String = "gcmserver"
     Dim pfxCertPath As String

@@ -67,6 +67,14 @@ Namespace My
                 Return CType(Me("更新位址1"),String)
             End Get
         End Property
+        
+        <Global.System.Configuration.ApplicationScopedSettingAttribute(),  _
+         Global.System.Configuration.DefaultSettingValueAttribute("127.0.0.1")>  _
+        Public ReadOnly Property MQTT伺服器() As String
+            Get
+                Return CType(Me("MQTT伺服器"),String)
+            End Get
+        End Property
     End Class
 End Namespace
 
