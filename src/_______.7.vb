@@ -59,7 +59,7 @@ Partial Public Class 系統權限預設表
         Next
     End Sub
 
-    Private Sub 系統權限預設表_Load(sender As Object, e As EventArgs)
+    Private Sub 系統權限預設表_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         Me.MdiParent = RALSATEC
         Me.WindowState = FormWindowState.Maximized
         Me.AutoScroll = True
