@@ -16,6 +16,16 @@ Namespace RALSATEC
             StatusStrip1.Items.AddRange({合計_TSSL, ToolStripProgressBar1})
             MenuStrip1.Items.Add(New ToolStripControlHost(字體_NUD))
             選單("系統", "鎖定視窗", Sub() 鎖定視窗.ShowDialog())
+            ' 車輛 (vehicle sales and repair, issue 8). Their Load sets MdiParent too; set first, Mono does
+            ' not recreate the window there and run Load (and 線路選擇) a second time.
+            選單("車輛", "車輛銷售管理", Sub()
+                                         車輛銷售管理.MdiParent = Me
+                                         車輛銷售管理.Show()
+                                     End Sub)
+            選單("車輛", "車輛銷售報表", Sub()
+                                         車輛銷售報表.MdiParent = Me
+                                         車輛銷售報表.Show()
+                                     End Sub)
             Controls.Add(MenuStrip1)
             Controls.Add(StatusStrip1)
             MainMenuStrip = MenuStrip1

@@ -3,7 +3,7 @@ Namespace RALSATEC
 Partial Public Class 車輛銷售管理
     Inherits System.Windows.Forms.Form
 
-    Private Sub 車輛銷售管理_Load(sender As Object, e As EventArgs)
+    Private Sub 車輛銷售管理_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         ' When CC(104) is False the screen goes straight to maintenance mode. Otherwise ShowDialog
         ' blocks until 線路選擇 closes, so the panel setup below runs only after that dialog is done.
         If CC(104) = False Then

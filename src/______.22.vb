@@ -329,7 +329,7 @@ Partial Public Class 車輛銷售管理
                 賣出車主名稱_tb.Text = data
                 賣出車主電話_tb.Text = data1
                 賣出車主地址_tb.Text = data2
-                買入牌照號碼_tb.Text = data3
+                賣出牌照號碼_tb.Text = data3
             End If
 
         End If
