@@ -16,6 +16,14 @@ Namespace RALSATEC
             StatusStrip1.Items.AddRange({合計_TSSL, ToolStripProgressBar1})
             MenuStrip1.Items.Add(New ToolStripControlHost(字體_NUD))
             選單("系統", "鎖定視窗", Sub() 鎖定視窗.ShowDialog())
+            ' 感謝狀 (issue 6)
+            選單("公文", "感謝狀", Sub() 感謝狀.Show())
+            ' Official documents (issue 5)
+            選單("章程管理", "公告", Sub() 公告.Show())
+            選單("章程管理", "文件", Sub() 文件.Show())
+            選單("章程管理", "疏文", Sub() 疏文.Show())
+            選單("章程管理", "簽呈", Sub() 簽呈.Show())
+            選單("章程管理", "公函", Sub() 公函.Show())
             ' 車輛 (vehicle sales and repair, issue 8). Their Load sets MdiParent too; set first, Mono does
             ' not recreate the window there and run Load (and 線路選擇) a second time.
             選單("車輛", "車輛銷售管理", Sub()
