@@ -26,6 +26,16 @@ Namespace RALSATEC
             選單("章程管理", "疏文", Sub() 疏文.Show())
             選單("章程管理", "簽呈", Sub() 簽呈.Show())
             選單("章程管理", "公函", Sub() 公函.Show())
+            ' 車輛 (vehicle sales and repair, issue 8). Their Load sets MdiParent too; set first, Mono does
+            ' not recreate the window there and run Load (and 線路選擇) a second time.
+            選單("車輛", "車輛銷售管理", Sub()
+                                         車輛銷售管理.MdiParent = Me
+                                         車輛銷售管理.Show()
+                                     End Sub)
+            選單("車輛", "車輛銷售報表", Sub()
+                                         車輛銷售報表.MdiParent = Me
+                                         車輛銷售報表.Show()
+                                     End Sub)
             Controls.Add(MenuStrip1)
             Controls.Add(StatusStrip1)
             MainMenuStrip = MenuStrip1
