@@ -36,6 +36,9 @@ Namespace RALSATEC
                                          車輛銷售報表.MdiParent = Me
                                          車輛銷售報表.Show()
                                      End Sub)
+            ' Temple lamps (issue 10): 燈種編輯, 查看燈位, 連動模組 and 信眾燈位編輯 are opened from these
+            選單("點燈", "燈位基本資料", Sub() 燈位基本資料.Show())
+            選單("點燈", "自動點燈系統", Sub() 自動點燈系統.Show())
             Controls.Add(MenuStrip1)
             Controls.Add(StatusStrip1)
             MainMenuStrip = MenuStrip1
