@@ -264,5 +264,88 @@ Partial Public Class 財務_決算表
         Return xlBook.Worksheets.Add()
     End Function
 
+    ''' <summary>
+    ''' Formats the report sheet: two tables side by side, the monthly table A3:D17 and the item
+    ''' table F3:I{N2}, each under its own two title rows; column E stays empty between them.
+    ''' </summary>
+    Private Sub AA(myExcel As Excel.Application, xlSheet As Excel.Worksheet)
+        xlSheet.Cells.Select()
+        With myExcel.Selection.Font
+            .Name = "微軟正黑體"
+            .Size = 12
+            .Underline = Excel.XlUnderlineStyle.xlUnderlineStyleNone
+            .ThemeColor = Excel.XlThemeColor.xlThemeColorLight1
+            .TintAndShade = 0
+            .ThemeFont = Excel.XlThemeFont.xlThemeFontNone
+        End With
+        ' Each title is merged over its own table only, so the titles in A and F both stay.
+        For Each 標題 As String In {"A1:D1", "A2:D2", "F1:I1", "F2:I2"}
+            With xlSheet.Range(標題)
+                .HorizontalAlignment = Excel.Constants.xlCenter
+                .VerticalAlignment = Excel.Constants.xlCenter
+                .MergeCells = False
+                .Merge()
+            End With
+        Next
+        xlSheet.Range("A1:I1").Font.Size = 16
+        xlSheet.Range("A1:I1").Font.Bold = True
+        For Each 表 As String In {"A3:D17", "F3:I" & N2}
+            With xlSheet.Range(表)
+                .Borders(Excel.XlBordersIndex.xlDiagonalDown).LineStyle = Excel.Constants.xlNone
+                .Borders(Excel.XlBordersIndex.xlDiagonalUp).LineStyle = Excel.Constants.xlNone
+                For Each 邊 In {Excel.XlBordersIndex.xlEdgeLeft, Excel.XlBordersIndex.xlEdgeTop, Excel.XlBordersIndex.xlEdgeBottom,
+                                Excel.XlBordersIndex.xlEdgeRight, Excel.XlBordersIndex.xlInsideVertical, Excel.XlBordersIndex.xlInsideHorizontal}
+                    With .Borders(邊)
+                        .LineStyle = Excel.XlLineStyle.xlContinuous
+                        .ColorIndex = 0
+                        .TintAndShade = 0
+                        .Weight = Excel.XlBorderWeight.xlThin
+                    End With
+                Next
+                .VerticalAlignment = Excel.Constants.xlCenter
+            End With
+        Next
+        ' Labels are centred, amounts (written as formatted text) are right aligned.
+        xlSheet.Range("A3:D3,F3:I3,A4:A17,F4:F" & N2 & ",H4:H" & N2).HorizontalAlignment = Excel.Constants.xlCenter
+        xlSheet.Range("B4:D17,G4:G" & N2 & ",I4:I" & N2).HorizontalAlignment = Excel.Constants.xlRight
+        xlSheet.Columns("A:I").AutoFit()
+        For Each 欄 As String In {"A", "B", "C", "D", "F", "G", "H", "I"}
+            If xlSheet.Columns(欄 & ":" & 欄).ColumnWidth < 12 Then xlSheet.Columns(欄 & ":" & 欄).ColumnWidth = 12
+        Next
+        xlSheet.Columns("E:E").ColumnWidth = 3
+        xlSheet.Rows("3:" & Math.Max(17, N2)).AutoFit()
+        ' Header rows and total rows are shaded like the other reports.
+        For Each 底色 As String In {"A3:D3", "F3:I3"}
+            With xlSheet.Range(底色).Interior
+                .Pattern = Excel.Constants.xlBoth
+                .PatternColorIndex = Excel.Constants.xlAutomatic
+                .ThemeColor = Excel.XlThemeColor.xlThemeColorAccent4
+                .TintAndShade = 0.799981688894314
+                .PatternTintAndShade = 0
+            End With
+        Next
+        For Each 底色 As String In {"A17:D17", "F" & N2 & ":I" & N2}
+            With xlSheet.Range(底色).Interior
+                .Pattern = Excel.Constants.xlBoth
+                .PatternColorIndex = Excel.Constants.xlAutomatic
+                .ThemeColor = Excel.XlThemeColor.xlThemeColorAccent1
+                .TintAndShade = 0.799981688894314
+                .PatternTintAndShade = 0
+            End With
+        Next
+        ' One page wide, landscape, as many pages tall as the item list needs.
+        With xlSheet.PageSetup
+            .Orientation = Excel.XlPageOrientation.xlLandscape
+            .LeftMargin = myExcel.Application.InchesToPoints(0.25)
+            .RightMargin = myExcel.Application.InchesToPoints(0.25)
+            .TopMargin = myExcel.Application.InchesToPoints(0.75)
+            .BottomMargin = myExcel.Application.InchesToPoints(0.75)
+            .CenterHorizontally = True
+            .Zoom = False
+            .FitToPagesWide = 1
+            .FitToPagesTall = 0
+        End With
+    End Sub
+
 End Class
 End Namespace

@@ -312,5 +312,79 @@ Partial Public Class 財務_收支單一覽表
     Private Shared Function NewMethod(xlBook As Excel.Workbook) As Excel.Worksheet
         Return xlBook.Worksheets.Add()
     End Function
+
+    ''' <summary>
+    ''' Formats the voucher-pasting sheet: title in row 1, headers in rows 2-3, lines in rows 4 to
+    ''' N2, the total in row N2+1 and the sign-off titles in row N2+2. temMark True means column C
+    ''' holds the purpose (merged over C:F); False means C holds the account and D the purpose
+    ''' (merged over D:F). Column K repeats the purpose so the merged lines can be fitted by it.
+    ''' </summary>
+    Private Sub AA(myExcel As Excel.Application, xlSheet As Excel.Worksheet, temMark As Boolean)
+        xlSheet.Cells.Select()
+        With myExcel.Selection.Font
+            .Name = "標楷體"
+            .Size = 14
+            .Underline = Excel.XlUnderlineStyle.xlUnderlineStyleNone
+            .ThemeColor = Excel.XlThemeColor.xlThemeColorLight1
+            .TintAndShade = 0
+            .ThemeFont = Excel.XlThemeFont.xlThemeFontNone
+        End With
+        xlSheet.Range("A1").Font.Size = 18
+        xlSheet.Range("A1").Font.Bold = True
+        Dim 欄寬 As New Dictionary(Of String, Double) From {{"A", 10}, {"B", 6}, {"C", 12}, {"D", 12}, {"E", 12}, {"F", 12}, {"G", 12}, {"H", 6}, {"I", 14}, {"J", 8}}
+        For Each 欄 In 欄寬
+            xlSheet.Columns(欄.Key & ":" & 欄.Key).ColumnWidth = 欄.Value
+        Next
+        ' Merging keeps only the upper-left value, so every merge starts at the cell written.
+        Dim 合併 As New List(Of String) From {"A1:J1", "A2:A3", "B2:B3", "C2:F3", "G2:G3", "H2:H3", "I2:I3", "J4:J" & N2, "B" & N2 + 1 & ":H" & N2 + 1}
+        For r As Integer = 4 To N2
+            合併.Add(If(temMark, "C", "D") & r & ":F" & r)
+        Next
+        For Each 區 In 合併
+            With xlSheet.Range(區)
+                .MergeCells = False
+                .Merge()
+            End With
+        Next
+        With xlSheet.Range("A1:J" & N2 + 2)
+            .HorizontalAlignment = Excel.Constants.xlCenter
+            .VerticalAlignment = Excel.Constants.xlCenter
+            .WrapText = True
+        End With
+        xlSheet.Range("C4:F" & N2).HorizontalAlignment = Excel.Constants.xlLeft
+        xlSheet.Range("B" & N2 + 1 & ",I4:I" & N2 + 1).HorizontalAlignment = Excel.Constants.xlRight
+        With xlSheet.Range("A2:J" & N2 + 1)
+            .Borders(Excel.XlBordersIndex.xlDiagonalDown).LineStyle = Excel.Constants.xlNone
+            .Borders(Excel.XlBordersIndex.xlDiagonalUp).LineStyle = Excel.Constants.xlNone
+            For Each 邊 In {Excel.XlBordersIndex.xlEdgeLeft, Excel.XlBordersIndex.xlEdgeTop, Excel.XlBordersIndex.xlEdgeBottom,
+                            Excel.XlBordersIndex.xlEdgeRight, Excel.XlBordersIndex.xlInsideVertical, Excel.XlBordersIndex.xlInsideHorizontal}
+                With .Borders(邊)
+                    .LineStyle = Excel.XlLineStyle.xlContinuous
+                    .ColorIndex = 0
+                    .TintAndShade = 0
+                    .Weight = Excel.XlBorderWeight.xlThin
+                End With
+            Next
+        End With
+        ' Merged cells are not fitted, so the rows are fitted by column K, as wide as the merged
+        ' purpose cells and wrapped, which is hidden afterwards and does not print.
+        xlSheet.Columns("K:K").ColumnWidth = If(temMark, 48, 36)
+        xlSheet.Columns("K:K").WrapText = True
+        xlSheet.Rows("4:" & N2).AutoFit()
+        xlSheet.Columns("K:K").EntireColumn.Hidden = True
+        xlSheet.Rows(N2 + 2).RowHeight = 40
+        With xlSheet.PageSetup
+            .PrintTitleRows = "$2:$3"
+            .Orientation = Excel.XlPageOrientation.xlPortrait
+            .LeftMargin = myExcel.Application.InchesToPoints(0.25)
+            .RightMargin = myExcel.Application.InchesToPoints(0.25)
+            .TopMargin = myExcel.Application.InchesToPoints(0.75)
+            .BottomMargin = myExcel.Application.InchesToPoints(0.75)
+            .CenterHorizontally = True
+            .Zoom = False
+            .FitToPagesWide = 1
+            .FitToPagesTall = 0
+        End With
+    End Sub
 End Class
 End Namespace
