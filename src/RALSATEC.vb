@@ -16,6 +16,10 @@ Namespace RALSATEC
             StatusStrip1.Items.AddRange({合計_TSSL, ToolStripProgressBar1})
             MenuStrip1.Items.Add(New ToolStripControlHost(字體_NUD))
             選單("系統", "鎖定視窗", Sub() 鎖定視窗.ShowDialog())
+            ' Finance
+            選單("財務", "財務決算表", Sub() 財務_決算表.Show())
+            選單("財務", "收支單一覽表", Sub() 財務_收支單一覽表.Show())
+            選單("財務", "匯率管理", Sub() 匯率管理.Show())
             Controls.Add(MenuStrip1)
             Controls.Add(StatusStrip1)
             MainMenuStrip = MenuStrip1

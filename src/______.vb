@@ -248,10 +248,10 @@ Partial Public Class 財務_收支單一覽表
 
             ' The workbook is closed without saving, because the PDF has already been written.
             xlBook.Close(False) ' 不儲存關閉 Excel 工作簿
+            xlApp.Quit()
             System.Runtime.InteropServices.Marshal.ReleaseComObject(xlSheet)
             System.Runtime.InteropServices.Marshal.ReleaseComObject(xlBook)
             System.Runtime.InteropServices.Marshal.ReleaseComObject(xlApp)
-            xlApp.Quit()
             xlSheet = Nothing
             xlBook = Nothing
             xlApp = Nothing
