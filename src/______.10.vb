@@ -309,9 +309,9 @@ Partial Public Class 財務_決算表
     End Sub
 
     ''' <summary>
-    ''' This handler is wired to Click, so it reloads on each click of the selector.
+    ''' Reloads when the user picks a basis (not when Load sets the first one).
     ''' </summary>
-    Private Sub 計算基礎_ch_SelectedIndexChanged(sender As Object, e As EventArgs) Handles 計算基礎_ch.Click
+    Private Sub 計算基礎_ch_SelectedIndexChanged(sender As Object, e As EventArgs) Handles 計算基礎_ch.SelectionChangeCommitted
 
         ' All sheets reload first, then formatting runs last, for the reason given at 格式設定.
         Set_清單()

@@ -1,0 +1,126 @@
+Imports System.Reflection
+
+Namespace Tests
+    ' Finance: 財務_決算表 (with 財務_選擇帳本), 財務_收支單一覽表 and 匯率管理, on catalogs 20-22.
+    <TestFixture>
+    Public Class FinanceTests
+        ' A small chart of accounts: level 1 = 4 characters, level 2 = 7, level 3 = 10.
+        Private Sub 科目()
+            執行("DELETE FROM 會計科目")
+            執行("DELETE FROM 公帳控制表")
+            執行("DELETE FROM 公帳流水帳")
+            For Each a In {"5100,歲出合計,,,1", "5100001,歲出合計,行政,,2", "5100001001,歲出合計,行政,文具,3",
+                           "4100,歲入合計,,,1", "4100001,歲入合計,捐款,,2", "4100001001,歲入合計,捐款,香油錢,3", "4100001002,歲入合計,捐款,點燈,3",
+                           "3100,資本,,,1", "3100001,資本,股本,,2", "3100001001,資本,股本,股本,3",
+                           "2100,上月結存,,,1", "2100001,上月結存,結存,,2", "2100001001,上月結存,結存,結存,3",
+                           "1100,流動資產,,,1", "1100001,流動資產,零用金,,2", "1100001001,流動資產,零用金,零用金,3"}
+                Dim f = a.Split(","c)
+                執行($"INSERT INTO 會計科目 (編號, 第一階, 第二階, 會計科目, 層級) VALUES (N'{f(0)}', N'{f(1)}', N'{f(2)}', N'{f(3)}', N'{f(4)}')")
+            Next
+        End Sub
+
+        Private Sub 單(單號 As String, 日期 As String, 審核人 As String, 審核日期 As String, Optional 公司編號 As String = "A")
+            執行($"INSERT INTO 公帳控制表 (支付單號, 申請人, 申請日期, 審核人, 審核日期, 公司編號) VALUES (N'{單號}', N'甲', N'{日期}', N'{審核人}', N'{審核日期}', N'{公司編號}')")
+        End Sub
+
+        Private Sub 行(單號 As String, 日期 As String, 類別 As String, 收入 As Double, 支出 As Double, Optional 匯率 As Double = 1,
+                      Optional 零用金 As Double = 0, Optional 含稅 As Integer = 0, Optional 明細 As String = "", Optional 銀行 As String = "台幣現金")
+            執行($"INSERT INTO 公帳流水帳 (流水號, 銀行, 日期, 類別, 收入, 支出, 明細, 支付單號, 項次, 零用金, 匯率, 備註, 含稅) VALUES (N'{單號}{類別}', N'{銀行}', N'{日期}', N'{類別}', {收入}, {支出}, N'{明細}', N'{單號}', 1, {零用金}, {匯率}, N'', {含稅})")
+        End Sub
+
+        ' January: income 1000 + 500, expense 300, capital 5000, petty cash 200 (a current asset);
+        ' a voided voucher; February (approved in March): income 200 at rate 4, a taxed expense
+        ' 100, and 6000 carried as 上月結存 on ledger B.
+        Private Sub 帳()
+            科目()
+            單("P-20240110", "2024/01/10", "主管", "2024/01/12")
+            行("P-20240110", "2024/01/10", "4100001001", 1000, 0)
+            行("P-20240110", "2024/01/10", "4100001002", 500, 0)
+            行("P-20240110", "2024/01/10", "5100001001", 0, 300)
+            行("P-20240110", "2024/01/10", "3100001001", 5000, 0)
+            行("P-20240110", "2024/01/10", "1100001001", 0, 0, 零用金:=200)
+            單("P-20240115", "2024/01/15", "作廢-主管", "2024/01/15")
+            行("P-20240115", "2024/01/15", "4100001001", 9999, 0)
+            單("P-20240205", "2024/02/05", "主管", "2024/03/01", "B")
+            行("P-20240205", "2024/02/05", "4100001001", 200, 0, 匯率:=4)
+            行("P-20240205", "2024/02/05", "5100001001", 0, 100, 含稅:=1)
+            行("P-20240205", "2024/02/05", "2100001001", 6000, 0)
+        End Sub
+
+        Private Function 決算表() As 財務_決算表
+            連線("20")
+            帳()
+            Dim f As 財務_決算表 = 表單.財務_決算表
+            表單.RALSATEC.Show()
+            f.Show()
+            f.年份_cb.Text = "2024"
+            Return f
+        End Function
+
+        Private Function 數(c As DataGridViewCell) As Double
+            Return CDbl(c.Value)
+        End Function
+
+        Private Function 值(f As Form, 名稱 As String) As String
+            Return f.Controls.Find(名稱, True)(0).Text
+        End Function
+
+        ' Raises a control's event the way the user's click or pick does.
+        Private Sub 點(c As Control)
+            引發(c, "OnClick")
+        End Sub
+
+        Private Sub 引發(c As Control, 方法 As String)
+            c.GetType().GetMethod(方法, BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(c, {EventArgs.Empty})
+        End Sub
+
+        <TearDown>
+        Public Sub 關閉()
+            For Each f In Application.OpenForms.OfType(Of Form).Where(Function(x) TypeOf x IsNot RALSATEC.RALSATEC).ToList()
+                f.Close()
+            Next
+            公司 = False : 廟 = False
+        End Sub
+
+        <Test>
+        Public Sub 決算表_computes_the_year_and_month_figures_by_its_rules()
+            Dim f = 決算表()
+            ' Year: level-1 totals; expenditure negated; 上月結存 zeroed; 損益 = income - expense.
+            Assert.AreEqual({"5,000 ", "2,300 ", "400 ", "1,900 "}, {值(f, "TextBox61"), 值(f, "TextBox62"), 值(f, "TextBox63"), 值(f, "TextBox64")})
+            ' Rows: main amount on level 1 (with petty cash), sub amount on level 2, detail without petty cash.
+            Dim g = f.主表_dgv
+            Assert.AreEqual(16, g.Rows.Count)
+            Assert.AreEqual(400.0, 數(g.Rows(0).Cells("主項金額")))
+            Assert.AreEqual(400.0, 數(g.Rows(2).Cells("細項金額")))
+            Assert.AreEqual(2300.0, 數(g.Rows(4).Cells("子項金額")))
+            Assert.AreEqual({1800.0, 500.0}, {數(g.Rows(5).Cells("細項金額")), 數(g.Rows(6).Cells("細項金額"))})
+            Assert.AreEqual({"香油錢", "", ""}, {g.Rows(5).Cells("子細項").Value, g.Rows(5).Cells("子項").Value, g.Rows(5).Cells("主項").Value})
+            Assert.AreEqual(0.0, 數(g.Rows(10).Cells("主項金額")))
+            Assert.AreEqual(200.0, 數(g.Rows(13).Cells("主項金額")))
+            Assert.AreEqual(0.0, 數(g.Rows(15).Cells("細項金額")))
+            ' January: capital, income, expense, current assets, month-end balance, 損益.
+            Assert.AreEqual({"5,000 ", "1,500 ", "300 ", "200 ", "0 ", "6,400 ", "1,200 "},
+                            {值(f, "TextBox1"), 值(f, "TextBox2"), 值(f, "TextBox3"), 值(f, "TextBox100"), 值(f, "TextBox30"), 值(f, "TextBox4"), 值(f, "TextBox76")})
+            Assert.AreEqual(300.0, 數(f.月1_dgv.Rows(0).Cells("金額")))
+            ' February: 上月結存 6000, balance 6000 + 800 - 100, 匯差 = 6000 - January's 6400.
+            Assert.AreEqual({"800 ", "100 ", "6,000 ", "6,700 ", "-400 ", "700 "},
+                            {值(f, "TextBox6"), 值(f, "TextBox7"), 值(f, "TextBox29"), 值(f, "TextBox8"), 值(f, "TextBox87"), 值(f, "TextBox75")})
+            f.年份_cb.Text = "2023"
+            Assert.AreEqual({"0 ", "0 "}, {值(f, "TextBox62"), 值(f, "TextBox2")})
+        End Sub
+
+        <Test>
+        Public Sub 決算表_date_basis_tax_filter_and_font_size()
+            Dim f = 決算表()
+            f.計算基礎_ch.SelectedIndex = 1
+            引發(f.計算基礎_ch, "OnSelectionChangeCommitted")
+            Assert.AreEqual({"0 ", "800 "}, {值(f, "TextBox6"), 值(f, "TextBox10")})
+            點(f.含稅_ch)
+            Assert.AreEqual({"0 ", "100 ", "0 ", "100 "}, {值(f, "TextBox62"), 值(f, "TextBox63"), 值(f, "TextBox3"), 值(f, "TextBox11")})
+            點(f.非稅_ch)
+            Assert.AreEqual({"2,300 ", "300 "}, {值(f, "TextBox62"), 值(f, "TextBox63")})
+            f.字體_NUD.Value = 10
+            Assert.AreEqual(10.0F, f.月12_dgv.RowsDefaultCellStyle.Font.Size)
+        End Sub
+    End Class
+End Namespace
