@@ -213,7 +213,7 @@ Partial Public Class 財務_決算表
             公司編號_lb.Visible = False
             公司編號_cb.Visible = False
         End If
-        If 廟 = False Then 支付單列印成EXCEL.Visible = False
+        支付單列印成EXCEL.Visible = 廟 ' hidden in the designer: shown for a temple only
         ' DoubleBuffered is a protected Control property, so reflection is used to reach it. It
         ' cuts flicker when the grids repaint their rows.
         Dim Obj As Type = Me.主表_dgv.GetType

@@ -122,5 +122,37 @@ Namespace Tests
             f.字體_NUD.Value = 10
             Assert.AreEqual(10.0F, f.月12_dgv.RowsDefaultCellStyle.Font.Size)
         End Sub
+
+        <Test>
+        Public Sub 決算表_ledger_choice_through_財務_選擇帳本_when_公司_is_set()
+            公司 = True
+            Dim f = 決算表()
+            執行("DELETE FROM 公司清單")
+            執行("INSERT INTO 公司清單 (公司編號, 是否) VALUES (N'A', 1), (N'B', 1)")
+            Assert.IsTrue(f.公司編號_cb.Visible)
+            Dim n = 回應(Of 財務_選擇帳本)(Sub() 點(f.公司編號_cb), Sub(d)
+                                                                 d.全部取消_bt.PerformClick()
+                                                                 d.清單_dgv.Rows(1).Cells("選擇").Value = True
+                                                                 d.確認_bt.PerformClick()
+                                                             End Sub)
+            Assert.AreEqual(1, n)
+            Assert.AreEqual("B", f.公司編號_cb.Text)
+            Assert.AreEqual({"800 ", "100 "}, {值(f, "TextBox62"), 值(f, "TextBox63")})
+        End Sub
+
+        <Test>
+        Public Sub 決算表_exports_the_annual_report_when_廟_is_set()
+            廟 = True
+            Dim f = 決算表()
+            Dim 檔 = Path.Combine(Application.StartupPath, "pdf", "113年度收支報告表.pdf")
+            If File.Exists(檔) Then File.Delete(檔)
+            回應(Of Form)(Sub() f.支付單列印成EXCEL.PerformClick(), Sub(m) If m.GetType().Name = "MessageBoxForm" Then m.Close())
+            Dim 行 = File.ReadAllLines(檔)
+            Assert.AreEqual("113年度收支報告表" & vbTab & vbTab & vbTab & vbTab & vbTab & "113年度收支報告表", 行(0))
+            Assert.AreEqual(String.Join(vbTab, "112年度", "", "", "0 ", "", "香油錢", "1,800", "文具", "400"), 行(3))
+            Assert.AreEqual(String.Join(vbTab, "1月份", "1,500 ", "300 ", "6,400 ", "", "點燈", "500"), 行(4))
+            Assert.AreEqual(String.Join(vbTab, "5月份", "0 ", "0 ", "0 ", "", "收入合計", "2,300", "支出合計", "400"), 行(8))
+            Assert.AreEqual(String.Join(vbTab, "年度總計", "2,300 ", "400 "), 行(16))
+        End Sub
     End Class
 End Namespace
