@@ -154,5 +154,90 @@ Namespace Tests
             Assert.AreEqual(String.Join(vbTab, "5月份", "0 ", "0 ", "0 ", "", "收入合計", "2,300", "支出合計", "400"), 行(8))
             Assert.AreEqual(String.Join(vbTab, "年度總計", "2,300 ", "400 "), 行(16))
         End Sub
+
+        ' The list: vouchers on the first and last day of this accounting month (26th of last month
+        ' to the 25th of this one), one day either side of it, and a voided one.
+        Private ReadOnly 月初 As Date = New Date(Today.Year, Today.Month, 1)
+        Private ReadOnly 末日 As Date = 月初.AddDays(24), 首日 As Date = 月初.AddMonths(-1).AddDays(25)
+
+        Private Function 日(d As Date) As String
+            Return Format(d, "yyyy/MM/dd")
+        End Function
+
+        Private Function 一覽表() As 財務_收支單一覽表
+            連線("21")
+            科目()
+            執行("DELETE FROM 公司清單")
+            執行("INSERT INTO 公司清單 (公司編號, 是否) VALUES (N'A', 1), (N'B', 1)")
+            執行("DELETE FROM 公司稱謂清單")
+            執行("INSERT INTO 公司稱謂清單 (使用位置, 編號一, 編號六) VALUES (N'收支一覽表', N'經手', N'董事長')")
+            Dim 號 = "P-" & Format(末日, "yyyyMMdd")
+            單(號 & "01", 日(末日), "主管", 日(末日))
+            行(號 & "01", 日(末日), "4100001001", 1000, 0, 明細:="香油")
+            行(號 & "01", 日(末日), "5100001001", 0, 300, 含稅:=1, 明細:="文具")
+            單(號 & "06", 日(末日), "", "")
+            行(號 & "06", 日(末日), "4100001002", 100, 0, 匯率:=4, 明細:="點燈", 銀行:="人民幣現金")
+            單(號 & "09", 日(末日), "作廢-主管", 日(末日))
+            行(號 & "09", 日(末日), "4100001001", 9999, 0)
+            單("P-00000002", 日(首日), "主管", 日(首日), "B")
+            行("P-00000002", 日(首日), "4100001001", 500, 0, 零用金:=50, 明細:="香油")
+            單("P-00000003", 日(末日.AddDays(1)), "主管", "")
+            行("P-00000003", 日(末日.AddDays(1)), "4100001001", 7000, 0)
+            單("P-00000004", 日(首日.AddDays(-1)), "主管", "")
+            行("P-00000004", 日(首日.AddDays(-1)), "4100001001", 8000, 0)
+            表單.RALSATEC.Show()
+            Dim f As 財務_收支單一覽表 = 表單.財務_收支單一覽表
+            f.Show()
+            Return f
+        End Function
+
+        Private Function 日期(f As 財務_收支單一覽表) As String()
+            Return f.日期彙總_dgv.Rows.Cast(Of DataGridViewRow).Select(Function(r) r.Cells(0).Value.ToString).ToArray()
+        End Function
+
+        Private Function 科目欄(g As DataGridView, 欄 As String) As String()
+            Return g.Rows.Cast(Of DataGridViewRow).Select(Function(r) r.Cells(欄).Value.ToString).ToArray()
+        End Function
+
+        <Test>
+        Public Sub 收支單一覽表_opens_on_the_accounting_month_with_its_dates_and_summary()
+            Dim f = 一覽表()
+            Assert.AreEqual({首日, 末日}, {f.開始日期_dtp.Value.Date, f.結束日期_dtp.Value.Date})
+            Assert.AreEqual({日(末日), 日(首日)}, 日期(f))
+            Assert.AreEqual({"點燈", "香油錢", "文具"}, 科目欄(f.財務彙總_dgv, "子細項"))
+            Assert.AreEqual({100.0, 1500.0, 0.0}, f.財務彙總_dgv.Rows.Cast(Of DataGridViewRow).Select(Function(r) CDbl(r.Cells("收入").Value)).ToArray())
+        End Sub
+
+        <Test>
+        Public Sub 收支單一覽表_period_buttons_and_month_kinds()
+            Dim f = 一覽表()
+            f.上個月_bt.PerformClick()
+            Assert.AreEqual({首日.AddMonths(-1), 首日.AddDays(-1)}, {f.開始日期_dtp.Value.Date, f.結束日期_dtp.Value.Date})
+            Assert.AreEqual({日(首日.AddDays(-1))}, 日期(f))
+            f.下個月_bt.PerformClick()
+            Assert.AreEqual({日(末日), 日(首日)}, 日期(f))
+            點(f.一般月_ch)
+            Assert.AreEqual({月初, 月初.AddMonths(1).AddDays(-1)}, {f.開始日期_dtp.Value.Date, f.結束日期_dtp.Value.Date})
+            Assert.AreEqual({日(末日.AddDays(1)), 日(末日)}, 日期(f))
+            f.當月_bt.PerformClick()
+            Assert.AreEqual({月初, Today}, {f.開始日期_dtp.Value.Date, f.結束日期_dtp.Value.Date})
+            f.當日_bt.PerformClick()
+            Assert.AreEqual({Today, Today}, {f.開始日期_dtp.Value.Date, f.結束日期_dtp.Value.Date})
+        End Sub
+
+        <Test>
+        Public Sub 收支單一覽表_tax_and_company_filters()
+            公司 = True
+            Dim f = 一覽表()
+            點(f.含稅_ch)
+            Assert.AreEqual({"文具"}, 科目欄(f.財務彙總_dgv, "子細項"))
+            點(f.非稅_ch)
+            Assert.AreEqual({"點燈", "香油錢"}, 科目欄(f.財務彙總_dgv, "子細項"))
+            點(f.全部_ch)
+            回應(Of 下拉清單_2)(Sub() 點(f.公司編號_cb), Sub(d) d.ListBox1.SelectedItem = "B")
+            Assert.AreEqual("B", f.公司編號_cb.Text)
+            Assert.AreEqual({日(首日)}, 日期(f))
+            Assert.AreEqual({"500"}, 科目欄(f.財務彙總_dgv, "收入"))
+        End Sub
     End Class
 End Namespace
