@@ -16,9 +16,33 @@ Namespace RALSATEC
             StatusStrip1.Items.AddRange({合計_TSSL, ToolStripProgressBar1})
             MenuStrip1.Items.Add(New ToolStripControlHost(字體_NUD))
             選單("系統", "鎖定視窗", Sub() 鎖定視窗.ShowDialog())
+            ' 感謝狀 (issue 6)
+            選單("公文", "感謝狀", Sub() 感謝狀.Show())
+            ' 測試頁面 (issue 13)
+            選單("系統", "測試頁面", Sub() 測試頁面.Show())
+            ' Official documents (issue 5)
+            選單("章程管理", "公告", Sub() 公告.Show())
+            選單("章程管理", "文件", Sub() 文件.Show())
+            選單("章程管理", "疏文", Sub() 疏文.Show())
+            選單("章程管理", "簽呈", Sub() 簽呈.Show())
+            選單("章程管理", "公函", Sub() 公函.Show())
+            ' 車輛 (vehicle sales and repair, issue 8). Their Load sets MdiParent too; set first, Mono does
+            ' not recreate the window there and run Load (and 線路選擇) a second time.
+            選單("車輛", "車輛銷售管理", Sub()
+                                         車輛銷售管理.MdiParent = Me
+                                         車輛銷售管理.Show()
+                                     End Sub)
+            選單("車輛", "車輛銷售報表", Sub()
+                                         車輛銷售報表.MdiParent = Me
+                                         車輛銷售報表.Show()
+                                     End Sub)
             ' Temple lamps (issue 10): 燈種編輯, 查看燈位, 連動模組 and 信眾燈位編輯 are opened from these
             選單("點燈", "燈位基本資料", Sub() 燈位基本資料.Show())
             選單("點燈", "自動點燈系統", Sub() 自動點燈系統.Show())
+            ' Finance
+            選單("財務", "財務決算表", Sub() 財務_決算表.Show())
+            選單("財務", "收支單一覽表", Sub() 財務_收支單一覽表.Show())
+            選單("財務", "匯率管理", Sub() 匯率管理.Show())
             Controls.Add(MenuStrip1)
             Controls.Add(StatusStrip1)
             MainMenuStrip = MenuStrip1
