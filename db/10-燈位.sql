@@ -1,6 +1,6 @@
 -- Temple lamps (issue 10): the lamp wall, the yearly lamp types per wall section, lamp orders and
--- their lit positions, the believers (客戶資料表, shared with the vehicles area) and the lamp
--- accounting subjects (會計科目, shared with finance).
+-- their lit positions. The believers are in 客戶資料表 (db/08-車輛.sql) and the lamp accounting
+-- subjects in 會計科目 (db/11-財務.sql).
 CREATE TABLE 燈位資料 (
     廳位 nvarchar(50),
     區編 nvarchar(50),
@@ -58,26 +58,5 @@ CREATE TABLE 點燈收款資料 (
     CH9 bit NOT NULL DEFAULT 0, CH10 bit NOT NULL DEFAULT 0,
     性別 nvarchar(10),
     生肖 nvarchar(10)
-)
-GO
-CREATE TABLE 客戶資料表 (
-    流水號 nvarchar(20),
-    簡稱 nvarchar(50),
-    客戶名稱 nvarchar(100),
-    公司電話 nvarchar(50),
-    地址 nvarchar(200),
-    負責人 nvarchar(50),
-    負責人電話 nvarchar(50),
-    聯繫人1 nvarchar(50), 聯繫人1電話 nvarchar(50), 聯繫人1郵件 nvarchar(100),
-    聯繫人2 nvarchar(50), 聯繫人2電話 nvarchar(50), 聯繫人2郵件 nvarchar(100),
-    客戶車號 nvarchar(50),
-    備註 nvarchar(200)
-)
-GO
-CREATE TABLE 會計科目 (
-    會計科目 nvarchar(100),
-    編號 nvarchar(50),
-    層級 nvarchar(10),
-    停用 bit NOT NULL DEFAULT 0
 )
 GO
