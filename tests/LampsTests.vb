@@ -10,8 +10,8 @@ Namespace Tests
 
         <SetUp>
         Public Sub 準備()
+            清除()
             連線("10")
-            廟 = False
             For Each t In {"燈位資料", "燈區年度分配", "點燈控制表", "點燈明細表", "點燈收款資料", "客戶資料表", "會計科目"}
                 執行("DELETE FROM " & t)
             Next
@@ -32,17 +32,19 @@ Namespace Tests
             表單.RALSATEC.Show() ' 燈位基本資料 is one of its MDI children
         End Sub
 
+        ' Closes the windows and disposes the default instances of the screens, and clears the
+        ' globals PA to PA58, so that neither earlier tests nor these leave state behind.
         <TearDown>
         Public Sub 清除()
-            For Each f In Application.OpenForms.Cast(Of Form).Where(Function(x) x.Visible AndAlso Not TypeOf x Is RALSATEC.RALSATEC).ToList()
-                f.Close()
-            Next
+            關閉全部()
             Dim 無 As Object = Nothing
             For Each 名 In {"燈位基本資料", "燈種編輯", "排序選擇", "自動點燈系統", "連動模組", "查看燈位", "快速加入", "信眾燈位編輯", "查詢視窗", "下拉清單_2"}
                 CallByName(表單, 名, CallType.Set, 無)
             Next
+            For Each 欄 In GetType(全域變數).GetFields().Where(Function(x) x.Name Like "PA#*" OrElse x.Name = "PA")
+                欄.SetValue(Nothing, Nothing)
+            Next
             廟 = False
-            Application.DoEvents()
         End Sub
 
         ' The shown main window is disposed here, not left to the finalizers (which fail under Mono).
