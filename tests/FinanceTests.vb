@@ -70,8 +70,8 @@ Namespace Tests
             引發(c, "OnClick")
         End Sub
 
-        Private Sub 引發(c As Control, 方法 As String)
-            c.GetType().GetMethod(方法, BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(c, {EventArgs.Empty})
+        Private Sub 引發(c As Control, 方法 As String, Optional 參數 As EventArgs = Nothing)
+            c.GetType().GetMethod(方法, BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(c, {If(參數, EventArgs.Empty)})
         End Sub
 
         <TearDown>
@@ -79,6 +79,8 @@ Namespace Tests
             For Each f In Application.OpenForms.OfType(Of Form).Where(Function(x) TypeOf x IsNot RALSATEC.RALSATEC).ToList()
                 f.Close()
             Next
+            ' The closed forms' pending messages go before the next test opens a modal window.
+            Application.DoEvents()
             公司 = False : 廟 = False
         End Sub
 
@@ -238,6 +240,60 @@ Namespace Tests
             Assert.AreEqual("B", f.公司編號_cb.Text)
             Assert.AreEqual({日(首日)}, 日期(f))
             Assert.AreEqual({"500"}, 科目欄(f.財務彙總_dgv, "收入"))
+        End Sub
+
+        <Test>
+        Public Sub 收支單一覽表_a_date_or_an_account_shows_its_lines_and_totals()
+            Dim f = 一覽表()
+            引發(f.日期彙總_dgv, "OnCellClick", New DataGridViewCellEventArgs(0, 0))
+            Assert.AreEqual({"香油", "文具", "點燈"}, 科目欄(f.明細_dgv, "用途"))
+            Assert.AreEqual({"1,000", "300", "700"}, {f.台幣現金_tb.Text, f.台幣支出_tb.Text, f.台幣現金餘額_tb.Text})
+            引發(f.財務彙總_dgv, "OnCellClick", New DataGridViewCellEventArgs(0, 1))
+            Assert.AreEqual({"P-00000002", "P-" & Format(末日, "yyyyMMdd") & "01"}, 科目欄(f.明細_dgv, "支付單號"))
+            ' The balance adds petty cash: 50 + 1500 - 0.
+            Assert.AreEqual({"1,500", "0", "1,550"}, {f.台幣現金_tb.Text, f.台幣支出_tb.Text, f.台幣現金餘額_tb.Text})
+        End Sub
+
+        <Test>
+        Public Sub 收支單一覽表_summary_totals_count_NT_cash_only()
+            Dim f = 一覽表()
+            點(f.彙總_rb)
+            Assert.IsFalse(f.明細_dgv.Visible)
+            Assert.AreEqual({"1,500", "300", "1,250"}, {f.台幣現金_tb.Text, f.台幣支出_tb.Text, f.台幣現金餘額_tb.Text})
+            點(f.明細_rb)
+            Assert.AreEqual("0", f.台幣現金_tb.Text)
+        End Sub
+
+        <Test>
+        Public Sub 收支單一覽表_sums_the_selected_amounts_on_the_main_window()
+            Dim f = 一覽表()
+            Dim g = f.財務彙總_dgv
+            g.ClearSelection()
+            g.Rows(0).Cells(6).Selected = True
+            g.Rows(1).Cells(6).Selected = True
+            引發(g, "OnMouseUp", New MouseEventArgs(MouseButtons.Left, 1, 0, 0, 0))
+            Dim 主 As RALSATEC.RALSATEC = 表單.RALSATEC
+            Assert.AreEqual("合計 : 1,600", 主.合計_TSSL.Text)
+            g.ClearSelection()
+            g.Rows(0).Cells(2).Selected = True
+            g.Rows(1).Cells(6).Selected = True
+            引發(g, "OnMouseUp", New MouseEventArgs(MouseButtons.Left, 1, 0, 0, 0))
+            Assert.AreEqual("合計 : 0", 主.合計_TSSL.Text)
+        End Sub
+
+        <Test>
+        Public Sub 收支單一覽表_prints_the_day_as_a_voucher_pasting_sheet()
+            Dim f = 一覽表()
+            引發(f.日期彙總_dgv, "OnCellClick", New DataGridViewCellEventArgs(0, 0))
+            Dim 檔 = Path.Combine(Application.StartupPath, "pdf", Format(末日, "yyyyMMdd") & "-傳票.pdf")
+            If File.Exists(檔) Then File.Delete(檔)
+            回應(Of Form)(Sub() f.支付單列印成EXCEL.PerformClick(), Sub(m) If m.GetType().Name = "MessageBoxForm" Then m.Close())
+            Dim 行 = File.ReadAllLines(檔)
+            Assert.AreEqual("收支粘貼憑證用紙-" & 日(末日), 行(0))
+            Assert.AreEqual(String.Join(vbTab, "", "1", "香油錢", "香油", "", "", "", "收", "1,000", " 張"), 行(3))
+            Assert.AreEqual(String.Join(vbTab, "", "2", "文具", "文具", "", "", "", "支", "300"), 行(4))
+            Assert.AreEqual(String.Join(vbTab, "", "合計收入 : ", "", "", "", "", "", "", "700"), 行(6))
+            Assert.AreEqual(String.Join(vbTab, "董事長", "", "", "", "", "", "經手"), 行(7))
         End Sub
     End Class
 End Namespace
