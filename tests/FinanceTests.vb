@@ -295,5 +295,51 @@ Namespace Tests
             Assert.AreEqual(String.Join(vbTab, "", "合計收入 : ", "", "", "", "", "", "", "700"), 行(6))
             Assert.AreEqual(String.Join(vbTab, "董事長", "", "", "", "", "", "經手"), 行(7))
         End Sub
+
+        Private Function 查(sql As String) As String
+            ConnOpen()
+            SQL1 = sql
+            CmdSet_For_dr()
+            Dim v = If(dr.Read(), dr(0).ToString(), "")
+            dr.Close()
+            Return v
+        End Function
+
+        Private Sub 存(f As 匯率管理)
+            回應(Of Form)(Sub() f.儲存修改_bt.PerformClick(), Sub(m) If m.GetType().Name = "MessageBoxForm" Then m.Close())
+        End Sub
+
+        <Test>
+        Public Sub 匯率管理_saves_this_months_rate_and_a_past_months_history()
+            連線("22")
+            執行("DELETE FROM 歷史匯率表")
+            執行("UPDATE 匯率表 SET 匯率 = 4.4 WHERE 對應 = N'人民幣兌台幣'")
+            執行("INSERT INTO 歷史匯率表 (年, 月, 買進匯率, 賣出匯率, 中心匯率, 美金匯率) VALUES (N'2024', N'01', 4.3, 4.5, 4.4, 30)")
+            Dim f As 匯率管理 = 表單.匯率管理
+            f.Show()
+            Assert.AreEqual("4.4", f.目前匯率_tb.Text)
+            Assert.AreEqual(1, f.歷史匯率_dgv.Rows.Count)
+            ' This month: a new history row (the month stored as two digits) and the current rate.
+            f.修改_bt.PerformClick()
+            f.買進匯率_tb.Text = "4.2"
+            f.賣出匯率_tb.Text = "4.6"
+            f.美金匯率_tb.Text = "31"
+            Assert.AreEqual("4.4", f.目前匯率_tb.Text)
+            f.買進匯率_tb.Text = "4.3"
+            存(f)
+            Assert.AreEqual(Format(Today, "MM"), 查($"SELECT 月 FROM 歷史匯率表 WHERE 年 = N'{Today.Year}'"))
+            Assert.AreEqual("4.45", 查("SELECT 匯率 FROM 匯率表 WHERE 對應 = N'人民幣兌台幣'"))
+            Assert.AreEqual(2, f.歷史匯率_dgv.Rows.Count)
+            ' A past month with 寫入歷史資料: that month's row is updated, the current rate stays.
+            f.寫入歷史資料_cb.Checked = True
+            f.DateTimePicker1.Value = New Date(2024, 1, 15)
+            f.修改_bt.PerformClick()
+            f.買進匯率_tb.Text = "4.1"
+            f.賣出匯率_tb.Text = "4.3"
+            存(f)
+            Assert.AreEqual("4.2", 查("SELECT 中心匯率 FROM 歷史匯率表 WHERE 年 = N'2024' AND 月 = N'01'"))
+            Assert.AreEqual("4.45", 查("SELECT 匯率 FROM 匯率表 WHERE 對應 = N'人民幣兌台幣'"))
+            Assert.AreEqual(2, f.歷史匯率_dgv.Rows.Count)
+        End Sub
     End Class
 End Namespace
