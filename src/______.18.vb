@@ -21,6 +21,8 @@ Partial Public Class 車輛銷售管理
 
         ' A blank first entry lets the supplier list be left empty.
         Call 選擇供應商_cb.Items.Add("")
+        ' The list filters on PA3 and PA4, which other jobs (saving lines) leave set: all suppliers here.
+        PA3 = "" : PA4 = ""
         Call SQL_物料資料庫_供應商_下拉清單()
         ' dr comes from the helper call just above and reads from the shared conn. conn is closed
         ' right after the loop so the next helper can run its own reader on it.

@@ -279,23 +279,27 @@ Public Class Session
         End Using
     End Function
 
-    ' SQLite keeps whatever text a bit column is given; these triggers store 'True'/'False' as 1/0.
+    ' SQLite keeps whatever text a bit or money column is given; these triggers store 'True'/'False'
+    ' as 1/0 and money text as SQL Server converts it ('1,234' as 1234, '' as 0).
     Private Shared Sub BitTriggers(c As SqliteConnection, table As String)
-        Dim bits As New List(Of String)
+        Dim bits As New List(Of String), monies As New List(Of String)
         Using cmd = c.CreateCommand()
             cmd.CommandText = "PRAGMA table_info([" & table & "])"
             Using r = cmd.ExecuteReader()
                 While r.Read()
-                    If CStr(r("type")).Trim().ToLowerInvariant() = "bit" Then bits.Add(CStr(r("name")))
+                    Dim ty = CStr(r("type")).Trim().ToLowerInvariant()
+                    If ty = "bit" Then bits.Add(CStr(r("name")))
+                    If ty.EndsWith("money") Then monies.Add(CStr(r("name")))
                 End While
             End Using
         End Using
-        Dim sets = String.Join(", ", bits.Select(Function(b) "[" & b & "] = CASE lower(NEW.[" & b & "]) WHEN 'true' THEN 1 WHEN 'false' THEN 0 ELSE NEW.[" & b & "] END"))
-        Dim cond = String.Join(" OR ", bits.Select(Function(b) "typeof(NEW.[" & b & "]) = 'text'"))
+        Dim sets = String.Join(", ", bits.Select(Function(b) "[" & b & "] = CASE lower(NEW.[" & b & "]) WHEN 'true' THEN 1 WHEN 'false' THEN 0 ELSE NEW.[" & b & "] END").
+            Concat(monies.Select(Function(m) "[" & m & "] = CASE typeof(NEW.[" & m & "]) WHEN 'text' THEN CAST(replace(NEW.[" & m & "], ',', '') AS REAL) ELSE NEW.[" & m & "] END")))
+        Dim cond = String.Join(" OR ", bits.Concat(monies).Select(Function(b) "typeof(NEW.[" & b & "]) = 'text'"))
         For Each ev In {"INSERT", "UPDATE"}
             Dim name = "[" & table & "__bit_" & ev & "]"
             Dim sql = "DROP TRIGGER IF EXISTS " & name
-            If bits.Count > 0 Then sql &= "; CREATE TRIGGER " & name & " AFTER " & ev & " ON [" & table & "] WHEN " & cond &
+            If bits.Count + monies.Count > 0 Then sql &= "; CREATE TRIGGER " & name & " AFTER " & ev & " ON [" & table & "] WHEN " & cond &
                 " BEGIN UPDATE [" & table & "] SET " & sets & " WHERE rowid = NEW.rowid; END"
             Using cmd = c.CreateCommand()
                 cmd.CommandText = sql
