@@ -40,7 +40,7 @@ Namespace RALSATEC
             Me.只顯示未付款_cb = New CheckBox With {.Name = "只顯示未付款_cb", .Location = New Point(1025, 7), .Size = New Size(110, 24), .Text = "只顯示未付款"}
             Me.隱藏成本_cb = New CheckBox With {.Name = "隱藏成本_cb", .Location = New Point(1140, 7), .Size = New Size(90, 24), .Text = "隱藏成本"}
             Me.公司名稱 = New TextBox With {.Name = "公司名稱", .Location = New Point(1235, 7), .Width = 160, .ReadOnly = True}
-            Me.控制表_dgv = New DataGridView With {.Name = "控制表_dgv", .Location = New Point(0, 45), .Size = New Size(300, 780), .AutoSizeColumnsMode = DataGridViewAutoSizeColumnsMode.Fill, .ReadOnly = True, .SelectionMode = DataGridViewSelectionMode.FullRowSelect}
+            Me.控制表_dgv = New DataGridView With {.Name = "控制表_dgv", .Location = New Point(0, 45), .Size = New Size(300, 780), .ReadOnly = True, .SelectionMode = DataGridViewSelectionMode.FullRowSelect}
             Me.Panel4 = New Panel With {.Name = "Panel4", .Location = New Point(305, 45), .Size = New Size(740, 330)}
             Me.Label1 = New Label With {.Name = "Label1", .Location = New Point(5, 8), .AutoSize = True, .Text = "廠牌"}
             Me.廠牌_tb = New TextBox With {.Name = "廠牌_tb", .Location = New Point(70, 5), .Width = 110}
@@ -160,20 +160,20 @@ Namespace RALSATEC
             Me.申請_bt = New Button With {.Name = "申請_bt", .Location = New Point(320, 5), .Size = New Size(100, 28), .Text = "存檔"}
             Me.Label30 = New Label With {.Name = "Label30", .Location = New Point(430, 10), .AutoSize = True, .Text = "庫存量"}
             Me.TextBox1 = New TextBox With {.Name = "TextBox1", .Location = New Point(485, 7), .Width = 80, .ReadOnly = True}
-            Me.明細表_dgv = New DataGridView With {.Name = "明細表_dgv", .Location = New Point(0, 40), .Size = New Size(740, 405), .AutoSizeColumnsMode = DataGridViewAutoSizeColumnsMode.Fill}
+            Me.明細表_dgv = New DataGridView With {.Name = "明細表_dgv", .Location = New Point(0, 40), .Size = New Size(740, 405)}
             Me.Panel5 = New Panel With {.Name = "Panel5", .Location = New Point(305, 380), .Size = New Size(740, 445)}
             Me.收支單中新增一筆資料1_bt = New Button With {.Name = "收支單中新增一筆資料1_bt", .Location = New Point(5, 5), .Size = New Size(100, 28), .Text = "新增物料"}
             Me.收支單中新增一筆空白資料1_bt = New Button With {.Name = "收支單中新增一筆空白資料1_bt", .Location = New Point(110, 5), .Size = New Size(100, 28), .Text = "新增空白"}
             Me.刪除選中的一筆資料1_bt = New Button With {.Name = "刪除選中的一筆資料1_bt", .Location = New Point(215, 5), .Size = New Size(100, 28), .Text = "刪除明細"}
             Me.申請1_bt = New Button With {.Name = "申請1_bt", .Location = New Point(320, 5), .Size = New Size(100, 28), .Text = "存檔"}
             Me.庫存量1 = New TextBox With {.Name = "庫存量1", .Location = New Point(485, 7), .Width = 80, .ReadOnly = True}
-            Me.明細表1_dgv = New DataGridView With {.Name = "明細表1_dgv", .Location = New Point(0, 40), .Size = New Size(740, 405), .AutoSizeColumnsMode = DataGridViewAutoSizeColumnsMode.Fill}
+            Me.明細表1_dgv = New DataGridView With {.Name = "明細表1_dgv", .Location = New Point(0, 40), .Size = New Size(740, 405)}
             Me.Panel3 = New Panel With {.Name = "Panel3", .Location = New Point(1050, 45), .Size = New Size(345, 600)}
             Me.Label25 = New Label With {.Name = "Label25", .Location = New Point(5, 8), .AutoSize = True, .Text = "供應商"}
             Me.選擇供應商_cb = New ComboBox With {.Name = "選擇供應商_cb", .Location = New Point(60, 5), .Width = 180, .DropDownStyle = ComboBoxStyle.DropDownList}
             Me.查詢物_bt = New Button With {.Name = "查詢物_bt", .Location = New Point(245, 3), .Size = New Size(45, 28), .Text = "查詢"}
             Me.顯示成本_cb = New CheckBox With {.Name = "顯示成本_cb", .Location = New Point(295, 5), .Size = New Size(50, 24), .Text = "成本"}
-            Me.物料_dgv = New DataGridView With {.Name = "物料_dgv", .Location = New Point(5, 35), .Size = New Size(335, 430), .AutoSizeColumnsMode = DataGridViewAutoSizeColumnsMode.Fill, .ReadOnly = True, .SelectionMode = DataGridViewSelectionMode.FullRowSelect}
+            Me.物料_dgv = New DataGridView With {.Name = "物料_dgv", .Location = New Point(5, 35), .Size = New Size(335, 430), .ReadOnly = True, .SelectionMode = DataGridViewSelectionMode.FullRowSelect}
             Me.Label24 = New Label With {.Name = "Label24", .Location = New Point(5, 473), .AutoSize = True, .Text = "料號"}
             Me.料號_tb = New TextBox With {.Name = "料號_tb", .Location = New Point(60, 470), .Width = 120, .ReadOnly = True}
             Me.Label23 = New Label With {.Name = "Label23", .Location = New Point(185, 473), .AutoSize = True, .Text = "項次"}
@@ -184,7 +184,7 @@ Namespace RALSATEC
             Me.狀態_tb = New TextBox With {.Name = "狀態_tb", .Location = New Point(165, 530), .Width = 100, .ReadOnly = True}
             Me.料號1_tb = New TextBox With {.Name = "料號1_tb", .Location = New Point(270, 530), .Width = 70, .ReadOnly = True}
             Me.供應商編號_tb = New TextBox With {.Name = "供應商編號_tb", .Location = New Point(60, 560), .Width = 100, .Visible = False}
-            Me.庫存_dgv = New DataGridView With {.Name = "庫存_dgv", .Location = New Point(165, 560), .Size = New Size(100, 30), .AutoSizeColumnsMode = DataGridViewAutoSizeColumnsMode.Fill, .Visible = False}
+            Me.庫存_dgv = New DataGridView With {.Name = "庫存_dgv", .Location = New Point(165, 560), .Size = New Size(100, 30), .Visible = False}
             Me.Panel7 = New Panel With {.Name = "Panel7", .Location = New Point(1050, 650), .Size = New Size(345, 175), .Visible = False}
             Me.註解1_tb = New TextBox With {.Name = "註解1_tb", .Location = New Point(5, 5), .Width = 335}
             Me.註解2_tb = New TextBox With {.Name = "註解2_tb", .Location = New Point(5, 35), .Width = 335}

@@ -302,5 +302,66 @@ Namespace Tests
             Assert.IsFalse(f.明細表_dgv.Columns("成本").Visible)
             Assert.IsFalse(f.明細表_dgv.Columns("總成本").Visible)
         End Sub
+        <Test>
+        Public Sub Button4_fills_the_repair_sales_sheet_through_Excel()
+            記錄("CR-20250305-001", "保養維修", "XYZ-2", "李四")
+            明細("CR-20250305-001", "001", "板金", 1, 2000, 500, "", "承修項目", 1)
+            明細("CR-20250305-001", "002", "來令片", 2, 1500, 800, "", "物料", 1)
+            開啟記錄(False)
+            Assert.AreEqual({"匯成EXCEL成功"}, 操作(Sub() f.Button4.PerformClick()))
+            Dim 表 As Microsoft.Office.Interop.Excel.Worksheet = f.GetType().GetField("xlSheet", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(f)
+            Assert.AreEqual("銷    售    單", 表.Cells(2, 1).Value)
+            Assert.AreEqual({"來令片", "2", "1,500", "3,000", "1,400"}, {表.Cells(8, 2).Value, 表.Cells(8, 3).Value, 表.Cells(8, 5).Value, 表.Cells(8, 7).Value, 表.Cells(8, 8).Value})
+            Assert.AreEqual({"總計", "5,000"}, {表.Cells(9, 5).Value, 表.Cells(9, 7).Value})
+            Assert.IsTrue(表.Range("A1").MergeCells)
+        End Sub
+
+        ' 匯出EXCEL_bt: the sheet formatted by BB1 (repair) or BB (trading), exported by the Excel stand-in as text.
+        Private Function 匯出PDF() As String()
+            操作(Sub() f.匯出EXCEL_bt.PerformClick())
+            Return File.ReadAllLines(Path.Combine(Application.StartupPath, "pdf", f.單號_tb.Text & "-結帳單.pdf"))
+        End Function
+
+        <Test>
+        Public Sub 匯出EXCEL_bt_exports_the_checkout_bill_or_the_trading_record_as_PDF()
+            執行("UPDATE 系統預設值 SET 公司名稱 = N'大發汽車', 列印1 = N'保固三個月', 列印3 = N'謝謝惠顧'")
+            記錄("CR-20250305-001", "保養維修", "XYZ-2", "李四")
+            明細("CR-20250305-001", "001", "板金", 1, 2000, 500, "", "承修項目", 1)
+            明細("CR-20250305-001", "002", "來令片", 2, 1500, 800, "", "物料", 1)
+            開啟記錄(False)
+            Dim 行 = 匯出PDF()
+            Assert.AreEqual({"大發汽車", "結    帳    單"}, 行.Take(2).ToArray())
+            Assert.AreEqual("板金" & vbTab & vbTab & "2,000" & vbTab & "來令片" & vbTab & vbTab & "2.00" & vbTab & "1,500" & vbTab & "3,000", 行(7))
+            Assert.AreEqual({"保固三個月", "謝謝惠顧"}, {行(13).Trim(), 行(14).Trim()})
+            f.Close()
+            記錄("CR-20250305-002", "車輛買賣", "ABC-1", "王小明", 100000)
+            明細("CR-20250305-002", "001", "烤漆", 1, 5000, 3000, "", "免", 1)
+            開啟記錄(True)
+            行 = 匯出PDF()
+            Assert.AreEqual("車主名稱 " & vbTab & "王小明" & vbTab & vbTab & "電話 ", 行(4))
+            Assert.AreEqual("烤漆" & vbTab & vbTab & "1" & vbTab & "5,000", 行(8))
+            Assert.AreEqual("物料總支出 " & vbTab & "5,000" & vbTab & vbTab & "物料總成本 " & vbTab & "3,000", 行(10))
+        End Sub
+
+        <Test>
+        Public Sub 車輛銷售報表_sums_the_month_per_brand_and_per_day_with_its_charts()
+            記錄("CR-20250305-001", "車輛買賣", "A-1", "甲", 100000)
+            記錄("CR-20250310-002", "車輛買賣", "A-2", "乙", 50000)
+            記錄("CR-20250311-003", "車輛買賣", "A-3", "丙", 80000)
+            執行("UPDATE 車輛銷售控制表 SET 廠牌 = N'HONDA' WHERE 控制表單號 = N'CR-20250311-003'")
+            表單.RALSATEC.Show()
+            Dim r As 車輛銷售報表 = 表單.車輛銷售報表
+            r.MdiParent = 表單.RALSATEC
+            回應(Of 線路選擇)(Sub() r.Show(), Sub(d) 點(d.總部_rbt))
+            r.年份清單_cb.Text = "2025"
+            r.月份清單_cb.SelectedItem = "03"
+            Assert.AreEqual({"TOYOTA", "2", "150000"}, {r.車種_dgv.Rows(0).Cells(0).Value, r.車種_dgv.Rows(0).Cells(1).Value.ToString, CLng(r.車種_dgv.Rows(0).Cells(2).Value).ToString})
+            Assert.AreEqual(230000, CLng(r.合計1_dgv.Rows(0).Cells(2).Value))
+            Assert.AreEqual(31, r.日期_dgv.Rows.Count)
+            Assert.AreEqual(50000, CLng(r.日期_dgv.Rows(9).Cells("金額").Value))
+            Assert.AreEqual(2, r.Chart2.Series("金額").Points.Count)
+            Assert.AreEqual(80000, r.Chart1.Series("金額").Points(10).YValues(0))
+            r.Close()
+        End Sub
     End Class
 End Namespace
