@@ -231,6 +231,20 @@ Namespace Tests
         End Sub
 
         <Test>
+        Public Sub Repair_lines_are_written_back_with_their_stock_rows_before_a_material_line_is_added()
+            記錄("CR-20250305-001", "保養維修", "XYZ-2", "李四")
+            明細("CR-20250305-001", "001", "機油濾芯", 1, 300, 150, "M01", "物料", 1)
+            執行("INSERT INTO 倉儲明細表 (流水號, 料號, 入庫數量, 出庫數量, 單價, 控制表單號) VALUES (N'Z1', N'M01', 0, 1, 300, N'CR-20250305-001')")
+            開啟記錄(False)
+            f.明細表1_dgv.Rows(0).Cells("數量").Value = 3
+            事件(f.物料_dgv, "OnCellClick", 1)
+            f.選擇日期_dtp.Value = #3/5/2025#
+            Assert.AreEqual({"明細表新增成功!!"}, 操作(Sub() f.收支單中新增一筆資料1_bt.PerformClick()))
+            Assert.AreEqual(3D, 值("SELECT 出庫數量 FROM 倉儲明細表 WHERE 流水號 = N'Z1'"))
+            Assert.AreEqual({"002", "M02"}, {f.明細表1_dgv.Rows(1).Cells("項次").Value, f.明細表1_dgv.Rows(1).Cells("料號").Value})
+        End Sub
+
+        <Test>
         Public Sub Deleting_a_line_drops_its_stock_rows_and_renumbers_the_rest()
             記錄("CR-20250305-001", "車輛買賣", "ABC-1", "王小明", 1000)
             明細("CR-20250305-001", "001", "甲", 1, 100, 0, "", "免", 1)
