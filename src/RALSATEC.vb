@@ -18,6 +18,8 @@ Namespace RALSATEC
             選單("系統", "鎖定視窗", Sub() 鎖定視窗.ShowDialog())
             ' 感謝狀 (issue 6)
             選單("公文", "感謝狀", Sub() 感謝狀.Show())
+            ' 測試頁面 (issue 13)
+            選單("系統", "測試頁面", Sub() 測試頁面.Show())
             ' Official documents (issue 5)
             選單("章程管理", "公告", Sub() 公告.Show())
             選單("章程管理", "文件", Sub() 文件.Show())
@@ -34,6 +36,13 @@ Namespace RALSATEC
                                          車輛銷售報表.MdiParent = Me
                                          車輛銷售報表.Show()
                                      End Sub)
+            ' Temple lamps (issue 10): 燈種編輯, 查看燈位, 連動模組 and 信眾燈位編輯 are opened from these
+            選單("點燈", "燈位基本資料", Sub() 燈位基本資料.Show())
+            選單("點燈", "自動點燈系統", Sub() 自動點燈系統.Show())
+            ' Finance
+            選單("財務", "財務決算表", Sub() 財務_決算表.Show())
+            選單("財務", "收支單一覽表", Sub() 財務_收支單一覽表.Show())
+            選單("財務", "匯率管理", Sub() 匯率管理.Show())
             Controls.Add(MenuStrip1)
             Controls.Add(StatusStrip1)
             MainMenuStrip = MenuStrip1
