@@ -14,7 +14,7 @@ Namespace RALSATEC
             WindowState = FormWindowState.Maximized
             Size = New Size(1280, 800)
             StatusStrip1.Items.AddRange({合計_TSSL, ToolStripProgressBar1})
-            MenuStrip1.Items.Add(New ToolStripControlHost(字體_NUD))
+            MenuStrip1.Items.Add(New ToolStripControlHost(字體_NUD) With {.AutoSize = False, .Width = 60})
             選單("系統", "鎖定視窗", Sub() 鎖定視窗.ShowDialog())
             ' 感謝狀 (issue 6)
             選單("公文", "感謝狀", Sub() 感謝狀.Show())
