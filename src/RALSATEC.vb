@@ -39,9 +39,16 @@ Namespace RALSATEC
             ' Temple lamps (issue 10): 燈種編輯, 查看燈位, 連動模組 and 信眾燈位編輯 are opened from these
             選單("點燈", "燈位基本資料", Sub() 燈位基本資料.Show())
             選單("點燈", "自動點燈系統", Sub() 自動點燈系統.Show())
-            ' Finance
-            選單("財務", "財務決算表", Sub() 財務_決算表.Show())
-            選單("財務", "收支單一覽表", Sub() 財務_收支單一覽表.Show())
+            ' Finance (issue 11): 財務_選擇帳本 opens from 財務_決算表. MdiParent set first, as for 車輛, so
+            ' Mono does not run Load a second time.
+            選單("財務", "財務決算表", Sub()
+                                       財務_決算表.MdiParent = Me
+                                       財務_決算表.Show()
+                                   End Sub)
+            選單("財務", "收支單一覽表", Sub()
+                                         財務_收支單一覽表.MdiParent = Me
+                                         財務_收支單一覽表.Show()
+                                     End Sub)
             選單("財務", "匯率管理", Sub() 匯率管理.Show())
             Controls.Add(MenuStrip1)
             Controls.Add(StatusStrip1)

@@ -52,6 +52,7 @@ Namespace Tests
             帳()
             Dim f As 財務_決算表 = 表單.財務_決算表
             表單.RALSATEC.Show()
+            f.MdiParent = 表單.RALSATEC
             f.Show()
             f.年份_cb.Text = "2024"
             Return f
@@ -189,6 +190,7 @@ Namespace Tests
             行("P-00000004", 日(首日.AddDays(-1)), "4100001001", 8000, 0)
             表單.RALSATEC.Show()
             Dim f As 財務_收支單一覽表 = 表單.財務_收支單一覽表
+            f.MdiParent = 表單.RALSATEC
             f.Show()
             Return f
         End Function
