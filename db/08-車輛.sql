@@ -42,8 +42,6 @@ CREATE TABLE 供應商類別 (編碼 nvarchar(20), 類別 nvarchar(50))
 GO
 CREATE TABLE 年份清單 (年份 nvarchar(10))
 GO
-INSERT INTO 年份清單 (年份) VALUES (N'2024'), (N'2025'), (N'2026'), (N'2027')
-GO
 ALTER TABLE 系統預設值 ADD 列印1 nvarchar(500)
 GO
 ALTER TABLE 系統預設值 ADD 列印2 nvarchar(500)
