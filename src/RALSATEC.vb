@@ -22,6 +22,12 @@ Namespace RALSATEC
             選單("章程管理", "疏文", Sub() 疏文.Show())
             選單("章程管理", "簽呈", Sub() 簽呈.Show())
             選單("章程管理", "公函", Sub() 公函.Show())
+            ' Users and permissions (issue 9)
+            選單("使用者", "系統使用者管理", Sub() 系統使用者管理.Show())
+            選單("使用者", "系統權限預設表", Sub() 系統權限預設表.Show())
+            選單("使用者", "部門權限設定", Sub() 部門權限設定.Show())
+            選單("使用者", "系統編碼規則", Sub() 系統編碼規則.ShowDialog())
+            選單("使用者", "簽名檔管理", Sub() 簽名檔管理.ShowDialog())
             Controls.Add(MenuStrip1)
             Controls.Add(StatusStrip1)
             MainMenuStrip = MenuStrip1
