@@ -60,6 +60,7 @@ Partial Public Class 系統使用者管理
     Private Sub 確認新增_bt_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles 確認新增_bt.Click
 
         DTP = Format(Today.AddMonths(2), "yyyy/MM/dd")
+        PA9 = ""
         SQL_系統使用者新增()
         SQL_系統使用者修改()
         conn.Close()
@@ -139,7 +140,7 @@ Partial Public Class 系統使用者管理
         End If
         姓名_tb.Text = ""
         帳號_tb.Text = ""
-        帳號_tb.Text = ""
+        密碼_tb.Text = ""
         CheckBox1.Checked = False
         Set_使用者清單()
         Set_grid()

@@ -25,7 +25,7 @@ Partial Class 系統使用者管理
     Private Sub InitializeComponent()
         Me.components = New System.ComponentModel.Container()
         Me.ToolTip1 = New ToolTip(Me.components)
-        Me.OpenFileDialog1 = New OpenFileDialog With {.InitialDirectory = Application.StartupPath, .FileName = "使用者權限表.xls", .Filter = "Excel|*.xls;*.xlsx|All Files|*.*"}
+        Me.OpenFileDialog1 = New OpenFileDialog With {.InitialDirectory = Application.StartupPath, .FileName = "系統使用者權限表.xls", .Filter = "Excel|*.xls;*.xlsx|All Files|*.*"}
         Me.Panel1 = New Panel With {.Name = "Panel1", .Dock = DockStyle.Top, .Height = 150}
         Me.Label15 = New Label With {.Name = "Label15", .Text = "使用者資料", .Location = New Point(10, 15), .AutoSize = True}
         Me.Label1 = New Label With {.Name = "Label1", .Text = "姓名", .Location = New Point(85, 15), .AutoSize = True}

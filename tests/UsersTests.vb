@@ -15,7 +15,7 @@ Namespace Tests
 
         <SetUp>
         Public Sub 準備()
-            連線("90") : SQL_連線字串_本機() : 電腦識別碼 = "使用者測試"
+            連線("90") : SQL_連線字串_本機() : 電腦識別碼 = "使用者測試" : PA9 = ""
             系統語言 = "繁體中文"
             AddHandler Application.ThreadException, AddressOf 記錯
             CType(表單.RALSATEC, Form).Show()
@@ -42,6 +42,73 @@ Namespace Tests
                                   f.AcceptButton.PerformClick()
                               End Sub)
         End Sub
+
+        ' Runs 動作, answering 通知視窗 (確定) and 輸入視窗 (typing 輸入) and keeping the notices in 訊息.
+        Private Sub 通知(動作 As Action, Optional 輸入 As String = Nothing)
+            回應(Of Form)(動作, Sub(f)
+                                  If TypeOf f Is 通知視窗 Then
+                                      訊息.Add(通知訊息) : DirectCast(f, 通知視窗).確定_rbt.PerformClick()
+                                  ElseIf TypeOf f Is 輸入視窗 Then
+                                      DirectCast(f, 輸入視窗).輸入_rtb.Text = 輸入 : DirectCast(f, 輸入視窗).確定_rbt.PerformClick()
+                                  End If
+                              End Sub)
+        End Sub
+
+        ' Clicks row r of a grid, or a check box, as the user does.
+        Private Sub 點選(dgv As DataGridView, r As Integer, Optional c As Integer = 0)
+            GetType(DataGridView).GetMethod("OnCellClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(dgv, {New DataGridViewCellEventArgs(c, r)})
+        End Sub
+        Private Sub 勾(ch As CheckBox)
+            GetType(Control).GetMethod("OnClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(ch, {EventArgs.Empty})
+        End Sub
+
+        Private Function 查(sql As String) As DataTable
+            ConnOpen()
+            SQL1 = sql
+            CmdSet_For_DGV()
+            Dim t As New DataTable
+            da.Fill(t)
+            conn.Close()
+            Return t
+        End Function
+
+        Private Function 值(sql As String) As Object
+            Dim t = 查(sql)
+            Return If(t.Rows.Count = 0, Nothing, t.Rows(0)(0))
+        End Function
+
+        ' The organisation of catalog 編號: two departments with their 處/課/組, two titles with their defaults,
+        ' and besides the administrator the users 陳一 (人事專員, supervisor: CC88) and 林二 (業務經理).
+        Private Sub 組織(編號 As String)
+            連線(編號)
+            For Each t In {"GCM部門清單", "GCM處級清單", "GCM課別清單", "GCM組別清單", "GCM職稱清單", "系統權限預設表", "系統跨部門權限表"}
+                執行("DELETE FROM " & t)
+            Next
+            執行("DELETE FROM 使用者權限管理表 WHERE 帳號 <> N'u00001'")
+            執行("INSERT INTO GCM部門清單 (部門) VALUES (N'1總部'), (N'2業務部'), (N'NA')")
+            執行("INSERT INTO GCM處級清單 (處) VALUES (N'11管理處'), (N'21業務處'), (N'00.NA')")
+            執行("INSERT INTO GCM課別清單 (課別) VALUES (N'111人事課'), (N'211銷售課'), (N'000.NA')")
+            執行("INSERT INTO GCM組別清單 (組別) VALUES (N'1111招募組'), (N'2111門市組'), (N'0000.NA')")
+            執行("INSERT INTO GCM職稱清單 (部, 處, 課, 組, 職稱, 級別) VALUES (N'1總部', N'11管理處', N'111人事課', N'1111招募組', N'人事專員', N'03'), " &
+                 "(N'2業務部', N'21業務處', N'211銷售課', N'NA', N'業務經理', N'02'), (N'2業務部', N'21業務處', N'211銷售課', N'2111門市組', N'門市專員', N'04')")
+            執行("INSERT INTO 系統權限預設表 (職稱, CC03, CC88) VALUES (N'人事專員', 1, 1)")
+            執行("INSERT INTO 系統權限預設表 (職稱, CC05) VALUES (N'業務經理', 1)")
+            執行("INSERT INTO 系統權限預設表 (職稱) VALUES (N'門市專員')")
+            執行("INSERT INTO 使用者權限管理表 (姓名, 帳號, 密碼, 部門, 處別, 課別, 組別, 職稱, 密碼日期, 級別, NAS帳號, NAS密碼, ID卡號, CC05, CC88) VALUES " &
+                 "(N'陳一', N'a001', N'pw1', N'1總部', N'11管理處', N'111人事課', N'1111招募組', N'人事專員', N'2030/01/01', N'03', N'', N'', N'', 1, 1), " &
+                 "(N'林二', N'a002', N'pw2', N'2業務部', N'21業務處', N'211銷售課', N'NA', N'業務經理', N'2030/01/01', N'02', N'', N'', N'', 0, 1)")
+        End Sub
+
+        Private Function 使用者() As 系統使用者管理
+            Dim f As 系統使用者管理 = 表單.系統使用者管理
+            f.Show()
+            Application.DoEvents()
+            Return f
+        End Function
+
+        Private Function 列(dgv As DataGridView, 欄 As String, 值 As String) As Integer
+            Return dgv.Rows.Cast(Of DataGridViewRow).First(Function(r) r.Cells(欄).Value.ToString = 值).Index
+        End Function
 
         Private Sub 選單(名稱 As String)
             Dim 主 As RALSATEC.RALSATEC = 表單.RALSATEC
@@ -72,6 +139,130 @@ Namespace Tests
                                               End Sub)
                 Assert.IsTrue(開了, 名稱)
             Next
+        End Sub
+        <Test>
+        Public Sub 使用者_list_shows_every_user_with_the_passwords_masked()
+            組織("90")
+            Dim f = 使用者()
+            Assert.AreEqual({"系統管理員", "陳一", "林二"}.OrderBy(Function(x) x), f.清單_dgv.Rows.Cast(Of DataGridViewRow).Select(Function(r) r.Cells("姓名").Value.ToString).OrderBy(Function(x) x))
+            Assert.AreEqual("**********", f.清單_dgv.Rows(列(f.清單_dgv, "姓名", "陳一")).Cells("密碼").Value)
+            Assert.AreEqual({"1總部", "2業務部", "NA"}, f.部門_cb.Items.Cast(Of Object).Select(Function(x) x.ToString))
+        End Sub
+
+        <Test>
+        Public Sub 使用者_organisation_cascades_by_prefix_keeping_the_0_units()
+            組織("90")
+            Dim f = 使用者()
+            f.部門_cb.SelectedItem = "1總部"
+            Assert.AreEqual({"00.NA", "11管理處"}, f.處別_cb.Items.Cast(Of Object).Select(Function(x) x.ToString))
+            f.處別_cb.SelectedItem = "11管理處"
+            Assert.AreEqual({"000.NA", "111人事課"}, f.課別_cb.Items.Cast(Of Object).Select(Function(x) x.ToString))
+            f.課別_cb.SelectedItem = "111人事課"
+            Assert.AreEqual({"0000.NA", "1111招募組"}, f.組別_cb.Items.Cast(Of Object).Select(Function(x) x.ToString))
+            f.部門_cb.SelectedItem = "2業務部"
+            Assert.AreEqual({"00.NA", "21業務處"}, f.處別_cb.Items.Cast(Of Object).Select(Function(x) x.ToString))
+        End Sub
+
+        <Test>
+        Public Sub 使用者_title_brings_its_level_organisation_and_defaults_which_apply_to_the_boxes()
+            組織("90")
+            Dim f = 使用者()
+            f.CheckBox5.Checked = True
+            f.職稱_cb.SelectedItem = "人事專員"
+            Assert.AreEqual("03", f.級別_cb.Text)
+            Assert.AreEqual({"1總部", "11管理處", "111人事課", "1111招募組"}, {f.部門_cb.Text, f.處別_cb.Text, f.課別_cb.Text, f.組別_cb.Text})
+            f.指定預設權限_bt.PerformClick()
+            Assert.AreEqual({True, True, False}, {f.CheckBox3.Checked, f.CheckBox88.Checked, f.CheckBox5.Checked})
+        End Sub
+
+        <Test>
+        Public Sub 使用者_row_click_shows_the_user_and_the_password_only_on_request()
+            組織("90")
+            Dim f = 使用者()
+            點選(f.清單_dgv, 列(f.清單_dgv, "姓名", "陳一"))
+            Assert.AreEqual({"陳一", "a001", "**********", "人事專員"}, {f.姓名_tb.Text, f.帳號_tb.Text, f.密碼_tb.Text, f.職稱_cb.Text})
+            Assert.AreEqual({False, True, True}, {f.CheckBox3.Checked, f.CheckBox5.Checked, f.CheckBox88.Checked})
+            f.顯示密碼_bt.PerformClick()
+            Assert.AreEqual("pw1", f.密碼_tb.Text)
+            f.隱藏密碼_bt.PerformClick()
+            Assert.AreEqual("**********", f.密碼_tb.Text)
+        End Sub
+
+        <Test>
+        Public Sub 使用者_edit_keeps_a_masked_password_and_a_later_add_keeps_its_own()
+            組織("90")
+            Dim f = 使用者()
+            點選(f.清單_dgv, 列(f.清單_dgv, "姓名", "林二"))
+            f.修改1_bt.PerformClick()
+            f.CheckBox5.Checked = False : f.CheckBox9.Checked = True : f.NAS帳號_tb.Text = "nas2"
+            答(Sub() f.修改_bt.PerformClick())
+            Assert.AreEqual({"修改完成!!"}, 訊息)
+            Dim 列2 = 查("SELECT 密碼, NAS帳號, CC05, CC09 FROM 使用者權限管理表 WHERE 帳號 = N'a002'").Rows(0)
+            Assert.AreEqual({"pw2", "nas2", False, True}, 列2.ItemArray)
+            點選(f.清單_dgv, 列(f.清單_dgv, "姓名", "陳一"))
+            f.修改1_bt.PerformClick()
+            f.密碼_tb.Text = "new'1"
+            答(Sub() f.修改_bt.PerformClick())
+            Assert.AreEqual("new'1", 值("SELECT 密碼 FROM 使用者權限管理表 WHERE 帳號 = N'a001'"))
+            f.新增_bt.PerformClick()
+            f.姓名_tb.Text = "王三" : f.帳號_tb.Text = "a003" : f.密碼_tb.Text = "pw3"
+            f.職稱_cb.SelectedItem = "業務經理"
+            f.指定預設權限_bt.PerformClick()
+            答(Sub() f.確認新增_bt.PerformClick())
+            Dim 新 = 查("SELECT 密碼, 部門, 組別, 職稱, 級別, 密碼日期, CC05, CC88 FROM 使用者權限管理表 WHERE 帳號 = N'a003'").Rows(0)
+            Assert.AreEqual({"pw3", "2業務部", "NA", "業務經理", "02", Format(Today.AddMonths(2), "yyyy/MM/dd"), True, False}, 新.ItemArray)
+            Assert.AreEqual(4, f.清單_dgv.Rows.Count)
+        End Sub
+
+        <Test>
+        Public Sub 使用者_delete_removes_the_picked_account()
+            組織("90")
+            Dim f = 使用者()
+            點選(f.清單_dgv, 列(f.清單_dgv, "姓名", "林二"))
+            答(Sub() f.刪除_bt.PerformClick())
+            Assert.AreEqual({"確定要刪除該筆資料?", "刪除完成!!"}, 訊息)
+            Assert.AreEqual(0, 值("SELECT COUNT(*) FROM 使用者權限管理表 WHERE 帳號 = N'a002'"))
+            Assert.AreEqual({"", "", ""}, {f.姓名_tb.Text, f.帳號_tb.Text, f.密碼_tb.Text})
+        End Sub
+        <Test>
+        Public Sub 使用者_search_lists_the_users_matching_the_keyword()
+            組織("90")
+            Dim f = 使用者()
+            回應(Of Form)(Sub() f.查詢_bt.PerformClick(), Sub(w)
+                                                             If w.Controls.OfType(Of TextBox).Count <> 1 Then Return
+                                                             w.Controls.OfType(Of TextBox).First().Text = "業務"
+                                                             w.Controls.OfType(Of Button).First(Function(b) b.Text = "OK").PerformClick()
+                                                         End Sub)
+            Assert.AreEqual({"林二"}, f.清單_dgv.Rows.Cast(Of DataGridViewRow).Select(Function(r) r.Cells("姓名").Value.ToString))
+        End Sub
+
+        <Test>
+        Public Sub 使用者_permissions_go_to_the_shipped_Excel_template()
+            組織("90")
+            Dim f = 使用者()
+            點選(f.清單_dgv, 列(f.清單_dgv, "姓名", "陳一"))
+            f.部門_cb.Text = "1總部" : f.課別_cb.Text = "111人事課" : f.組別_cb.Text = "1111招募組"
+            回應(Of Form)(Sub() 答(Sub() f.導出_bt.PerformClick()), Sub(w)
+                                                                       If w.Text = "Open" Then w.Controls.OfType(Of Button).First(Function(b) b.Text = "Open").PerformClick()
+                                                                   End Sub)
+            Assert.AreEqual({"資料導出完成!!"}, 訊息)
+            Dim 表 = CType(GetType(系統使用者管理).GetField("xlSheet", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(f), Microsoft.Office.Interop.Excel.Worksheet)
+            Assert.AreEqual({"1總部", "111人事課", "1111招募組", "陳一", "人事專員"}, {表.Cells(2, 4).Value, 表.Cells(2, 11).Value, 表.Cells(2, 18).Value, 表.Cells(3, 4).Value, 表.Cells(3, 11).Value})
+            Assert.AreEqual({"CC05", "V", "CC06", Nothing}, {表.Cells(9, 5).Value, 表.Cells(9, 8).Value, 表.Cells(10, 5).Value, 表.Cells(10, 8).Value})
+            Assert.AreEqual({"CC88", "V", "CC128"}, {表.Cells(6, 19).Value, 表.Cells(6, 22).Value, 表.Cells(46, 19).Value})
+        End Sub
+
+        <Test>
+        Public Sub 使用者_row_spacing_is_kept_for_this_computer_and_sets_the_row_height()
+            組織("90")
+            Dim f = 使用者()
+            勾(f.大間距1_ch)
+            Assert.AreEqual(75, f.清單_dgv.RowTemplate.Height)
+            Assert.AreEqual({False, False, True}, {f.小間距1_ch.Checked, f.中間距1_ch.Checked, f.大間距1_ch.Checked})
+            SQL_電腦預設值.SQL_清單欄位查詢()
+            Acdr.Read()
+            Assert.AreEqual({False, False, True}, {CBool(Acdr("L_1_1")), CBool(Acdr("L_2_1")), CBool(Acdr("L_3_1"))})
+            Access1.Close()
         End Sub
     End Class
 End Namespace
