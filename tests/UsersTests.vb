@@ -85,6 +85,7 @@ Namespace Tests
                 執行("DELETE FROM " & t)
             Next
             執行("DELETE FROM 使用者權限管理表 WHERE 帳號 <> N'u00001'")
+            執行("UPDATE 使用者權限管理表 SET CC88 = 0 WHERE 帳號 = N'u00001'")
             執行("INSERT INTO GCM部門清單 (部門) VALUES (N'1總部'), (N'2業務部'), (N'NA')")
             執行("INSERT INTO GCM處級清單 (處) VALUES (N'11管理處'), (N'21業務處'), (N'00.NA')")
             執行("INSERT INTO GCM課別清單 (課別) VALUES (N'111人事課'), (N'211銷售課'), (N'000.NA')")
@@ -263,6 +264,114 @@ Namespace Tests
             Acdr.Read()
             Assert.AreEqual({False, False, True}, {CBool(Acdr("L_1_1")), CBool(Acdr("L_2_1")), CBool(Acdr("L_3_1"))})
             Access1.Close()
+        End Sub
+        <Test>
+        Public Sub 權限預設表_row_click_shows_the_titles_defaults_under_the_user_screens_captions()
+            組織("91")
+            Dim f As 系統權限預設表 = 表單.系統權限預設表
+            f.Show()
+            Application.DoEvents()
+            Assert.AreEqual({"人事專員", "業務經理", "門市專員"}.OrderBy(Function(x) x), f.清單1_dgv.Rows.Cast(Of DataGridViewRow).Select(Function(r) r.Cells("職稱").Value.ToString).OrderBy(Function(x) x))
+            Assert.AreEqual(DirectCast(表單.系統使用者管理, 系統使用者管理).CheckBox88.Text, f.CheckBox88.Text)
+            點選(f.清單1_dgv, 列(f.清單1_dgv, "職稱", "人事專員"))
+            Assert.AreEqual({True, True, False}, {f.CheckBox3.Checked, f.CheckBox88.Checked, f.CheckBox5.Checked})
+        End Sub
+
+        <Test>
+        Public Sub 權限預設表_save_sets_the_titles_defaults_and_every_user_holding_that_title()
+            組織("91")
+            Dim f As 系統權限預設表 = 表單.系統權限預設表
+            f.Show()
+            Application.DoEvents()
+            點選(f.清單1_dgv, 列(f.清單1_dgv, "職稱", "人事專員"))
+            f.CheckBox3.Checked = False : f.CheckBox7.Checked = True
+            答(Sub() f.修改_bt.PerformClick())
+            Assert.AreEqual({"存檔完成!!"}, 訊息)
+            Assert.AreEqual({False, True, True}, 查("SELECT CC03, CC07, CC88 FROM 系統權限預設表 WHERE 職稱 = N'人事專員'").Rows(0).ItemArray)
+            Assert.AreEqual({False, True, False, True}, 查("SELECT CC03, CC07, CC05, CC88 FROM 使用者權限管理表 WHERE 帳號 = N'a001'").Rows(0).ItemArray)
+            Assert.AreEqual({False, True}, 查("SELECT CC07, CC88 FROM 使用者權限管理表 WHERE 帳號 = N'a002'").Rows(0).ItemArray)
+        End Sub
+
+        Private Function 部門權限() As 部門權限設定
+            組織("92")
+            Dim f As 部門權限設定 = 表單.部門權限設定
+            f.Show()
+            Application.DoEvents()
+            Return f
+        End Function
+
+        Private Function 授權(f As 部門權限設定) As String()
+            Return f.設定_dgv.Rows.Cast(Of DataGridViewRow).Where(Function(r) CBool(r.Cells("授權").Value)).Select(Function(r) r.Cells("職稱").Value.ToString).OrderBy(Function(x) x).ToArray()
+        End Function
+
+        <Test>
+        Public Sub 部門權限_lists_the_supervisors_and_pre_ticks_their_own_unit_below_their_level()
+            Dim f = 部門權限()
+            Assert.AreEqual({"林二", "陳一"}, f.清單_dgv.Rows.Cast(Of DataGridViewRow).Select(Function(r) r.Cells("姓名").Value.ToString).OrderBy(Function(x) x))
+            點選(f.清單_dgv, 列(f.清單_dgv, "姓名", "林二"))
+            Assert.AreEqual("No Files", f.Label2.Text)
+            Assert.AreEqual({"人事專員", "業務經理", "門市專員"}, f.設定_dgv.Rows.Cast(Of DataGridViewRow).Select(Function(r) r.Cells("職稱").Value.ToString).OrderBy(Function(x) x))
+            Assert.AreEqual({"業務經理", "門市專員"}, 授權(f))
+            點選(f.清單_dgv, 列(f.清單_dgv, "姓名", "陳一"))
+            Assert.AreEqual({"人事專員", "門市專員"}, f.設定_dgv.Rows.Cast(Of DataGridViewRow).Select(Function(r) r.Cells("職稱").Value.ToString).OrderBy(Function(x) x))
+            Assert.AreEqual({"人事專員"}, 授權(f))
+        End Sub
+
+        <Test>
+        Public Sub 部門權限_grants_and_revokes_a_whole_unit_and_rewrites_the_expiry_date()
+            Dim f = 部門權限()
+            Dim 主管 = 列(f.清單_dgv, "姓名", "林二")
+            點選(f.清單_dgv, 主管)
+            點選(f.設定_dgv, 列(f.設定_dgv, "職稱", "業務經理"))
+            Assert.AreEqual({"2業務部", "21業務處", "211銷售課", "NA"}, {f.部門1_tb.Text, f.處別1_tb.Text, f.課別1_tb.Text, f.組別1_tb.Text})
+            f.選定權限取消_bt.PerformClick()
+            Assert.IsEmpty(授權(f))
+            f.部門權限指定_bt.PerformClick()
+            Assert.AreEqual({"業務經理", "門市專員"}, 授權(f))
+            Dim r = 列(f.設定_dgv, "職稱", "門市專員")
+            f.設定_dgv.Rows(r).Cells("時效").Value = New Date(2031, 2, 3).ToShortDateString()
+            GetType(DataGridView).GetMethod("OnCellEndEdit", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(f.設定_dgv, {New DataGridViewCellEventArgs(5, r)})
+            Assert.AreEqual("2031/02/03", f.設定_dgv.Rows(r).Cells("時效").Value)
+        End Sub
+
+        <Test>
+        Public Sub 部門權限_save_inserts_then_updates_one_row_per_title_and_delete_removes_them()
+            Dim f = 部門權限()
+            點選(f.清單_dgv, 列(f.清單_dgv, "姓名", "林二"))
+            答(Sub() f.存檔_bt.PerformClick())
+            Assert.AreEqual({"存檔完成。"}, 訊息)
+            Assert.AreEqual(0, DirectCast(表單.RALSATEC, RALSATEC.RALSATEC).ToolStripProgressBar1.Value)
+            點選(f.清單_dgv, 列(f.清單_dgv, "姓名", "林二"))
+            Assert.AreEqual("Have Files", f.Label2.Text)
+            f.設定_dgv.Rows(列(f.設定_dgv, "職稱", "業務經理")).Cells("授權").Value = False
+            答(Sub() f.存檔_bt.PerformClick())
+            Assert.AreEqual({"人事專員:False", "業務經理:False", "門市專員:True"}, 查("SELECT 職稱, 授權 FROM 系統跨部門權限表 WHERE 帳號 = N'a002' ORDER BY 職稱").Rows.Cast(Of DataRow).Select(Function(x) x(0) & ":" & x(1)).OrderBy(Function(x) x))
+            訊息.Clear()
+            答(Sub() f.刪除_bt.PerformClick())
+            Assert.AreEqual({"確定要重置權限?", "權限重置完成。"}, 訊息)
+            Assert.AreEqual(0, 值("SELECT COUNT(*) FROM 系統跨部門權限表"))
+        End Sub
+
+        <Test>
+        Public Sub 部門權限_batch_refresh_saves_every_supervisor()
+            Dim f = 部門權限()
+            答(Sub() f.批量刷新_bt.PerformClick())
+            Assert.AreEqual({"存檔完成。"}, 訊息)
+            Assert.AreEqual({"a001:人事專員:True", "a001:門市專員:False", "a002:人事專員:False", "a002:業務經理:True", "a002:門市專員:True"}, 查("SELECT 帳號, 職稱, 授權 FROM 系統跨部門權限表").Rows.Cast(Of DataRow).Select(Function(x) x(0) & ":" & x(1) & ":" & x(2)).OrderBy(Function(x) x))
+        End Sub
+
+        <Test>
+        Public Sub 部門權限_row_spacing_is_restored_when_the_screen_opens()
+            Dim f = 部門權限()
+            點選(f.清單_dgv, 列(f.清單_dgv, "姓名", "林二"))
+            勾(f.中間距1_ch)
+            Assert.AreEqual(45, f.設定_dgv.RowTemplate.Height)
+            f.Close()
+            Application.DoEvents()
+            f = 表單.部門權限設定
+            f.Show()
+            Application.DoEvents()
+            Assert.AreEqual({False, True, False}, {f.小間距1_ch.Checked, f.中間距1_ch.Checked, f.大間距1_ch.Checked})
         End Sub
     End Class
 End Namespace
