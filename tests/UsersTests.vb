@@ -23,7 +23,7 @@ Namespace Tests
 
         <TearDown>
         Public Sub 清除()
-            For Each f In Application.OpenForms.OfType(Of Form).Where(Function(x) TypeOf x Is 系統使用者管理 OrElse TypeOf x Is 系統權限預設表 OrElse TypeOf x Is 部門權限設定).ToList()
+            For Each f In Application.OpenForms.OfType(Of Form).Where(Function(x) TypeOf x Is 系統使用者管理 OrElse TypeOf x Is 系統權限預設表 OrElse TypeOf x Is 部門權限設定 OrElse TypeOf x Is 系統編碼規則 OrElse TypeOf x Is 簽名檔管理).ToList()
                 f.Close()
             Next
             Application.DoEvents()
@@ -372,6 +372,90 @@ Namespace Tests
             f.Show()
             Application.DoEvents()
             Assert.AreEqual({False, True, False}, {f.小間距1_ch.Checked, f.中間距1_ch.Checked, f.大間距1_ch.Checked})
+        End Sub
+        Private Function 編碼規則() As 系統編碼規則
+            連線("93")
+            For Each t In {"年份清單", "公司清單", "公司稱謂清單"}
+                執行("DELETE FROM " & t)
+            Next
+            Dim f As 系統編碼規則 = 表單.系統編碼規則
+            f.Show()
+            Application.DoEvents()
+            Return f
+        End Function
+
+        <Test>
+        Public Sub 編碼規則_years_are_added_once_renamed_and_deleted()
+            Dim f = 編碼規則()
+            f.年份_tb.Text = "2031"
+            通知(Sub() f.年份新增_bt.PerformClick())
+            通知(Sub() f.年份新增_bt.PerformClick())
+            f.年份_tb.Text = ""
+            點選(f.年份_dgv, 0)
+            通知(Sub() f.年份修改_bt.PerformClick(), "2032")
+            Assert.AreEqual("2032", f.年份_dgv(0, 0).Value)
+            點選(f.年份_dgv, 0)
+            通知(Sub() f.年份刪除_bt.PerformClick())
+            Assert.AreEqual({"新增完成!!", "資料重複，請重新輸入或檢查!!", "存檔完成!!", "確定要刪除該筆資料?", "刪除完成!!"}, 訊息)
+            Assert.AreEqual(0, f.年份_dgv.Rows.Count)
+        End Sub
+
+        <Test>
+        Public Sub 編碼規則_company_codes_show_on_a_multi_company_site_and_are_added_renamed_and_deleted()
+            公司 = True
+            Dim f = 編碼規則()
+            公司 = False
+            Assert.IsTrue(f.GroupBox1.Visible)
+            f.公司編號_tb.Text = "C01"
+            通知(Sub() f.公司新增_bt.PerformClick())
+            通知(Sub() f.公司修改_bt.PerformClick(), "C02")
+            Assert.AreEqual("C02", 值("SELECT 公司編號 FROM 公司清單"))
+            f.公司編號_tb.Text = "C02"
+            通知(Sub() f.公司刪除_bt.PerformClick())
+            Assert.AreEqual({"新增完成!!", "存檔完成!!", "確定要刪除該筆資料?", "刪除完成!!"}, 訊息)
+            Assert.AreEqual(0, 值("SELECT COUNT(*) FROM 公司清單"))
+        End Sub
+
+        <Test>
+        Public Sub 編碼規則_renames_the_company_and_saves_both_title_rows()
+            Dim f = 編碼規則()
+            f.公司名稱_tb.Text = "甲公司"
+            答(Sub() f.公司名稱修改_tb.PerformClick())
+            f.編號1_tb.Text = "經辦" : f.編號2_tb.Text = "主管"
+            答(Sub() f.Button1.PerformClick())
+            f.編號2_tb.Text = "經理"
+            答(Sub() f.Button1.PerformClick())
+            f.編號11_tb.Text = "承辦"
+            答(Sub() f.Button2.PerformClick())
+            Assert.AreEqual({"修改完成", "新增成功!!", "儲存成功!!", "新增成功!!"}, 訊息)
+            Assert.AreEqual("甲公司", 值("SELECT 公司名稱 FROM 系統預設值"))
+            Assert.AreEqual({"收支一覽表:經辦:經理", "簽呈:承辦:"}, 查("SELECT 使用位置, 編號一, 編號二 FROM 公司稱謂清單 ORDER BY 使用位置").Rows.Cast(Of DataRow).Select(Function(x) x(0) & ":" & x(1) & ":" & x(2)))
+        End Sub
+
+        <Test>
+        Public Sub 簽名檔_images_are_stored_numbered_shown_and_deleted()
+            連線("94")
+            執行("DELETE FROM GCM主管簽名檔管理")
+            Dim 圖 = Path.Combine(Path.GetTempPath(), "簽名檔測試.png")
+            Using b As New Bitmap(4, 3)
+                b.Save(圖, Imaging.ImageFormat.Png)
+            End Using
+            Dim f As 簽名檔管理 = 表單.簽名檔管理
+            f.Show()
+            Application.DoEvents()
+            For i = 1 To 2
+                f.TextBox4.Text = 圖 : f.簽名檔持有人_cb.SelectedItem = "登入"
+                f.簽名檔入系統_bt.PerformClick()
+            Next
+            Assert.AreEqual(File.ReadAllBytes(圖), 值("SELECT 簽名檔圖片 FROM GCM主管簽名檔管理 WHERE 圖片流水號 = N'PG00000002'"))
+            Assert.AreEqual({"PG00000001", "PG00000002"}, f.DataGridView1.Rows.Cast(Of DataGridViewRow).Select(Function(r) r.Cells(0).Value.ToString))
+            f.PictureBox1.Image = Nothing
+            點選(f.DataGridView1, 0)
+            Assert.AreEqual({"PG00000001", "登入"}, {f.圖檔編號_tb.Text, f.簽名檔持有人_cb.Text})
+            Assert.AreEqual(New Size(4, 3), f.PictureBox1.Image.Size)
+            答(Sub() f.刪除簽名檔_bt.PerformClick())
+            Assert.AreEqual({"PG00000002"}, f.DataGridView1.Rows.Cast(Of DataGridViewRow).Select(Function(r) r.Cells(0).Value.ToString))
+            File.Delete(圖)
         End Sub
     End Class
 End Namespace
