@@ -34,6 +34,13 @@ Namespace Tests
             Assert.IsEmpty(有錯)
         End Sub
 
+        ' Under Mono a main window left open at exit fails in its finalizer, so the fixture closes it.
+        <OneTimeTearDown>
+        Public Sub 結束()
+            CType(表單.RALSATEC, Form).Close()
+            Application.DoEvents()
+        End Sub
+
         ' Runs 動作, closing the message boxes it shows (answering OK) and keeping their texts in 訊息.
         Private Sub 答(動作 As Action)
             回應(Of Form)(動作, Sub(f)
@@ -139,6 +146,7 @@ Namespace Tests
                                                   f.Close()
                                               End Sub)
                 Assert.IsTrue(開了, 名稱)
+                CType(CallByName(表單, 名稱, CallType.Get), Form).Dispose()
             Next
         End Sub
         <Test>
