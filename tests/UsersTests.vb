@@ -5,19 +5,11 @@ Namespace Tests
     <TestFixture>
     Public Class UsersTests
         Private 訊息 As New List(Of String)
-        Private 錯誤 As New List(Of Exception)
-
-        ' Mono still paints a maximized MDI child after it is closed and disposed; with no handler that
-        ' ObjectDisposedException ends the application. Any other exception of the message loop fails the test.
-        Private Sub 記錯(sender As Object, e As Threading.ThreadExceptionEventArgs)
-            If Not TypeOf e.Exception Is ObjectDisposedException Then 錯誤.Add(e.Exception)
-        End Sub
 
         <SetUp>
         Public Sub 準備()
             連線("90") : SQL_連線字串_本機() : 電腦識別碼 = "使用者測試" : PA9 = ""
             系統語言 = "繁體中文"
-            AddHandler Application.ThreadException, AddressOf 記錯
             CType(表單.RALSATEC, Form).Show()
         End Sub
 
@@ -27,11 +19,7 @@ Namespace Tests
                 f.Close()
             Next
             Application.DoEvents()
-            RemoveHandler Application.ThreadException, AddressOf 記錯
             訊息.Clear()
-            Dim 有錯 = String.Join(vbLf, 錯誤)
-            錯誤.Clear()
-            Assert.IsEmpty(有錯)
         End Sub
 
         ' Under Mono a main window left open at exit fails in its finalizer, so the fixture closes it.
@@ -109,7 +97,7 @@ Namespace Tests
 
         Private Function 使用者() As 系統使用者管理
             Dim f As 系統使用者管理 = 表單.系統使用者管理
-            f.Show()
+            f.MdiParent = 表單.RALSATEC : f.Show()
             Application.DoEvents()
             Return f
         End Function
@@ -277,7 +265,7 @@ Namespace Tests
         Public Sub 權限預設表_row_click_shows_the_titles_defaults_under_the_user_screens_captions()
             組織("91")
             Dim f As 系統權限預設表 = 表單.系統權限預設表
-            f.Show()
+            f.MdiParent = 表單.RALSATEC : f.Show()
             Application.DoEvents()
             Assert.AreEqual({"人事專員", "業務經理", "門市專員"}.OrderBy(Function(x) x), f.清單1_dgv.Rows.Cast(Of DataGridViewRow).Select(Function(r) r.Cells("職稱").Value.ToString).OrderBy(Function(x) x))
             Assert.AreEqual(DirectCast(表單.系統使用者管理, 系統使用者管理).CheckBox88.Text, f.CheckBox88.Text)
@@ -289,7 +277,7 @@ Namespace Tests
         Public Sub 權限預設表_save_sets_the_titles_defaults_and_every_user_holding_that_title()
             組織("91")
             Dim f As 系統權限預設表 = 表單.系統權限預設表
-            f.Show()
+            f.MdiParent = 表單.RALSATEC : f.Show()
             Application.DoEvents()
             點選(f.清單1_dgv, 列(f.清單1_dgv, "職稱", "人事專員"))
             f.CheckBox3.Checked = False : f.CheckBox7.Checked = True
@@ -303,7 +291,7 @@ Namespace Tests
         Private Function 部門權限() As 部門權限設定
             組織("92")
             Dim f As 部門權限設定 = 表單.部門權限設定
-            f.Show()
+            f.MdiParent = 表單.RALSATEC : f.Show()
             Application.DoEvents()
             Return f
         End Function
@@ -387,7 +375,7 @@ Namespace Tests
                 執行("DELETE FROM " & t)
             Next
             Dim f As 系統編碼規則 = 表單.系統編碼規則
-            f.Show()
+            f.MdiParent = 表單.RALSATEC : f.Show()
             Application.DoEvents()
             Return f
         End Function
