@@ -50,6 +50,21 @@ Namespace RALSATEC
                                          財務_收支單一覽表.Show()
                                      End Sub)
             選單("財務", "匯率管理", Sub() 匯率管理.Show())
+            ' Users and permissions (issue 9). MdiParent set first, as for 車輛, so Mono does not run Load a second time.
+            選單("使用者", "系統使用者管理", Sub()
+                                           系統使用者管理.MdiParent = Me
+                                           系統使用者管理.Show()
+                                       End Sub)
+            選單("使用者", "系統權限預設表", Sub()
+                                           系統權限預設表.MdiParent = Me
+                                           系統權限預設表.Show()
+                                       End Sub)
+            選單("使用者", "部門權限設定", Sub()
+                                         部門權限設定.MdiParent = Me
+                                         部門權限設定.Show()
+                                     End Sub)
+            選單("使用者", "系統編碼規則", Sub() 系統編碼規則.ShowDialog())
+            選單("使用者", "簽名檔管理", Sub() 簽名檔管理.ShowDialog())
             Controls.Add(MenuStrip1)
             Controls.Add(StatusStrip1)
             MainMenuStrip = MenuStrip1
