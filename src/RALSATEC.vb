@@ -14,7 +14,7 @@ Namespace RALSATEC
             WindowState = FormWindowState.Maximized
             Size = New Size(1280, 800)
             StatusStrip1.Items.AddRange({合計_TSSL, ToolStripProgressBar1})
-            MenuStrip1.Items.Add(New ToolStripControlHost(字體_NUD))
+            MenuStrip1.Items.Add(New ToolStripControlHost(字體_NUD) With {.AutoSize = False, .Width = 60})
             選單("系統", "鎖定視窗", Sub() 鎖定視窗.ShowDialog())
             ' 感謝狀 (issue 6)
             選單("公文", "感謝狀", Sub() 感謝狀.Show())
@@ -39,10 +39,32 @@ Namespace RALSATEC
             ' Temple lamps (issue 10): 燈種編輯, 查看燈位, 連動模組 and 信眾燈位編輯 are opened from these
             選單("點燈", "燈位基本資料", Sub() 燈位基本資料.Show())
             選單("點燈", "自動點燈系統", Sub() 自動點燈系統.Show())
-            ' Finance
-            選單("財務", "財務決算表", Sub() 財務_決算表.Show())
-            選單("財務", "收支單一覽表", Sub() 財務_收支單一覽表.Show())
+            ' Finance (issue 11): 財務_選擇帳本 opens from 財務_決算表. MdiParent set first, as for 車輛, so
+            ' Mono does not run Load a second time.
+            選單("財務", "財務決算表", Sub()
+                                       財務_決算表.MdiParent = Me
+                                       財務_決算表.Show()
+                                   End Sub)
+            選單("財務", "收支單一覽表", Sub()
+                                         財務_收支單一覽表.MdiParent = Me
+                                         財務_收支單一覽表.Show()
+                                     End Sub)
             選單("財務", "匯率管理", Sub() 匯率管理.Show())
+            ' Users and permissions (issue 9). MdiParent set first, as for 車輛, so Mono does not run Load a second time.
+            選單("使用者", "系統使用者管理", Sub()
+                                           系統使用者管理.MdiParent = Me
+                                           系統使用者管理.Show()
+                                       End Sub)
+            選單("使用者", "系統權限預設表", Sub()
+                                           系統權限預設表.MdiParent = Me
+                                           系統權限預設表.Show()
+                                       End Sub)
+            選單("使用者", "部門權限設定", Sub()
+                                         部門權限設定.MdiParent = Me
+                                         部門權限設定.Show()
+                                     End Sub)
+            選單("使用者", "系統編碼規則", Sub() 系統編碼規則.ShowDialog())
+            選單("使用者", "簽名檔管理", Sub() 簽名檔管理.ShowDialog())
             Controls.Add(MenuStrip1)
             Controls.Add(StatusStrip1)
             MainMenuStrip = MenuStrip1

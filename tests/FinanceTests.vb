@@ -52,6 +52,7 @@ Namespace Tests
             帳()
             Dim f As 財務_決算表 = 表單.財務_決算表
             表單.RALSATEC.Show()
+            f.MdiParent = 表單.RALSATEC
             f.Show()
             f.年份_cb.Text = "2024"
             Return f
@@ -70,8 +71,8 @@ Namespace Tests
             引發(c, "OnClick")
         End Sub
 
-        Private Sub 引發(c As Control, 方法 As String)
-            c.GetType().GetMethod(方法, BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(c, {EventArgs.Empty})
+        Private Sub 引發(c As Control, 方法 As String, Optional 參數 As EventArgs = Nothing)
+            c.GetType().GetMethod(方法, BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(c, {If(參數, EventArgs.Empty)})
         End Sub
 
         <TearDown>
@@ -79,6 +80,8 @@ Namespace Tests
             For Each f In Application.OpenForms.OfType(Of Form).Where(Function(x) TypeOf x IsNot RALSATEC.RALSATEC).ToList()
                 f.Close()
             Next
+            ' The closed forms' pending messages go before the next test opens a modal window.
+            Application.DoEvents()
             公司 = False : 廟 = False
         End Sub
 
@@ -187,6 +190,7 @@ Namespace Tests
             行("P-00000004", 日(首日.AddDays(-1)), "4100001001", 8000, 0)
             表單.RALSATEC.Show()
             Dim f As 財務_收支單一覽表 = 表單.財務_收支單一覽表
+            f.MdiParent = 表單.RALSATEC
             f.Show()
             Return f
         End Function
@@ -238,6 +242,106 @@ Namespace Tests
             Assert.AreEqual("B", f.公司編號_cb.Text)
             Assert.AreEqual({日(首日)}, 日期(f))
             Assert.AreEqual({"500"}, 科目欄(f.財務彙總_dgv, "收入"))
+        End Sub
+
+        <Test>
+        Public Sub 收支單一覽表_a_date_or_an_account_shows_its_lines_and_totals()
+            Dim f = 一覽表()
+            引發(f.日期彙總_dgv, "OnCellClick", New DataGridViewCellEventArgs(0, 0))
+            Assert.AreEqual({"香油", "文具", "點燈"}, 科目欄(f.明細_dgv, "用途"))
+            Assert.AreEqual({"1,000", "300", "700"}, {f.台幣現金_tb.Text, f.台幣支出_tb.Text, f.台幣現金餘額_tb.Text})
+            引發(f.財務彙總_dgv, "OnCellClick", New DataGridViewCellEventArgs(0, 1))
+            Assert.AreEqual({"P-00000002", "P-" & Format(末日, "yyyyMMdd") & "01"}, 科目欄(f.明細_dgv, "支付單號"))
+            ' The balance adds petty cash: 50 + 1500 - 0.
+            Assert.AreEqual({"1,500", "0", "1,550"}, {f.台幣現金_tb.Text, f.台幣支出_tb.Text, f.台幣現金餘額_tb.Text})
+        End Sub
+
+        <Test>
+        Public Sub 收支單一覽表_summary_totals_count_NT_cash_only()
+            Dim f = 一覽表()
+            點(f.彙總_rb)
+            Assert.IsFalse(f.明細_dgv.Visible)
+            Assert.AreEqual({"1,500", "300", "1,250"}, {f.台幣現金_tb.Text, f.台幣支出_tb.Text, f.台幣現金餘額_tb.Text})
+            點(f.明細_rb)
+            Assert.AreEqual("0", f.台幣現金_tb.Text)
+        End Sub
+
+        <Test>
+        Public Sub 收支單一覽表_sums_the_selected_amounts_on_the_main_window()
+            Dim f = 一覽表()
+            Dim g = f.財務彙總_dgv
+            g.ClearSelection()
+            g.Rows(0).Cells(6).Selected = True
+            g.Rows(1).Cells(6).Selected = True
+            引發(g, "OnMouseUp", New MouseEventArgs(MouseButtons.Left, 1, 0, 0, 0))
+            Dim 主 As RALSATEC.RALSATEC = 表單.RALSATEC
+            Assert.AreEqual("合計 : 1,600", 主.合計_TSSL.Text)
+            g.ClearSelection()
+            g.Rows(0).Cells(2).Selected = True
+            g.Rows(1).Cells(6).Selected = True
+            引發(g, "OnMouseUp", New MouseEventArgs(MouseButtons.Left, 1, 0, 0, 0))
+            Assert.AreEqual("合計 : 0", 主.合計_TSSL.Text)
+        End Sub
+
+        <Test>
+        Public Sub 收支單一覽表_prints_the_day_as_a_voucher_pasting_sheet()
+            Dim f = 一覽表()
+            引發(f.日期彙總_dgv, "OnCellClick", New DataGridViewCellEventArgs(0, 0))
+            Dim 檔 = Path.Combine(Application.StartupPath, "pdf", Format(末日, "yyyyMMdd") & "-傳票.pdf")
+            If File.Exists(檔) Then File.Delete(檔)
+            回應(Of Form)(Sub() f.支付單列印成EXCEL.PerformClick(), Sub(m) If m.GetType().Name = "MessageBoxForm" Then m.Close())
+            Dim 行 = File.ReadAllLines(檔)
+            Assert.AreEqual("收支粘貼憑證用紙-" & 日(末日), 行(0))
+            Assert.AreEqual(String.Join(vbTab, "", "1", "香油錢", "香油", "", "", "", "收", "1,000", " 張"), 行(3))
+            Assert.AreEqual(String.Join(vbTab, "", "2", "文具", "文具", "", "", "", "支", "300"), 行(4))
+            Assert.AreEqual(String.Join(vbTab, "", "合計收入 : ", "", "", "", "", "", "", "700"), 行(6))
+            Assert.AreEqual(String.Join(vbTab, "董事長", "", "", "", "", "", "經手"), 行(7))
+        End Sub
+
+        Private Function 查(sql As String) As String
+            ConnOpen()
+            SQL1 = sql
+            CmdSet_For_dr()
+            Dim v = If(dr.Read(), dr(0).ToString(), "")
+            dr.Close()
+            Return v
+        End Function
+
+        Private Sub 存(f As 匯率管理)
+            回應(Of Form)(Sub() f.儲存修改_bt.PerformClick(), Sub(m) If m.GetType().Name = "MessageBoxForm" Then m.Close())
+        End Sub
+
+        <Test>
+        Public Sub 匯率管理_saves_this_months_rate_and_a_past_months_history()
+            連線("22")
+            執行("DELETE FROM 歷史匯率表")
+            執行("UPDATE 匯率表 SET 匯率 = 4.4 WHERE 對應 = N'人民幣兌台幣'")
+            執行("INSERT INTO 歷史匯率表 (年, 月, 買進匯率, 賣出匯率, 中心匯率, 美金匯率) VALUES (N'2024', N'01', 4.3, 4.5, 4.4, 30)")
+            Dim f As 匯率管理 = 表單.匯率管理
+            f.Show()
+            Assert.AreEqual("4.4", f.目前匯率_tb.Text)
+            Assert.AreEqual(1, f.歷史匯率_dgv.Rows.Count)
+            ' This month: a new history row (the month stored as two digits) and the current rate.
+            f.修改_bt.PerformClick()
+            f.買進匯率_tb.Text = "4.2"
+            f.賣出匯率_tb.Text = "4.6"
+            f.美金匯率_tb.Text = "31"
+            Assert.AreEqual("4.4", f.目前匯率_tb.Text)
+            f.買進匯率_tb.Text = "4.3"
+            存(f)
+            Assert.AreEqual(Format(Today, "MM"), 查($"SELECT 月 FROM 歷史匯率表 WHERE 年 = N'{Today.Year}'"))
+            Assert.AreEqual("4.45", 查("SELECT 匯率 FROM 匯率表 WHERE 對應 = N'人民幣兌台幣'"))
+            Assert.AreEqual(2, f.歷史匯率_dgv.Rows.Count)
+            ' A past month with 寫入歷史資料: that month's row is updated, the current rate stays.
+            f.寫入歷史資料_cb.Checked = True
+            f.DateTimePicker1.Value = New Date(2024, 1, 15)
+            f.修改_bt.PerformClick()
+            f.買進匯率_tb.Text = "4.1"
+            f.賣出匯率_tb.Text = "4.3"
+            存(f)
+            Assert.AreEqual("4.2", 查("SELECT 中心匯率 FROM 歷史匯率表 WHERE 年 = N'2024' AND 月 = N'01'"))
+            Assert.AreEqual("4.45", 查("SELECT 匯率 FROM 匯率表 WHERE 對應 = N'人民幣兌台幣'"))
+            Assert.AreEqual(2, f.歷史匯率_dgv.Rows.Count)
         End Sub
     End Class
 End Namespace
