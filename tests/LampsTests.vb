@@ -259,7 +259,7 @@ Namespace Tests
                               m.Close()
                           End Sub)
             Assert.AreEqual(2, 列數)
-            Assert.AreEqual("GR000002", 值("SELECT 簡稱 FROM 客戶資料表 WHERE 客戶名稱 = N'陳一'"))
+            Assert.AreEqual("GR000002|女", 值("SELECT 簡稱 || '|' || 負責人 FROM 客戶資料表 WHERE 客戶名稱 = N'陳一'"))
             Assert.AreEqual("P0000003", 值("SELECT 流水號 FROM 客戶資料表 WHERE 客戶名稱 = N'陳二'"))
         End Sub
     End Class
