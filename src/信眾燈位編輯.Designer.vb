@@ -172,14 +172,14 @@ Partial Class 信眾燈位編輯
         '
         Me.姓名_tb.Location = New System.Drawing.Point(80, 138)
         Me.姓名_tb.Name = "姓名_tb"
-        Me.姓名_tb.Size = New System.Drawing.Size(170, 23)
+        Me.姓名_tb.Size = New System.Drawing.Size(150, 23)
         Me.姓名_tb.TabIndex = 14
         '
         '選擇_bt
         '
-        Me.選擇_bt.Location = New System.Drawing.Point(256, 137)
+        Me.選擇_bt.Location = New System.Drawing.Point(236, 135)
         Me.選擇_bt.Name = "選擇_bt"
-        Me.選擇_bt.Size = New System.Drawing.Size(74, 25)
+        Me.選擇_bt.Size = New System.Drawing.Size(94, 29)
         Me.選擇_bt.TabIndex = 15
         Me.選擇_bt.Text = "選擇信徒"
         Me.選擇_bt.UseVisualStyleBackColor = True
