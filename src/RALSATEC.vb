@@ -16,6 +16,8 @@ Namespace RALSATEC
             StatusStrip1.Items.AddRange({合計_TSSL, ToolStripProgressBar1})
             MenuStrip1.Items.Add(New ToolStripControlHost(字體_NUD))
             選單("系統", "鎖定視窗", Sub() 鎖定視窗.ShowDialog())
+            ' 組織 (issue 7)
+            選單("系統", "系統組織架構設定", Sub() 系統組織架構設定.Show())
             Controls.Add(MenuStrip1)
             Controls.Add(StatusStrip1)
             MainMenuStrip = MenuStrip1

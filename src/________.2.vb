@@ -8,7 +8,7 @@ Public Class 系統組織架構設定
     Private Sub Set_職稱清單()
         職稱_dgv.DataSource = Nothing : ds1.Clear() '資料初始化
         職稱_dgv.ColumnHeadersHeightSizeMode = DataGridViewColumnHeadersHeightSizeMode.EnableResizing : 職稱_dgv.ColumnHeadersHeight = 25
-        職稱_dgv.AllowUserToAddRows = False : 職稱_dgv.RowTemplate.Height = 25 '允許新增列 / 列寬設定
+        職稱_dgv.AllowUserToAddRows = False : 職稱_dgv.RowTemplate.Height = If(大間距1_ch.Checked, 75, If(中間距1_ch.Checked, 45, 25)) '允許新增列 / 列寬設定
         SQL_資料庫管理系統.SQL_職稱清單() '-------------------------------------------------------SQL select
         ' The grid is detached and the DataSet cleared first because Fill adds rows to an existing
         ' table; without Clear each reload would repeat every row.
@@ -435,8 +435,8 @@ Public Class 系統組織架構設定
             PA100 = "Apakah Anda yakin ingin menghapus data ini?"
         End If
         Dim result As MsgBoxResult = MsgBox(PA100, MsgBoxStyle.OkCancel)
-        ' Three delete helpers run only after OK. Afterwards only the unit lists are reloaded, not
-        ' the title grid.
+        ' Three delete helpers run only after OK. Afterwards the unit lists and the title grid are
+        ' reloaded.
         If result = MsgBoxResult.Ok Then
             SQL_資料庫管理系統.SQL_公司職稱清單_刪除()
             conn.Close() '關閉 SQL
@@ -450,6 +450,7 @@ Public Class 系統組織架構設定
                 MsgBox("hapus selesai!!")
             End If
             式共用1()
+            Set_職稱清單()
         End If
     End Sub
     '
