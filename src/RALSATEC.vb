@@ -43,8 +43,22 @@ Namespace RALSATEC
             選單("財務", "財務決算表", Sub() 財務_決算表.Show())
             選單("財務", "收支單一覽表", Sub() 財務_收支單一覽表.Show())
             選單("財務", "匯率管理", Sub() 匯率管理.Show())
-            ' 組織 (issue 7)
-            選單("系統", "系統組織架構設定", Sub() 系統組織架構設定.Show())
+            ' 組織 (issue 7) and 管理 (issue 12). The MDI children get their parent before Show: set in
+            ' their Load, Mono makes the window anew and runs Load a second time.
+            選單("系統", "系統組織架構設定", Sub()
+                                          系統組織架構設定.MdiParent = Me
+                                          系統組織架構設定.Show()
+                                      End Sub)
+            選單("系統", "系統對應電腦註冊", Sub()
+                                          系統對應電腦註冊.MdiParent = Me
+                                          系統對應電腦註冊.Show()
+                                      End Sub)
+            選單("系統", "系統執行檔版本管理", Sub() 系統執行檔版本管理.Show())
+            選單("採購", "供應商類別管理", Sub() 供應商類別管理.Show())
+            選單("倉儲", "倉儲明細表查詢", Sub()
+                                         倉儲明細表查詢.MdiParent = Me
+                                         倉儲明細表查詢.Show()
+                                     End Sub)
             Controls.Add(MenuStrip1)
             Controls.Add(StatusStrip1)
             MainMenuStrip = MenuStrip1

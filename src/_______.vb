@@ -94,7 +94,7 @@ Public Class 供應商類別管理
 
     Private Sub 修改_bt_Click(sender As Object, e As EventArgs) Handles 修改_bt.Click
         If 類別編號_tb.Text = "" Then
-            If 系統語言 = "中文" Then
+            If 系統語言 = "繁體中文" Then
                 MsgBox("沒有選擇資料!!")
             Else
                 MsgBox("No Data Selected!!")
@@ -106,7 +106,7 @@ Public Class 供應商類別管理
         PA3 = 類別1_tb.Text
         Call SQL_供應商類別管理_修改()
         Call 清單1()
-        If 系統語言 = "中文" Then
+        If 系統語言 = "繁體中文" Then
             MsgBox("存檔完成!!")
         Else
             MsgBox("Save complete!!")
@@ -115,7 +115,7 @@ Public Class 供應商類別管理
 
     Private Sub 刪除_bt_Click(sender As Object, e As EventArgs) Handles 刪除_bt.Click
         If 類別編號_tb.Text = "" Then
-            If 系統語言 = "中文" Then
+            If 系統語言 = "繁體中文" Then
                 MsgBox("沒有選擇資料!!")
             Else
                 MsgBox("No Data Selected!!")
@@ -126,7 +126,7 @@ Public Class 供應商類別管理
         PA1 = 類別編號_tb.Text
         Call SQL_供應商類別管理_刪除()
         Call 清單1()
-        If 系統語言 = "中文" Then
+        If 系統語言 = "繁體中文" Then
             MsgBox("刪除完成!!")
         Else
             MsgBox("Delete complete!!")

@@ -68,20 +68,20 @@ Public Class 系統對應電腦註冊
 
 
         '取硬碟訊息
-        Dim signature As String
+        Dim size As String
         Dim serialnumber As String
         Dim Model As String
         Dim diskSearcher As New ManagementObjectSearcher("SELECT * FROM Win32_DiskDrive")
 
-        ' With several drives, each pass overwrites the three boxes, so only the last drive
-        ' enumerated is shown.
+        ' The first drive's size, serial number and model, as the login's binding check reads them.
         For Each diskObject As ManagementObject In diskSearcher.Get()
-            signature = diskObject("signature")
+            size = diskObject("size")
             serialnumber = diskObject("serialnumber")
             Model = diskObject("Model")
-            硬碟ID_tb.Text = signature
+            硬碟ID_tb.Text = size
             硬碟序列_tb.Text = serialnumber
             磁盘型態_tb.Text = Model
+            Exit For
         Next
 
     End Sub

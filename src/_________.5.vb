@@ -36,6 +36,8 @@ Public Class 系統執行檔版本管理
 
             End If
         Next
+        ' The last database's connection and reader are closed, so 修改 opens each database anew.
+        conn.Close()
 
     End Sub
     Private Sub 系統執行檔版本管理_Load(sender As Object, e As EventArgs) Handles MyBase.Load
@@ -258,7 +260,14 @@ Public Class 系統執行檔版本管理
         ' The local path joins the dialog's SelectedPath with the bare file name, so the file is
         ' read from that folder, not from where it was dragged.
         TextBox1.Text = FolderBrowserDialog1.SelectedPath & "\" & TextBox4.Text
-        '指定登入遠端 FTP 伺服器的認證
+        '指定登入遠端 FTP 伺服器的認證: the account of the login's server region (FTP資料庫管理)
+        SQL_登入與主程式.SQL_FTP伺服器登入位置()
+        If dr.Read Then
+            FTP帳號 = dr("FTP帳號").ToString
+            FTP密碼 = dr("FTP密碼").ToString
+            FTP物理位置 = dr("FTP物理位置").ToString
+        End If
+        conn.Close()
         request.Credentials = New NetworkCredential(FTP帳號, FTP密碼)
         request.Method = WebRequestMethods.Ftp.UploadFile
 

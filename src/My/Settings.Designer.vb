@@ -53,7 +53,7 @@ Namespace My
         End Property
         
         <Global.System.Configuration.ApplicationScopedSettingAttribute(),  _
-         Global.System.Configuration.DefaultSettingValueAttribute("http://127.0.0.1:14380/ERP/BRIRETO-ERP/")>  _
+         Global.System.Configuration.DefaultSettingValueAttribute("ftp://127.0.0.1:14321/ERP/BRIRETO-ERP/")>  _
         Public ReadOnly Property 更新位址() As String
             Get
                 Return CType(Me("更新位址"),String)
@@ -61,7 +61,7 @@ Namespace My
         End Property
         
         <Global.System.Configuration.ApplicationScopedSettingAttribute(),  _
-         Global.System.Configuration.DefaultSettingValueAttribute("http://127.0.0.1:14380/ERP/BRIRETO-ERP/")>  _
+         Global.System.Configuration.DefaultSettingValueAttribute("ftp://127.0.0.1:14321/ERP/BRIRETO-ERP/")>  _
         Public ReadOnly Property 更新位址1() As String
             Get
                 Return CType(Me("更新位址1"),String)
