@@ -36,21 +36,11 @@ CREATE TABLE 公帳流水帳 (
     含稅 bit
 )
 GO
-CREATE TABLE 年份清單 (
-    年份 int
-)
-GO
 INSERT INTO 年份清單 (年份) VALUES (2020), (2021), (2022), (2023), (2024), (2025), (2026), (2027), (2028), (2029), (2030)
 GO
 CREATE TABLE 公司清單 (
     公司編號 nvarchar(50),
     是否 bit NOT NULL DEFAULT 0
-)
-GO
-CREATE TABLE 公司稱謂清單 (
-    使用位置 nvarchar(50),
-    編號一 nvarchar(50), 編號二 nvarchar(50), 編號三 nvarchar(50), 編號四 nvarchar(50),
-    編號五 nvarchar(50), 編號六 nvarchar(50), 編號七 nvarchar(50)
 )
 GO
 CREATE TABLE 歷史匯率表 (
