@@ -20,12 +20,27 @@ Namespace RALSATEC
             選單("公文", "感謝狀", Sub() 感謝狀.Show())
             ' 測試頁面 (issue 13)
             選單("系統", "測試頁面", Sub() 測試頁面.Show())
-            ' Official documents (issue 5)
-            選單("章程管理", "公告", Sub() 公告.Show())
-            選單("章程管理", "文件", Sub() 文件.Show())
-            選單("章程管理", "疏文", Sub() 疏文.Show())
-            選單("章程管理", "簽呈", Sub() 簽呈.Show())
-            選單("章程管理", "公函", Sub() 公函.Show())
+            ' Official documents (issue 5). MdiParent set first, as for 車輛, so Mono does not run Load a second time.
+            選單("章程管理", "公告", Sub()
+                                     公告.MdiParent = Me
+                                     公告.Show()
+                                 End Sub)
+            選單("章程管理", "文件", Sub()
+                                     文件.MdiParent = Me
+                                     文件.Show()
+                                 End Sub)
+            選單("章程管理", "疏文", Sub()
+                                     疏文.MdiParent = Me
+                                     疏文.Show()
+                                 End Sub)
+            選單("章程管理", "簽呈", Sub()
+                                     簽呈.MdiParent = Me
+                                     簽呈.Show()
+                                 End Sub)
+            選單("章程管理", "公函", Sub()
+                                     公函.MdiParent = Me
+                                     公函.Show()
+                                 End Sub)
             ' 車輛 (vehicle sales and repair, issue 8). Their Load sets MdiParent too; set first, Mono does
             ' not recreate the window there and run Load (and 線路選擇) a second time.
             選單("車輛", "車輛銷售管理", Sub()

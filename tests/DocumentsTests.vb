@@ -22,6 +22,7 @@ Namespace Tests
                 GetType(Form).GetMethod("OnLoad", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(f, {EventArgs.Empty})
             Else
                 CType(表單.RALSATEC, Form).MdiChildren.ToList().ForEach(Sub(x) x.WindowState = FormWindowState.Normal)
+                f.MdiParent = 表單.RALSATEC
                 f.Show()
             End If
             f.Controls.Find("新增_bt", True)(0).Enabled = True
@@ -49,6 +50,15 @@ Namespace Tests
             視窗.ForEach(Sub(f) f.Dispose())
             Return 訊息
         End Function
+
+        ' Clicks the search button and answers its InputBox with 關鍵字.
+        Private Sub 搜尋(b As Button, 關鍵字 As String)
+            回應(Of Form)(Sub() b.PerformClick(), Sub(f)
+                                                    If f.AcceptButton Is Nothing OrElse f.GetType().Name = "MessageBoxForm" Then Return
+                                                    f.Controls.OfType(Of TextBox).First().Text = 關鍵字
+                                                    f.AcceptButton.PerformClick()
+                                                End Sub)
+        End Sub
 
         ' Clicks row r of the list, as the user does.
         Private Sub 點選(dgv As DataGridView, r As Integer)
@@ -81,6 +91,11 @@ Namespace Tests
             Dim 列 = 查("SELECT 文件類型, 開單人, 主旨, 選擇日期, 已作廢 FROM 簽呈控制表").Rows(0)
             Assert.AreEqual({"公告", "王小明", "停水通知", "113/05/07", False}, 列.ItemArray)
             Assert.AreEqual(1, f.控制表_dgv.Rows.Count)
+            搜尋(f.查詢_tb, "水通")
+            Assert.AreEqual(1, f.控制表_dgv.Rows.Count)
+            搜尋(f.查詢_tb, "停電")
+            Assert.AreEqual(0, f.控制表_dgv.Rows.Count)
+            按(f.已核准的營運成本收支單_rb)
             按(f.作廢_bt)
             Assert.AreEqual(0, f.控制表_dgv.Rows.Count)
             按(f.作廢的營運成本收支單_rb)
