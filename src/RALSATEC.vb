@@ -17,7 +17,10 @@ Namespace RALSATEC
             MenuStrip1.Items.Add(New ToolStripControlHost(字體_NUD) With {.AutoSize = False, .Width = 60})
             選單("系統", "鎖定視窗", Sub() 鎖定視窗.ShowDialog())
             ' 感謝狀 (issue 6)
-            選單("公文", "感謝狀", Sub() 感謝狀.Show())
+            選單("章程管理", "感謝狀", Sub()
+                                       感謝狀.MdiParent = Me
+                                       感謝狀.Show()
+                                   End Sub)
             ' 測試頁面 (issue 13)
             選單("系統", "測試頁面", Sub() 測試頁面.Show())
             ' Official documents (issue 5). MdiParent set first, as for 車輛, so Mono does not run Load a second time.
