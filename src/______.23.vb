@@ -178,15 +178,7 @@ Partial Class 車輛銷售管理
     ''' </summary>
     Private Sub BB(myExcel As Microsoft.Office.Interop.Excel.Application, xlSheet As Microsoft.Office.Interop.Excel.Worksheet)
         ' 設置單位字體樣式
-        xlSheet.Cells.Select()
-        With myExcel.Selection.Font
-            .Name = "微軟正黑體"
-            .Size = 12
-            .Underline = XlUnderlineStyle.xlUnderlineStyleNone
-            .ThemeColor = XlThemeColor.xlThemeColorLight1
-            .ThemeFont = XlThemeFont.xlThemeFontNone
-        End With
-        xlSheet.Rows("1:1").Font.Size = 18
+        字型(myExcel, xlSheet, "1:1")
         ''預設寬度
         xlSheet.Columns("A:F").ColumnWidth = 14
         xlSheet.Columns("B:B").ColumnWidth = 24
@@ -222,15 +214,7 @@ Partial Class 車輛銷售管理
     ''' N2+4, notes N2+5 and N2+6.
     ''' </summary>
     Private Sub BB1(myExcel As Microsoft.Office.Interop.Excel.Application, xlSheet As Microsoft.Office.Interop.Excel.Worksheet)
-        xlSheet.Cells.Select()
-        With myExcel.Selection.Font
-            .Name = "微軟正黑體"
-            .Size = 12
-            .Underline = XlUnderlineStyle.xlUnderlineStyleNone
-            .ThemeColor = XlThemeColor.xlThemeColorLight1
-            .ThemeFont = XlThemeFont.xlThemeFontNone
-        End With
-        xlSheet.Rows("1:2").Font.Size = 18
+        字型(myExcel, xlSheet, "1:2")
         ''預設寬度
         xlSheet.Columns("A:H").ColumnWidth = 11
         ' Column I holds the part names at the width of D:E, so the rows can grow to the wrapped
@@ -302,6 +286,19 @@ Partial Class 車輛銷售管理
                 .Weight = XlBorderWeight.xlThin
             End With
         Next
+    End Sub
+
+    ' The sheet's font, with the title rows 標題列 at 18 points.
+    Private Sub 字型(myExcel As Microsoft.Office.Interop.Excel.Application, xlSheet As Microsoft.Office.Interop.Excel.Worksheet, 標題列 As String)
+        xlSheet.Cells.Select()
+        With myExcel.Selection.Font
+            .Name = "微軟正黑體"
+            .Size = 12
+            .Underline = XlUnderlineStyle.xlUnderlineStyleNone
+            .ThemeColor = XlThemeColor.xlThemeColorLight1
+            .ThemeFont = XlThemeFont.xlThemeFontNone
+        End With
+        xlSheet.Rows(標題列).Font.Size = 18
     End Sub
 
     ' Page setup of the exported sheet (as in the BB of 公告): no print titles or area, narrow
