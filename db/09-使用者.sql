@@ -6,5 +6,8 @@ CREATE TABLE 系統跨部門權限表_暫存檔 (
     職稱 nvarchar(50), 時效 nvarchar(50), 授權 bit
 )
 GO
-CREATE TABLE 公司清單 (公司編號 nvarchar(50))
+CREATE TABLE 公司清單 (
+    公司編號 nvarchar(50),
+    是否 bit NOT NULL DEFAULT 0
+)
 GO

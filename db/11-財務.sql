@@ -1,6 +1,6 @@
 -- Finance: the chart of accounts, the vouchers (公帳控制表, one row per voucher) and their lines
--- (公帳流水帳), the years of the statement, the ledgers, the exchange rates and the sign-off titles
--- of the voucher-pasting sheet. Read by 財務_決算表, 財務_選擇帳本, 財務_收支單一覽表 and 匯率管理.
+-- (公帳流水帳), the years of the statement, the exchange rates and the sign-off titles of the
+-- voucher-pasting sheet; the ledgers (公司清單) come from 09-使用者.sql. Read by 財務_決算表, 財務_選擇帳本, 財務_收支單一覽表 and 匯率管理.
 CREATE TABLE 會計科目 (
     編號 nvarchar(20),
     第一階 nvarchar(50), 第二階 nvarchar(50), 會計科目 nvarchar(100),
@@ -37,11 +37,6 @@ CREATE TABLE 公帳流水帳 (
 )
 GO
 INSERT INTO 年份清單 (年份) VALUES (2020), (2021), (2022), (2023), (2024), (2025), (2026), (2027), (2028), (2029), (2030)
-GO
-CREATE TABLE 公司清單 (
-    公司編號 nvarchar(50),
-    是否 bit NOT NULL DEFAULT 0
-)
 GO
 CREATE TABLE 歷史匯率表 (
     年 nvarchar(4),

@@ -2,8 +2,7 @@
 ' Usage: mono SqlServer.exe PORT DATADIR DBDIR
 '   PORT    TCP port on 127.0.0.1
 '   DATADIR folder holding one SQLite file per catalog (CATALOG.sqlite), created on first use
-'   DBDIR   folder whose *.sql files are applied to every new catalog, in name order (a table that
-'           one file creates again only gets the columns it lacks)
+'   DBDIR   folder whose *.sql files are applied to every new catalog, in name order
 Imports System.IO
 Imports System.Net
 Imports System.Net.Sockets
@@ -63,9 +62,7 @@ Public Module Server
                         If Session.IsIgnored(stmt) Then Continue For
                         Try
                             Dim sql = ToSqlite(stmt, name, New HashSet(Of String))
-                            For Each s In ExtraColumns(c, sql)
-                                Session.ExecSqlite(c, s, Nothing, Nothing)
-                            Next
+                            Session.ExecSqlite(c, sql, Nothing, Nothing)
                         Catch ex As Exception
                             Throw New Exception(part & ": " & ex.Message.Replace(vbCrLf, " ") & " in: " & stmt)
                         End Try
@@ -76,35 +73,6 @@ Public Module Server
             Console.WriteLine("created catalog " & name)
             Return file
         End SyncLock
-    End Function
-
-    ' The statements that apply one CREATE TABLE of a db file: itself, or, where an earlier file
-    ' (another area of the program) created the table already, an ALTER TABLE for each column it lacks.
-    Private Function ExtraColumns(c As SqliteConnection, sql As String) As List(Of String)
-        Dim m = Regex.Match(sql, "^\s*CREATE\s+TABLE\s+(\[[^\]]+\]|""[^""]+""|[^\s(]+)\s*\((.*)\)\s*;?\s*$", RegexOptions.IgnoreCase Or RegexOptions.Singleline)
-        If Not m.Success Then Return New List(Of String) From {sql}
-        Dim table = Unquote(m.Groups(1).Value)
-        Dim have As New HashSet(Of String)(StringComparer.OrdinalIgnoreCase)
-        Using q = c.CreateCommand()
-            q.CommandText = "PRAGMA table_info(""" & table & """)"
-            Using r = q.ExecuteReader()
-                While r.Read() : have.Add(r.GetString(1)) : End While
-            End Using
-        End Using
-        If have.Count = 0 Then Return New List(Of String) From {sql}
-        Dim adds As New List(Of String), depth = 0, start = 0, body = m.Groups(2).Value & ","
-        For i = 0 To body.Length - 1
-            If body(i) = "("c Then depth += 1
-            If body(i) = ")"c Then depth -= 1
-            If body(i) = ","c AndAlso depth = 0 Then
-                Dim col = body.Substring(start, i - start).Trim()
-                start = i + 1
-                Dim colName = Unquote(Regex.Match(col, "^(\[[^\]]+\]|""[^""]+""|\S+)").Value)
-                If Regex.IsMatch(colName, "^(CONSTRAINT|PRIMARY|UNIQUE|FOREIGN|CHECK)$", RegexOptions.IgnoreCase) OrElse have.Contains(colName) Then Continue For
-                adds.Add("ALTER TABLE """ & table & """ ADD COLUMN " & Regex.Replace(col, "\s+(PRIMARY\s+KEY|AUTOINCREMENT|UNIQUE)\b", "", RegexOptions.IgnoreCase))
-            End If
-        Next
-        Return adds
     End Function
 
     Public Function OpenSqlite(file As String) As SqliteConnection
