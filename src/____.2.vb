@@ -55,6 +55,7 @@ Public Class 匯率管理
     End Sub
     Private Sub 匯率管理_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         DateTimePicker1.Value = Today
+        Set_日期()
         SQL_匯率管理_查詢人民幣匯率()
         If dr.Read Then
             目前匯率_tb.Text = dr("匯率").ToString
@@ -78,7 +79,6 @@ Public Class 匯率管理
         dr.Close()
         Set_歷史匯率清單()
         Set_grid()
-        Set_日期()
 
     End Sub
 

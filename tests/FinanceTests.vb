@@ -342,6 +342,12 @@ Namespace Tests
             Assert.AreEqual("4.2", 查("SELECT 中心匯率 FROM 歷史匯率表 WHERE 年 = N'2024' AND 月 = N'01'"))
             Assert.AreEqual("4.45", 查("SELECT 匯率 FROM 匯率表 WHERE 對應 = N'人民幣兌台幣'"))
             Assert.AreEqual(2, f.歷史匯率_dgv.Rows.Count)
+            ' Reopened, it shows this month's rate, not the first month stored.
+            f.Close()
+            f = 表單.匯率管理
+            f.Show()
+            Assert.AreEqual("4.3", f.買進匯率_tb.Text)
+            Assert.AreEqual("4.45", f.目前匯率_tb.Text)
         End Sub
     End Class
 End Namespace
