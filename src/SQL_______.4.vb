@@ -604,6 +604,15 @@ Module SQL_業務管理系統
         SQL1 = "INSERT INTO 點燈控制表 (單號, 日期, 住址, 電話, 內容, 金額, 主任委員, 收款人, 姓名,財務單號,群組編號,已收款,已點燈) VALUES (N'" & PA & "', N'" & PA1 & "', N'', N'', N'', '', N'', N'', N'', N'', N'', '0', '0')"
         Call CmdSet_For_dr()
     End Sub
+    ' 點燈控制表群組編號修改: the group picked in 信眾燈位編輯 on the order PA
+    Friend Sub SQL_點燈_控制表群組編號修改()
+        ConnOpen()
+        SQL1 = "UPDATE 點燈控制表 SET 群組編號 = @群組編號 WHERE (單號 = @單號)"
+        cmd.Parameters.Clear()
+        cmd.Parameters.AddWithValue("@群組編號", 信眾燈位編輯.群組編號_tb.Text)
+        cmd.Parameters.AddWithValue("@單號", PA)
+        Call CmdSet_For_dr()
+    End Sub
     '點燈控制表刪除
     Friend Sub SQL_點燈_控制表刪除()
         ConnOpen()

@@ -53,7 +53,8 @@ Public Class 信眾燈位編輯
         PA5 = 編號_tb.Text
         PA6 = 年度_tb.Text
         If 流水號_tb.Text = "" Then
-            ' A free position gets a new 點燈明細表 row with the next "D########" serial.
+            ' A free position gets a new 點燈明細表 row with the next "D########" serial, on an order of
+            ' that number with the picked 群組編號, through which SQL_個人燈位查詢 finds the lamp.
             Call SQL_業務管理系統.SQL_點燈流水號()
             If dr.Read Then
                 PA7 = "D" & (Integer.Parse(dr("流水號").ToString.Substring(1)) + 1).ToString.PadLeft(8, "0"c)
@@ -61,7 +62,9 @@ Public Class 信眾燈位編輯
                 PA7 = "D00000000"
             End If
             conn.Close()
-            PA = 單號_tb.Text
+            PA = PA7 : PA1 = Format(Today, "yyyy/MM/dd")
+            Call SQL_業務管理系統.SQL_點燈_新增一筆點燈控制表()
+            Call SQL_業務管理系統.SQL_點燈_控制表群組編號修改()
             Call SQL_業務管理系統.SQL_點燈明細新增()
             流水號_tb.Text = PA7
         Else

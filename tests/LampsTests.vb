@@ -181,6 +181,11 @@ Namespace Tests
             確認(Sub() e.存檔_bt.PerformClick())
             Assert.AreEqual("D00000002", 值("SELECT 流水號 FROM 點燈明細表 WHERE 位置 = N'前殿-A2-右牆-3-2' AND 姓名 = N'王小明' AND 燈種 = N'太歲燈' AND 金額 = 800"))
             Assert.AreEqual("王小明", f.燈位_dgv(3, 0).Value)
+            PA10 = "GR000001" : PA11 = "王小明" ' as 查看燈位 lists them after 連動模組
+            SQL_業務管理系統.SQL_個人燈位查詢()
+            Dim 燈 As New DataTable
+            da.Fill(燈)
+            Assert.AreEqual(1, 燈.Select("位置 = '前殿-A2-右牆-3-2'").Length)
 
             點(f.燈位_dgv, 2, 1) ' the lit position
             Assert.AreEqual({"D00000001", "L0001", "男"}, {e.流水號_tb.Text, e.單號_tb.Text, e.性別_tb.Text})
