@@ -318,5 +318,16 @@ Module SQL_登入與主程式
         SQL1 = "SELECT 姓名, 帳號, 密碼, 密碼日期 FROM 使用者權限管理表 WHERE (姓名 = N'" & Replace(gUserName, "'", "''") & "')"
         CmdSet_For_dr()
     End Sub
+
+    Friend Sub SQL_密碼修改()
+        ConnOpen()
+        ' The account of the login box gets PA as its password and today as its 密碼日期.
+        SQL1 = "UPDATE 使用者權限管理表 SET 密碼 = @PA, 密碼日期 = @密碼日期 WHERE (帳號 = @帳號)"
+        cmd.Parameters.Clear()
+        cmd.Parameters.AddWithValue("@PA", PA)
+        cmd.Parameters.AddWithValue("@密碼日期", Format(Today(), "yyyy/MM/dd"))
+        cmd.Parameters.AddWithValue("@帳號", 登入畫面.帳號_rtb.Text)
+        CmdSet_For_dr()
+    End Sub
 End Module
 End Namespace

@@ -122,20 +122,25 @@ Namespace Tests
         End Sub
 
         <Test>
-        Public Sub An_expired_password_opens_個人帳號管理()
+        Public Sub An_expired_password_is_changed_in_個人帳號管理_and_the_new_one_logs_in()
             Dim f = 開啟登入("44", "UPDATE 使用者權限管理表 SET CC45 = 1, 密碼日期 = N'2020/01/01'")
-            Dim 開啟 = 0
+            Dim 帳號 = ""
+            ' The window stays open while its messages show, so only its first answer types and saves.
             回應(Of 個人帳號管理)(Sub() 登入(f, "u00001", "0000"), Sub(x)
-                                                                 開啟 += 1
-                                                                 x.Close()
+                                                                 If 帳號 <> "" Then Return
+                                                                 帳號 = x.姓名_lb.Text & " " & x.帳號_lb.Text
+                                                                 x.新密碼_tb.Text = "1234" : x.確認密碼_tb.Text = "4321"
+                                                                 x.存檔_bt.PerformClick()
+                                                                 x.確認密碼_tb.Text = "1234"
+                                                                 x.存檔_bt.PerformClick()
                                                              End Sub)
-            Assert.AreEqual({"密碼過期!"}, 訊息)
-            Assert.AreEqual(1, 開啟)
+            Assert.AreEqual({"密碼過期!", "兩次輸入的新密碼不一致或空白，請重新輸入!", "密碼修改完成!!"}, 訊息)
+            Assert.AreEqual("系統管理員 u00001", 帳號)
             Assert.AreEqual(90, 密碼時限)
             訊息.Clear()
-            執行("UPDATE 使用者權限管理表 SET 密碼日期 = N'" & Today.ToString("yyyy/MM/dd") & "'")
             登入(f, "u00001", "0000")
-            Assert.IsEmpty(訊息)
+            Assert.AreEqual({"帳號或密碼錯誤，請重新輸入!"}, 訊息)
+            登入(f, "u00001", "1234")
             Assert.IsFalse(f.Visible)
         End Sub
 
