@@ -28,6 +28,9 @@ Partial Public Class 感謝狀
         '將控制項化成圖片
         Dim c As New Bitmap(Panel1.Width, Panel1.Height)
         Panel1.DrawToBitmap(c, New Rectangle(0, 0, Panel1.Width, Panel1.Height))
+        For Each x As Control In Panel1.Controls.Cast(Of Control)().Concat(Panel3.Controls.Cast(Of Control)())
+            x.DrawToBitmap(c, New Rectangle(Panel1.PointToClient(x.Parent.PointToScreen(x.Location)), x.Size))
+        Next
         'System.Drawing.Image 參數，將圖片(c)繪圖在(5,10)位置上
         e.Graphics.DrawImage(c, New Point(5, 10))
     End Sub
