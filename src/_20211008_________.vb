@@ -63,6 +63,8 @@ Partial Public Class 系統使用者管理
         For i = 0 To 權限數量 - 1
             清單_dgv.Columns(i + 13).Visible = False
         Next
+        ' Mono fills the columns again only on a layout, not on a change of FillWeight or Visible.
+        清單_dgv.PerformLayout()
 
         ' Show enabled and hide disabled means masking is on. Masking writes into the bound table,
         ' so the real passwords come back only on reload.

@@ -50,6 +50,7 @@ Partial Public Class 系統使用者管理
         姓名_tb.Text = ""
         帳號_tb.Text = ""
         密碼_tb.Text = ""
+        職稱_cb.SelectedIndex = -1
         部門_cb.Text = "NA"
         職稱_cb.Text = "NA"
         新增_bt.Enabled = False

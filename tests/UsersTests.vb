@@ -186,7 +186,7 @@ Namespace Tests
         End Sub
 
         <Test>
-        Public Sub 使用者_edit_keeps_a_masked_password_and_a_later_add_keeps_its_own()
+        Public Sub 使用者_edit_keeps_a_masked_password_and_later_adds_keep_their_own_and_their_titles_units()
             組織("90")
             Dim f = 使用者()
             點選(f.清單_dgv, 列(f.清單_dgv, "姓名", "林二"))
@@ -209,6 +209,12 @@ Namespace Tests
             Dim 新 = 查("SELECT 密碼, 部門, 組別, 職稱, 級別, 密碼日期, CC05, CC88 FROM 使用者權限管理表 WHERE 帳號 = N'a003'").Rows(0)
             Assert.AreEqual({"pw3", "2業務部", "NA", "業務經理", "02", Format(Today.AddMonths(2), "yyyy/MM/dd"), True, False}, 新.ItemArray)
             Assert.AreEqual(4, f.清單_dgv.Rows.Count)
+            Assert.AreEqual(150 / 40, f.清單_dgv.Columns("職稱").Width / f.清單_dgv.Columns("級別").Width, 0.2)
+            f.新增_bt.PerformClick()
+            f.姓名_tb.Text = "趙四" : f.帳號_tb.Text = "a004" : f.密碼_tb.Text = "pw4"
+            f.職稱_cb.SelectedItem = "業務經理"
+            答(Sub() f.確認新增_bt.PerformClick())
+            Assert.AreEqual({"2業務部:21業務處:211銷售課:NA:業務經理", "2業務部:21業務處:211銷售課:NA:業務經理"}, 查("SELECT 部門, 處別, 課別, 組別, 職稱 FROM 使用者權限管理表 WHERE 帳號 IN (N'a003', N'a004')").Rows.Cast(Of DataRow).Select(Function(x) String.Join(":", x.ItemArray)))
         End Sub
 
         <Test>
