@@ -365,6 +365,7 @@ Partial Public Class 車輛銷售管理
             賒帳_tb.Text = "0"
             支票_tb.Text = "0"
             現金_tb.Text = "0"
+            全部_tb.Text = "0"
         End If
         ' Reached only after a number is chosen and the fields are reset; the early exits above
         ' return before this point.

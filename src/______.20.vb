@@ -227,7 +227,7 @@ Partial Public Class 車輛銷售管理
                     賣出日期_dtp.Format = DateTimePickerFormat.Custom
                     賣出日期_dtp.CustomFormat = " "
                 Else
-                    賣出日期_dtp.Text = 控制表_dgv.Item(14, e.RowIndex).Value.ToString
+                    賣出日期_dtp.Value = CDate(控制表_dgv.Item(14, e.RowIndex).Value.ToString)
                     賣出日期_dtp.CustomFormat = "yyyy/MM/dd"
                     賣出日期_dtp.Format = DateTimePickerFormat.Custom
                 End If
@@ -236,7 +236,7 @@ Partial Public Class 車輛銷售管理
                     檢測日期_dtp.Format = DateTimePickerFormat.Custom
                     檢測日期_dtp.CustomFormat = " "
                 Else
-                    檢測日期_dtp.Text = 控制表_dgv.Item(23, e.RowIndex).Value.ToString
+                    檢測日期_dtp.Value = CDate(控制表_dgv.Item(23, e.RowIndex).Value.ToString)
                     檢測日期_dtp.CustomFormat = "yyyy/MM/dd"
                     檢測日期_dtp.Format = DateTimePickerFormat.Custom
                 End If
@@ -244,7 +244,7 @@ Partial Public Class 車輛銷售管理
                     買入日期_dtp.Format = DateTimePickerFormat.Custom
                     買入日期_dtp.CustomFormat = " "
                 Else
-                    買入日期_dtp.Text = 控制表_dgv.Item(4, e.RowIndex).Value.ToString
+                    買入日期_dtp.Value = CDate(控制表_dgv.Item(4, e.RowIndex).Value.ToString)
                     買入日期_dtp.CustomFormat = "yyyy/MM/dd"
                     買入日期_dtp.Format = DateTimePickerFormat.Custom
                 End If
@@ -324,7 +324,7 @@ Partial Public Class 車輛銷售管理
                     應驗車日_dtp.Format = DateTimePickerFormat.Custom
                     應驗車日_dtp.CustomFormat = " "
                 Else
-                    應驗車日_dtp.Text = 控制表_dgv.Item(23, e.RowIndex).Value.ToString
+                    應驗車日_dtp.Value = CDate(控制表_dgv.Item(23, e.RowIndex).Value.ToString)
                     應驗車日_dtp.CustomFormat = "yyyy/MM/dd"
                     應驗車日_dtp.Format = DateTimePickerFormat.Custom
                 End If
@@ -333,7 +333,7 @@ Partial Public Class 車輛銷售管理
                     入廠日期_dtp.Format = DateTimePickerFormat.Custom
                     入廠日期_dtp.CustomFormat = " "
                 Else
-                    入廠日期_dtp.Text = 控制表_dgv.Item(4, e.RowIndex).Value.ToString
+                    入廠日期_dtp.Value = CDate(控制表_dgv.Item(4, e.RowIndex).Value.ToString)
                     入廠日期_dtp.CustomFormat = "yyyy/MM/dd"
                     入廠日期_dtp.Format = DateTimePickerFormat.Custom
                 End If

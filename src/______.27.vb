@@ -339,10 +339,10 @@ Public Class 部門權限設定
             設定_dgv.Rows(e.RowIndex).Cells("時效").Value = ""
             Exit Sub
         End If
-        ' Any text IsDate accepts is parsed through the hidden DateTimePicker2 and rewritten as
+        ' Any text IsDate accepts is read by CDate into the hidden DateTimePicker2 and rewritten as
         ' yyyy/MM/dd. Anything unparseable is cleared rather than kept.
         If IsDate(v_line) Then
-            DateTimePicker2.Text = v_line
+            DateTimePicker2.Value = CDate(v_line)
             設定_dgv.Rows(e.RowIndex).Cells("時效").Value = Format(DateTimePicker2.Value, "yyyy/MM/dd")
         Else
             設定_dgv.Rows(e.RowIndex).Cells("時效").Value = ""

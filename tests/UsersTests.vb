@@ -325,7 +325,7 @@ Namespace Tests
             f.部門權限指定_bt.PerformClick()
             Assert.AreEqual({"業務經理", "門市專員"}, 授權(f))
             Dim r = 列(f.設定_dgv, "職稱", "門市專員")
-            f.設定_dgv.Rows(r).Cells("時效").Value = New Date(2031, 2, 3).ToShortDateString()
+            f.設定_dgv.Rows(r).Cells("時效").Value = "2031-2-3"
             GetType(DataGridView).GetMethod("OnCellEndEdit", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(f.設定_dgv, {New DataGridViewCellEventArgs(5, r)})
             Assert.AreEqual("2031/02/03", f.設定_dgv.Rows(r).Cells("時效").Value)
         End Sub

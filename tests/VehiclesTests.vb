@@ -83,8 +83,9 @@ Namespace Tests
         End Function
 
         <Test>
-        Public Sub 新增_refuses_no_answer_or_a_duplicate_and_numbers_after_the_used_ones()
-            執行("INSERT INTO 車輛銷售控制表 (控制表單號, 狀態, 買入牌照號碼, 買入車主名稱) VALUES (N'CR-20250305-001', N'車輛買賣', N'ABC-123', N'王小明')")
+        Public Sub 新增_refuses_no_answer_or_a_duplicate_and_numbers_after_the_used_ones_and_a_record_opens_after_it()
+            記錄("CR-20250305-001", "車輛買賣", "ABC-123", "王小明")
+            執行("UPDATE 車輛銷售控制表 SET 賣出日期 = N'2025/03/20', 檢測日期 = N'2025/03/10'")
             開啟(True)
             Assert.AreEqual({"未輸入資料!!"}, 新增("", ""))
             Assert.AreEqual({"重複資料!!"}, 新增("ABC-123", "王小明"))
@@ -93,6 +94,8 @@ Namespace Tests
             Assert.AreEqual("CR-20250305-002", f.單號_tb.Text)
             Assert.AreEqual("李四", 值("SELECT 買入車主名稱 FROM 車輛銷售控制表 WHERE 控制表單號 = N'CR-20250305-002' AND 買入牌照號碼 = N'XYZ-9' AND 狀態 = N'車輛買賣'"))
             Assert.IsTrue(f.確認新增_bt.Enabled)
+            事件(f.控制表_dgv, "OnCellClick", 0)
+            Assert.AreEqual({"2025/03/05", "2025/03/20", "2025/03/10"}, {f.買入日期_dtp.Text, f.賣出日期_dtp.Text, f.檢測日期_dtp.Text})
         End Sub
         Private Shared Sub 事件(g As DataGridView, 名稱 As String, 列 As Integer, Optional 欄 As Integer = 1)
             GetType(DataGridView).GetMethod(名稱, BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(g, {New DataGridViewCellEventArgs(欄, 列)})
@@ -145,19 +148,26 @@ Namespace Tests
         End Sub
 
         <Test>
-        Public Sub 查詢_finds_records_by_plate_and_repair_mode_can_show_only_the_unpaid()
+        Public Sub 查詢_finds_records_by_plate_and_repair_mode_can_show_only_the_unpaid_and_新增_starts_unpaid()
             記錄("CR-20250305-001", "保養維修", "ABC-1", "王小明", 0)
             記錄("CR-20250305-002", "保養維修", "XYZ-2", "李四", 500)
             記錄("CR-20250305-003", "車輛買賣", "XYZ-3", "張三")
+            執行("UPDATE 車輛銷售控制表 SET 買入日期 = N'', 檢測日期 = N'2025/06/30' WHERE 控制表單號 = N'CR-20250305-001'")
             開啟(False)
             Assert.AreEqual(2, f.控制表_dgv.Rows.Count)
             操作(Sub() f.查詢_bt.PerformClick(), "XYZ")
             Assert.AreEqual(1, f.控制表_dgv.Rows.Count)
             Assert.AreEqual("XYZ-2", f.控制表_dgv.Rows(0).Cells("車號").Value)
-            操作(Sub() f.查詢_bt.PerformClick(), "")
+            ' A record saved after 新增 from a paid one starts unpaid; records open after 新增 and after an empty date.
+            事件(f.控制表_dgv, "OnCellClick", 0)
+            操作(Sub() f.新增_bt.PerformClick())
+            Assert.AreEqual({"儲存成功!!"}, 操作(Sub() f.確認新增_bt.PerformClick()))
+            事件(f.控制表_dgv, "OnCellClick", 2)
+            Assert.AreEqual("2025/06/30", f.應驗車日_dtp.Text)
+            事件(f.控制表_dgv, "OnCellClick", 1)
+            Assert.AreEqual("2025/03/05", f.入廠日期_dtp.Text)
             f.只顯示未付款_cb.Checked = True
-            Assert.AreEqual(1, f.控制表_dgv.Rows.Count)
-            Assert.AreEqual("ABC-1", f.控制表_dgv.Rows(0).Cells("車號").Value)
+            Assert.AreEqual({"", "ABC-1"}, f.控制表_dgv.Rows.Cast(Of DataGridViewRow).Select(Function(r) r.Cells("車號").Value))
         End Sub
 
         <Test>
