@@ -6,7 +6,7 @@ Namespace RALSATEC
         Friend WithEvents StatusStrip1 As New StatusStrip
         Friend WithEvents 合計_TSSL As New ToolStripStatusLabel
         Friend WithEvents ToolStripProgressBar1 As New ToolStripProgressBar With {.Maximum = 10000}
-        Friend WithEvents 字體_NUD As New NumericUpDown With {.DecimalPlaces = 1, .Increment = 0.1D, .Value = 9, .Width = 60}
+        Friend WithEvents 字體_NUD As New NumericUpDown With {.DecimalPlaces = 1, .Increment = 0.1D, .Value = 9, .MinimumSize = New Size(60, 0)}
 
         Public Sub New()
             Text = "RALSATEC"

@@ -9,6 +9,13 @@ Namespace Tests
             Assert.AreEqual("甲 乙", 已處理字串)
         End Sub
 
+        <Test>
+        Public Sub 設計字型_resolve_to_the_CJK_font()
+            For Each 字型 In {"微軟正黑體", "標楷體", "新細明體"}
+                Assert.AreEqual("WenQuanYi Zen Hei", New Font(字型, 9).Name, 字型)
+            Next
+        End Sub
+
         Private Function 清單(數量 As Integer) As ComboBox
             Dim cb As New ComboBox With {.Text = "原值"}
             For i = 1 To 數量
