@@ -96,6 +96,7 @@ Public Class 文件
         控制表_dgv.Columns(13).Visible = False
         控制表_dgv.Columns(14).Visible = False
         控制表_dgv.Columns("開單人").Visible = False
+        控制表_dgv.PerformLayout()
 
     End Sub
     Private Sub 控制表_dgv_CellClick(sender As Object, e As DataGridViewCellEventArgs) Handles 控制表_dgv.CellClick

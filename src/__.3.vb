@@ -79,6 +79,7 @@ Public Class 疏文
         控制表_dgv.Columns(13).Visible = False
         控制表_dgv.Columns(14).Visible = False
         控制表_dgv.Columns("開單人").Visible = False
+        控制表_dgv.PerformLayout()
     End Sub
     ''' <summary>
     ''' The cell reads below use the same column positions that Set_清單1 sizes and hides. Both must

@@ -159,6 +159,7 @@ Partial Public Class 簽呈
         控制表_dgv.Columns(14).Visible = False
         控制表_dgv.Columns(15).Visible = False
         控制表_dgv.Columns(16).Visible = False
+        控制表_dgv.PerformLayout()
 
 
     End Sub

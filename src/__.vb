@@ -74,6 +74,7 @@ Public Class 公告
         控制表_dgv.Columns(13).Visible = False
         控制表_dgv.Columns(14).Visible = False
         控制表_dgv.Columns("開單人").Visible = False
+        控制表_dgv.PerformLayout()
     End Sub
     Private Sub 控制表_dgv_CellClick(sender As Object, e As DataGridViewCellEventArgs) Handles 控制表_dgv.CellClick
         ' A click on the header row gives -1 and is ignored.

@@ -72,6 +72,7 @@ Partial Public Class 公函
         控制表_dgv.Columns(12).Visible = False
         控制表_dgv.Columns(13).Visible = False
         控制表_dgv.Columns(14).Visible = False
+        控制表_dgv.PerformLayout()
 
 
     End Sub

@@ -28,6 +28,7 @@ Public Class 排序選擇
         控制表_dgv.Columns(3).Visible = False '禁用顯示
         控制表_dgv.Columns(4).Visible = False '禁用顯示
         控制表_dgv.Columns(5).ReadOnly = True '禁止修改
+        控制表_dgv.PerformLayout()
 
     End Sub
 

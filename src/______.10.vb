@@ -95,6 +95,7 @@ Partial Public Class 財務_決算表
         月12_dgv.Columns(9).DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleRight
         月12_dgv.Columns(9).HeaderCell.Style.Alignment = DataGridViewContentAlignment.MiddleRight
         月12_dgv.Columns(9).ReadOnly = True
+        月12_dgv.PerformLayout()
 
         ' These totals are accumulated with Val(current text) + amount, so they must start at "0"
         ' on every reload.

@@ -73,6 +73,7 @@ Public Class 自動點燈系統
         控制表_dgv.Columns(6).Visible = False      '------------------欄位顯示與不顯示
         控制表_dgv.Columns(7).Visible = False      '------------------欄位顯示與不顯示
         控制表_dgv.Columns(9).Visible = False      '------------------欄位顯示與不顯示
+        控制表_dgv.PerformLayout()
         '«««««««««««««««判斷所有點燈記錄（是否有未點燈的）««««««««««««««««««««««««««««««««««««««««««««««««««««««««
         Dim ROW_List As New List(Of Integer)
         For ROW1 As Integer = 0 To 控制表_dgv.Rows.Count - 1
@@ -240,6 +241,7 @@ Public Class 自動點燈系統
         明細表_dgv.Columns("內容").Visible = False    '------------------欄位顯示與不顯示
         明細表_dgv.Columns("非點燈收款").Visible = False    '------------------欄位顯示與不顯示
         明細表_dgv.Columns("金額").Visible = False    '------------------欄位顯示與不顯示
+        明細表_dgv.PerformLayout()
 
         明細表_dgv.Columns("金額").DefaultCellStyle.Format = "#,##0"    '------------------數字千位號
         明細表_dgv.Columns("非點燈收款").DefaultCellStyle.Format = "#,##0"    '------------------數字千位號

@@ -62,6 +62,7 @@ Partial Public Class 財務_決算表
         主表_dgv.Columns(6).ReadOnly = True
         主表_dgv.Columns(7).ReadOnly = True
         主表_dgv.Columns(8).ReadOnly = True
+        主表_dgv.PerformLayout()
 
         ' Totals restart from zero on every reload.
         TextBox61.Text = "0" '資本
@@ -311,6 +312,7 @@ Partial Public Class 財務_決算表
         月1_dgv.Columns(9).HeaderCell.Style.Alignment = DataGridViewContentAlignment.MiddleRight
 
         月1_dgv.Columns(9).ReadOnly = True
+        月1_dgv.PerformLayout()
 
 
         ' Monthly totals restart from zero on every reload.

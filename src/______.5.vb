@@ -96,6 +96,7 @@ Partial Public Class 財務_決算表
         月2_dgv.Columns(9).DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleRight
         月2_dgv.Columns(9).HeaderCell.Style.Alignment = DataGridViewContentAlignment.MiddleRight
         月2_dgv.Columns(9).ReadOnly = True
+        月2_dgv.PerformLayout()
 
         ' The totals are reset because the loop adds onto the current text through Val.
         TextBox5.Text = "0"
@@ -261,6 +262,7 @@ Partial Public Class 財務_決算表
         月3_dgv.Columns(9).DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleRight
         月3_dgv.Columns(9).HeaderCell.Style.Alignment = DataGridViewContentAlignment.MiddleRight
         月3_dgv.Columns(9).ReadOnly = True
+        月3_dgv.PerformLayout()
 
         TextBox9.Text = "0"
         TextBox10.Text = "0"

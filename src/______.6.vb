@@ -83,6 +83,7 @@ Partial Public Class 財務_決算表
         月4_dgv.Columns(9).DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleRight '對齊方式
         月4_dgv.Columns(9).HeaderCell.Style.Alignment = DataGridViewContentAlignment.MiddleRight '對齊方式
         月4_dgv.Columns(9).ReadOnly = True
+        月4_dgv.PerformLayout()
 
         ' The loop adds to the current box text, so every total is reset before it starts.
         TextBox13.Text = "0"
@@ -216,6 +217,7 @@ Partial Public Class 財務_決算表
         月5_dgv.Columns(9).DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleRight '對齊方式
         月5_dgv.Columns(9).HeaderCell.Style.Alignment = DataGridViewContentAlignment.MiddleRight '對齊方式
         月5_dgv.Columns(9).ReadOnly = True
+        月5_dgv.PerformLayout()
 
         TextBox17.Text = "0"
         TextBox18.Text = "0"

@@ -93,6 +93,7 @@ Partial Public Class 財務_決算表
         月6_dgv.Columns(9).DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleRight
         月6_dgv.Columns(9).HeaderCell.Style.Alignment = DataGridViewContentAlignment.MiddleRight
         月6_dgv.Columns(9).ReadOnly = True
+        月6_dgv.PerformLayout()
 
         ' The loop adds onto Val of the current text, so the totals must be reset first or a
         ' refresh would add to the previous figures.
@@ -263,6 +264,7 @@ Partial Public Class 財務_決算表
         月7_dgv.Columns(9).DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleRight
         月7_dgv.Columns(9).HeaderCell.Style.Alignment = DataGridViewContentAlignment.MiddleRight
         月7_dgv.Columns(9).ReadOnly = True
+        月7_dgv.PerformLayout()
 
         ' July uses its own boxes in a different order: 35 capital, 34 revenue, 33 expenditure, 31
         ' prior balance, 94 current assets, 32 closing, 70 net change.

@@ -107,6 +107,7 @@ Partial Public Class 財務_決算表
         月8_dgv.Columns(9).DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleRight '靠右
         月8_dgv.Columns(9).HeaderCell.Style.Alignment = DataGridViewContentAlignment.MiddleRight '靠右
         月8_dgv.Columns(9).ReadOnly = True
+        月8_dgv.PerformLayout()
 
         ' The loop adds to the current text, so every total starts again from 0 on each load.
         TextBox36.Text = "0"
@@ -285,6 +286,7 @@ Partial Public Class 財務_決算表
         月9_dgv.Columns(9).DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleRight '靠右
         月9_dgv.Columns(9).HeaderCell.Style.Alignment = DataGridViewContentAlignment.MiddleRight '靠右
         月9_dgv.Columns(9).ReadOnly = True
+        月9_dgv.PerformLayout()
 
         TextBox41.Text = "0"
         TextBox42.Text = "0"

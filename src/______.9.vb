@@ -109,6 +109,7 @@ Partial Public Class 財務_決算表
         月10_dgv.Columns(9).DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleRight
         月10_dgv.Columns(9).HeaderCell.Style.Alignment = System.Windows.Forms.DataGridViewContentAlignment.MiddleRight
         月10_dgv.Columns(9).ReadOnly = True
+        月10_dgv.PerformLayout()
 
         ' The loop adds into these boxes, so they restart from zero on every load.
         TextBox46.Text = "0"
@@ -258,6 +259,7 @@ Partial Public Class 財務_決算表
         月11_dgv.Columns(9).DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleRight
         月11_dgv.Columns(9).HeaderCell.Style.Alignment = System.Windows.Forms.DataGridViewContentAlignment.MiddleRight
         月11_dgv.Columns(9).ReadOnly = True
+        月11_dgv.PerformLayout()
 
         TextBox51.Text = "0"
         TextBox52.Text = "0"

@@ -90,6 +90,7 @@ Namespace Tests
             Assert.AreEqual({"儲存成功!!"}, 按(f.儲存_bt))
             Dim 列 = 查("SELECT 文件類型, 開單人, 主旨, 選擇日期, 已作廢 FROM 簽呈控制表").Rows(0)
             Assert.AreEqual({"公告", "王小明", "停水通知", "113/05/07", False}, 列.ItemArray)
+            Assert.Greater(f.控制表_dgv.Columns.Cast(Of DataGridViewColumn).Where(Function(c) c.Visible).Sum(Function(c) c.Width), f.控制表_dgv.Width * 0.7)
             Assert.AreEqual(1, f.控制表_dgv.Rows.Count)
             搜尋(f.查詢_tb, "水通")
             Assert.AreEqual(1, f.控制表_dgv.Rows.Count)

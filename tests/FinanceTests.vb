@@ -110,6 +110,7 @@ Namespace Tests
                             {值(f, "TextBox6"), 值(f, "TextBox7"), 值(f, "TextBox29"), 值(f, "TextBox8"), 值(f, "TextBox87"), 值(f, "TextBox75")})
             f.年份_cb.Text = "2023"
             Assert.AreEqual({"0 ", "0 "}, {值(f, "TextBox62"), 值(f, "TextBox2")})
+            Assert.Greater(f.月1_dgv.Columns.Cast(Of DataGridViewColumn).Where(Function(c) c.Visible).Sum(Function(c) c.Width), f.月1_dgv.Width * 0.7)
         End Sub
 
         <Test>
