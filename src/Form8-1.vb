@@ -714,11 +714,15 @@ Partial Public Class 感謝狀
             End If
         ElseIf length = 13 Then
             大寫金額字符串 = (大寫(第(1)) & 兆)
-            大寫金額字符串 = 大寫金額字符串 & 大寫(第(2)) & 仟
+            If 第(2) <> "0" Then
+                大寫金額字符串 = 大寫金額字符串 & 大寫(第(2)) & 仟
+            ElseIf 第(3) <> "0" Then
+                大寫金額字符串 = 大寫金額字符串 & 零
+            End If
             ' For thirteen digits, 第(1) carries 兆, and 第(3) to 第(5) are the hundreds, tens and
-            ' ones of the 億 group. 億 is appended in every case here.
+            ' ones of the 億 group. 億 is appended unless 第(2) to 第(5) are all zero.
             If 第(3) = "0" And 第(4) = "0" And 第(5) = "0" Then
-                大寫金額字符串 = 大寫金額字符串 & 億
+                If 第(2) <> "0" Then 大寫金額字符串 = 大寫金額字符串 & 億
             ElseIf 第(3) = "0" And 第(4) = "0" And 第(5) <> "0" Then
                 大寫金額字符串 = 大寫金額字符串 & 零 & 大寫(第(5)) & 億
             ElseIf 第(3) = "0" And 第(4) <> "0" And 第(5) <> "0" Then
@@ -812,11 +816,15 @@ Partial Public Class 感謝狀
             Else
                 大寫金額字符串 = (大寫(第(1)) & 拾 & 大寫(第(2)) & 兆)
             End If
-            大寫金額字符串 = 大寫金額字符串 & 大寫(第(3)) & 仟
+            If 第(3) <> "0" Then
+                大寫金額字符串 = 大寫金額字符串 & 大寫(第(3)) & 仟
+            ElseIf 第(4) <> "0" Then
+                大寫金額字符串 = 大寫金額字符串 & 零
+            End If
 
-            ' The 億 group continues with 第(4) to 第(6), and 億 is appended in every case.
+            ' The 億 group continues with 第(4) to 第(6), and 億 is appended unless 第(3) to 第(6) are all zero.
             If 第(4) = "0" And 第(5) = "0" And 第(6) = "0" Then
-                大寫金額字符串 = 大寫金額字符串 & 億
+                If 第(3) <> "0" Then 大寫金額字符串 = 大寫金額字符串 & 億
             ElseIf 第(4) = "0" And 第(5) = "0" And 第(6) <> "0" Then
                 大寫金額字符串 = 大寫金額字符串 & 零 & 大寫(第(6)) & 億
             ElseIf 第(4) = "0" And 第(5) <> "0" And 第(6) <> "0" Then
