@@ -6,8 +6,10 @@ Module SQL_連線狀態模組2
     Private BgWorker2 As New BackgroundWorker
     Private bConnect As Boolean
     Private ServerIP As String
+    Private connTimeout As Integer
 
     Public Function ConnectTest2(ByVal varServerIP As String, Optional ByVal varTimeout As Decimal = 1) As Boolean
+        RemoveHandler BgWorker2.DoWork, AddressOf BgWorker2_DoWork
         AddHandler BgWorker2.DoWork, AddressOf BgWorker2_DoWork
 
         If BgWorker2.CancellationPending Then BgWorker2.CancelAsync()
@@ -18,6 +20,7 @@ Module SQL_連線狀態模組2
             ' it.
             ServerIP = varServerIP
             If varTimeout <= 0 Then varTimeout = 3
+            connTimeout = CInt(Math.Ceiling(varTimeout))
             ' Polls every 100 ms, so the count is seconds × 10, truncated. 1 gives 10 polls and
             ' 0.25 gives 2. Under 0.1 no poll runs and False is returned.
             Dim iTimeout As Integer = CInt(Int(varTimeout * 10))
@@ -51,19 +54,17 @@ Module SQL_連線狀態模組2
         ' Any address whose first three characters are 106 gets a fixed catalog and the other
         ' password.
         If Left(ServerIP, 3) = "106" Then
-            ' Connection Timeout=0 lets Open wait without limit, so only the polling loop bounds
-            ' the caller's wait.
-            SqlConn2.ConnectionString = "Data Source=" & ServerIP & ";Initial Catalog=" & "GARLATO-ERP-SYS" & ";Persist Security Info=True;User ID=<db-user>;Password=<db-password>;Max pool size = 200;Connection Timeout=0"
+            ' Open gives up after the caller's timeout, rounded up to whole seconds.
+            SqlConn2.ConnectionString = "Data Source=" & ServerIP & ";Initial Catalog=" & "GARLATO-ERP-SYS" & ";Persist Security Info=True;User ID=<db-user>;Password=<db-password>;Max pool size = 200;Connection Timeout=" & connTimeout
         Else
-            SqlConn2.ConnectionString = "Data Source=" & ServerIP & ";Initial Catalog=" & DataBase & ";Persist Security Info=True;User ID=<db-user>;Password=<db-password-2>;Max pool size = 200;Connection Timeout=0"
+            SqlConn2.ConnectionString = "Data Source=" & ServerIP & ";Initial Catalog=" & DataBase & ";Persist Security Info=True;User ID=<db-user>;Password=<db-password-2>;Max pool size = 200;Connection Timeout=" & connTimeout
         End If
         Try
             SqlConn2.Open()
             SqlConn2.Close()
+            bConnect = True
         Catch MsqlEx2 As Exception
 
-        Finally
-            bConnect = True
         End Try
     End Function
 End Module
