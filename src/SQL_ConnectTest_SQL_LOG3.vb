@@ -6,9 +6,11 @@ Module SQL_連線狀態模組3
     Private BgWorker3 As New BackgroundWorker
     Private bConnect As Boolean
     Private ServerIP As String
+    Private connTimeout As Integer
     Private bClosingForm As Boolean = False
 
     Public Function ConnectTest3(ByVal varServerIP As String, Optional ByVal varTimeout As Decimal = 1) As Boolean
+        RemoveHandler BgWorker3.DoWork, AddressOf BgWorker3_DoWork
         AddHandler BgWorker3.DoWork, AddressOf BgWorker3_DoWork
 
         If BgWorker3.CancellationPending Then BgWorker3.CancelAsync()
@@ -20,6 +22,7 @@ Module SQL_連線狀態模組3
             ' A zero or negative timeout falls back to 2 seconds, which is 20 polls of 100 ms. A
             ' value of 0.05 truncates to no polls and returns False.
             If varTimeout <= 0 Then varTimeout = 2
+            connTimeout = CInt(Math.Ceiling(varTimeout))
             Dim iTimeout As Integer = CInt(Int(varTimeout * 10))
             Dim iLoop As Integer
             ' Cleared before the worker starts so a result from an earlier check is not read as
@@ -49,14 +52,13 @@ Module SQL_連線狀態模組3
 
     Private Function ConnectMSSQLServer() As Boolean
         Dim SqlConn3 As SqlConnection = New SqlConnection
-        SqlConn3.ConnectionString = "Data Source=" & ServerIP & ";Initial Catalog=" & "SOLDAFEN-ERP-SYS" & ";Persist Security Info=True;User ID=<db-user>;Password=<db-password>;Max pool size = 200;Connection Timeout=0"
+        SqlConn3.ConnectionString = "Data Source=" & ServerIP & ";Initial Catalog=" & "SOLDAFEN-ERP-SYS" & ";Persist Security Info=True;User ID=<db-user>;Password=<db-password>;Max pool size = 200;Connection Timeout=" & connTimeout
         Try
             SqlConn3.Open()
             SqlConn3.Close()
+            bConnect = True
         Catch MsqlEx2 As Exception
 
-        Finally
-            bConnect = True
         End Try
     End Function
 End Module
