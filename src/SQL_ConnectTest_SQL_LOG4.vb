@@ -6,12 +6,14 @@ Module SQL_連線狀態模組4
     Private BgWorker4 As New BackgroundWorker
     Private bConnect As Boolean
     Private ServerIP As String
+    Private connTimeout As Integer
 
     ''' <summary>
     ''' Blocks the calling thread for up to the timeout. The result is True as soon as the worker
     ''' sets bConnect.
     ''' </summary>
     Public Function ConnectTest4(ByVal varServerIP As String, Optional ByVal varTimeout As Decimal = 1) As Boolean
+        RemoveHandler BgWorker4.DoWork, AddressOf BgWorker4_DoWork
         AddHandler BgWorker4.DoWork, AddressOf BgWorker4_DoWork
 
         If BgWorker4.CancellationPending Then BgWorker4.CancelAsync()
@@ -20,6 +22,7 @@ Module SQL_連線狀態模組4
             If varServerIP = "" Then Exit Function
             ServerIP = varServerIP
             If varTimeout <= 0 Then varTimeout = 2
+            connTimeout = CInt(Math.Ceiling(varTimeout))
             ' Polls run every 100 ms, so the count is seconds × 10, truncated. The default 1 gives
             ' 10 polls and 1.55 gives 15.
             Dim iTimeout As Integer = CInt(Int(varTimeout * 10))
@@ -51,14 +54,13 @@ Module SQL_連線狀態模組4
 
     Private Function ConnectMSSQLServer() As Boolean
         Dim SqlConn4 As SqlConnection = New SqlConnection
-        SqlConn4.ConnectionString = "Data Source=" & ServerIP & ";Initial Catalog=" & "SOLDAFEN-ERP-SYS" & ";Persist Security Info=True;User ID=<db-user>;Password=<db-password>;Max pool size = 200;Connection Timeout=0"
+        SqlConn4.ConnectionString = "Data Source=" & ServerIP & ";Initial Catalog=" & "SOLDAFEN-ERP-SYS" & ";Persist Security Info=True;User ID=<db-user>;Password=<db-password>;Max pool size = 200;Connection Timeout=" & connTimeout
         Try
             SqlConn4.Open()
             SqlConn4.Close()
+            bConnect = True
         Catch MsqlEx2 As Exception
 
-        Finally
-            bConnect = True
         End Try
     End Function
 End Module
