@@ -66,7 +66,7 @@ Module SQL_跨界面共用
 
         ConnOpen()
         ' "1", "2", "9" and "Y" list codes starting with that character. "3" lists codes not
-        ' starting with 2, 9 or Y. Any other value leaves SQL1 as it was.
+        ' starting with 2, 9 or Y. Any other value lists no codes.
         If PA3 = "" Then
             SQL1 = "SELECT 供應商編碼, 供應商簡稱 FROM   供應商資料表 WHERE 停用 = 0 ORDER BY   供應商編碼"
         ElseIf PA3 = "1" Or PA3 = "2" Or PA3 = "9" Or PA3 = "Y" Then
@@ -77,6 +77,8 @@ Module SQL_跨界面共用
         ElseIf PA3 = "3" Then
             SQL1 = "SELECT  供應商編碼, 供應商簡稱 FROM   供應商資料表
                     WHERE  (供應商編碼 NOT LIKE N'2%')  AND (供應商編碼 NOT LIKE N'9%')  AND (供應商編碼 NOT LIKE N'Y%')  AND (停用 = 0)  ORDER BY   供應商編碼"
+        Else
+            SQL1 = "SELECT 供應商編碼, 供應商簡稱 FROM   供應商資料表 WHERE 1 = 0"
         End If
         CmdSet_For_dr()
 
