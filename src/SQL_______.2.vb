@@ -44,7 +44,7 @@ Module SQL_倉儲管理系統
     End Sub
     Friend Sub SQL_物料檔案_圖片修改()
         Call ConnOpen()
-        SQL1 = "UPDATE 物料資料庫 SET 是否有圖 = N'1', 圖片 = BULKCOLUMN FROM OPENROWSET ( BULK '" & SqlText(FTP物理位置 & AA(1) & "\" & 物料資料庫.檔案名稱_tb.Text) & "', SINGLE_BLOB) AS EMPLOYEEPICTURE 
+        SQL1 = "UPDATE 物料資料庫 SET 是否有圖 = N'1', 圖片 = BULKCOLUMN FROM OPENROWSET ( BULK '" & SqlText(FTP物理位置 & AA(1) & "\" & System.IO.Path.GetFileName(Replace(物料資料庫.檔案名稱_tb.Text, "\", "/"))) & "', SINGLE_BLOB) AS EMPLOYEEPICTURE 
                 WHERE (料號 LIKE N'" & SqlText(物料資料庫.料號_tb.Text) & "')"
         Call CmdSet_For_dr()
 
