@@ -719,7 +719,9 @@ Module SQL_採購管理系統
                             請購單明細表.群組原則 AS 料號原則, 請購單明細表.料號, MIVETRO-GPS-ERP-SYS.dbo.物料規格表.圖檔編號, 
                             請購單明細表.已採購 AS [" & 表頭(28) & "], 請購單明細表.項次, 請購單明細表.請購單號 AS [KEY],
                             採購單明細表.單價 AS OUP, 請購單明細表.請購單號 AS [SP%] " & 低網 & "
-                    FROM    請購單明細表 INNER JOIN
+                    FROM    請購單明細表 LEFT OUTER JOIN
+                            採購單明細表 ON 請購單明細表.項次 = 採購單明細表.項次 AND 
+                            請購單明細表.請購單號 = 採購單明細表.請購單號 INNER JOIN
                             MIVETRO-GPS-ERP-SYS.dbo.物料圖庫 ON 請購單明細表.群組碼 = MIVETRO-GPS-ERP-SYS.dbo.物料圖庫.群組碼 AND 
                             請購單明細表.群組原則 = MIVETRO-GPS-ERP-SYS.dbo.物料圖庫.料號原則 INNER JOIN
                             MIVETRO-GPS-ERP-SYS.dbo.物料編碼庫 ON 請購單明細表.群組碼 = MIVETRO-GPS-ERP-SYS.dbo.物料編碼庫.群組碼 AND 
