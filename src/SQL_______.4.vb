@@ -1,5 +1,11 @@
 Namespace RALSATEC
 Module SQL_業務管理系統
+    Private Function SqlText(s As String) As String
+        Return If(s, "").Replace("'", "''")
+    End Function
+    Private Function SqlLike(s As String) As String
+        Return SqlText(s).Replace("[", "[[]").Replace("%", "[%]").Replace("_", "[_]")
+    End Function
 #Region "客戶資料表"
     '客戶資料表查詢
     Friend Sub SQL_客戶資料表_清單()
@@ -7,9 +13,9 @@ Module SQL_業務管理系統
         If PA = "" Then
             SQL2 = ""
         Else
-            SQL2 = " WHERE 簡稱 LIKE N'%" & PA & "%' OR 客戶名稱 LIKE N'%" & PA & "%' OR 公司電話 LIKE N'%" & PA & "%' OR 地址 LIKE N'%" & PA & "%' OR 負責人 LIKE N'%" & PA & "%' OR 
-                           負責人電話 LIKE N'%" & PA & "%' OR 聯繫人1 LIKE N'%" & PA & "%' OR 聯繫人1電話 LIKE N'%" & PA & "%' OR 聯繫人1郵件 LIKE N'%" & PA & "%' OR 聯繫人2 LIKE N'%" & PA & "%' OR 
-                           聯繫人2電話 LIKE N'%" & PA & "%' OR 聯繫人2郵件 LIKE N'%" & PA & "%' OR 客戶車號 LIKE N'%" & PA & "%'"
+            SQL2 = " WHERE 簡稱 LIKE N'%" & SqlText(PA) & "%' OR 客戶名稱 LIKE N'%" & SqlText(PA) & "%' OR 公司電話 LIKE N'%" & SqlText(PA) & "%' OR 地址 LIKE N'%" & SqlText(PA) & "%' OR 負責人 LIKE N'%" & SqlText(PA) & "%' OR 
+                           負責人電話 LIKE N'%" & SqlText(PA) & "%' OR 聯繫人1 LIKE N'%" & SqlText(PA) & "%' OR 聯繫人1電話 LIKE N'%" & SqlText(PA) & "%' OR 聯繫人1郵件 LIKE N'%" & SqlText(PA) & "%' OR 聯繫人2 LIKE N'%" & SqlText(PA) & "%' OR 
+                           聯繫人2電話 LIKE N'%" & SqlText(PA) & "%' OR 聯繫人2郵件 LIKE N'%" & SqlText(PA) & "%' OR 客戶車號 LIKE N'%" & SqlText(PA) & "%'"
         End If
         SQL1 = "SELECT  簡稱 AS [NO.], 簡稱 AS [" & 表頭(50) & "], 客戶名稱 AS [" & 表頭(51) & "], 公司電話 AS [" & 表頭(53) & "], 地址 AS [" & 表頭(52) & "], 負責人 AS [" & 表頭(145) & "], 
                         負責人電話 AS [" & 表頭(146) & "], 聯繫人1 AS [" & 表頭(59) & "], 聯繫人1電話 AS [" & 表頭(147) & "], 聯繫人1郵件 AS [" & 表頭(148) & "], 聯繫人2 AS [" & 表頭(60) & "], 
@@ -56,29 +62,29 @@ Module SQL_業務管理系統
     Friend Sub SQL_客戶資料表_新增()
         ConnOpen()
         SQL1 = "INSERT INTO 客戶資料表 (流水號, 簡稱, 客戶名稱, 公司電話, 地址, 負責人, 負責人電話, 聯繫人1, 聯繫人1電話, 聯繫人1郵件, 聯繫人2, 聯繫人2電話, 聯繫人2郵件,客戶車號) 
-                VALUES (N'" & 客戶資料表.供應商編號_tb.Text & "', N'" + 客戶資料表.客戶簡稱_cb.Text + "', N'" & 客戶資料表.客戶名稱_tb.Text & "', N'" & 客戶資料表.電話1_tb.Text & "', 
-                        N'" & 客戶資料表.地址_tb.Text & "', N'" & 客戶資料表.負責人_tb.Text & "', N'" & 客戶資料表.負責人電話_tb.Text & "', N'" & 客戶資料表.聯繫人1_tb.Text & "', 
-                        N'" & 客戶資料表.聯繫電話1_tb.Text & "', N'" & 客戶資料表.信箱1_tb.Text & "', N'" & 客戶資料表.聯繫人2_tb.Text & "', N'" & 客戶資料表.聯繫電話2_tb.Text & "', 
-                        N'" & 客戶資料表.信箱2_tb.Text & "', N'" & 客戶資料表.客戶車號_tb.Text & "')"
+                VALUES (N'" & SqlText(客戶資料表.供應商編號_tb.Text) & "', N'" + SqlText(客戶資料表.客戶簡稱_cb.Text) + "', N'" & SqlText(客戶資料表.客戶名稱_tb.Text) & "', N'" & SqlText(客戶資料表.電話1_tb.Text) & "', 
+                        N'" & SqlText(客戶資料表.地址_tb.Text) & "', N'" & SqlText(客戶資料表.負責人_tb.Text) & "', N'" & SqlText(客戶資料表.負責人電話_tb.Text) & "', N'" & SqlText(客戶資料表.聯繫人1_tb.Text) & "', 
+                        N'" & SqlText(客戶資料表.聯繫電話1_tb.Text) & "', N'" & SqlText(客戶資料表.信箱1_tb.Text) & "', N'" & SqlText(客戶資料表.聯繫人2_tb.Text) & "', N'" & SqlText(客戶資料表.聯繫電話2_tb.Text) & "', 
+                        N'" & SqlText(客戶資料表.信箱2_tb.Text) & "', N'" & SqlText(客戶資料表.客戶車號_tb.Text) & "')"
         Call CmdSet_For_dr()
     End Sub
     '客戶資料表修改
     Friend Sub SQL_客戶資料表_修改()
         ConnOpen()
-        SQL1 = "UPDATE 客戶資料表 SET 簡稱 = N'" & 客戶資料表.客戶簡稱_cb.Text & "', 客戶名稱 = N'" & 客戶資料表.客戶名稱_tb.Text & "', 
-                                        地址 = N'" & 客戶資料表.地址_tb.Text & "', 公司電話 = N'" & 客戶資料表.電話1_tb.Text & "', 
-                                        負責人 = N'" & 客戶資料表.負責人_tb.Text & "', 負責人電話 = N'" & 客戶資料表.負責人電話_tb.Text & "', 
-                                        聯繫人1 = N'" & 客戶資料表.聯繫人1_tb.Text & "', 聯繫人2 = N'" & 客戶資料表.聯繫人2_tb.Text & "', 
-                                        聯繫人1電話 = N'" & 客戶資料表.聯繫電話1_tb.Text & "', 聯繫人2電話 = N'" & 客戶資料表.聯繫電話2_tb.Text & "', 
-                                        聯繫人1郵件 = N'" & 客戶資料表.信箱1_tb.Text & "', 聯繫人2郵件 = N'" & 客戶資料表.信箱2_tb.Text & "' , 
-                                        客戶車號 = N'" & 客戶資料表.客戶車號_tb.Text & "'
-                 WHERE (流水號 = N'" & 客戶資料表.供應商編號_tb.Text & "')"
+        SQL1 = "UPDATE 客戶資料表 SET 簡稱 = N'" & SqlText(客戶資料表.客戶簡稱_cb.Text) & "', 客戶名稱 = N'" & SqlText(客戶資料表.客戶名稱_tb.Text) & "', 
+                                        地址 = N'" & SqlText(客戶資料表.地址_tb.Text) & "', 公司電話 = N'" & SqlText(客戶資料表.電話1_tb.Text) & "', 
+                                        負責人 = N'" & SqlText(客戶資料表.負責人_tb.Text) & "', 負責人電話 = N'" & SqlText(客戶資料表.負責人電話_tb.Text) & "', 
+                                        聯繫人1 = N'" & SqlText(客戶資料表.聯繫人1_tb.Text) & "', 聯繫人2 = N'" & SqlText(客戶資料表.聯繫人2_tb.Text) & "', 
+                                        聯繫人1電話 = N'" & SqlText(客戶資料表.聯繫電話1_tb.Text) & "', 聯繫人2電話 = N'" & SqlText(客戶資料表.聯繫電話2_tb.Text) & "', 
+                                        聯繫人1郵件 = N'" & SqlText(客戶資料表.信箱1_tb.Text) & "', 聯繫人2郵件 = N'" & SqlText(客戶資料表.信箱2_tb.Text) & "' , 
+                                        客戶車號 = N'" & SqlText(客戶資料表.客戶車號_tb.Text) & "'
+                 WHERE (流水號 = N'" & SqlText(客戶資料表.供應商編號_tb.Text) & "')"
         Call CmdSet_For_dr()
     End Sub
     '客戶資料表刪除
     Friend Sub SQL_客戶資料表_刪除()
         ConnOpen()
-        SQL1 = "DELETE FROM 客戶資料表 WHERE (流水號 = N'" & 客戶資料表.供應商編號_tb.Text & "')"
+        SQL1 = "DELETE FROM 客戶資料表 WHERE (流水號 = N'" & SqlText(客戶資料表.供應商編號_tb.Text) & "')"
         Call CmdSet_For_dr()
     End Sub
 #End Region
@@ -138,15 +144,15 @@ Module SQL_業務管理系統
     '車輛銷售控制表重複查詢
     Friend Sub SQL_車輛銷售管理_重複查詢()
         ConnOpen()
-        SQL1 = "SELECT *  FROM 車輛銷售控制表 WHERE ( 買入牌照號碼 LIKE N'" & 車輛銷售管理.買入牌照號碼_tb.Text & "'
-                              AND  買入車主名稱 LIKE N'" & 車輛銷售管理.買入車主名稱_tb.Text & "') AND 狀態 = N'車輛買賣'"
+        SQL1 = "SELECT *  FROM 車輛銷售控制表 WHERE ( 買入牌照號碼 LIKE N'" & SqlText(車輛銷售管理.買入牌照號碼_tb.Text) & "'
+                              AND  買入車主名稱 LIKE N'" & SqlText(車輛銷售管理.買入車主名稱_tb.Text) & "') AND 狀態 = N'車輛買賣'"
         Call CmdSet_For_dr()
     End Sub
     '車輛銷售控制表新增
     Friend Sub SQL_車輛銷售管理_控制表新增()
         ConnOpen()
         If 車廠型態 = True Then
-            SQL1 = "INSERT INTO 車輛銷售控制表 (控制表單號,狀態,買入進價,買入車主地址,買入車主名稱,買入牌照號碼) VALUES (N'" & PA & "',N'" & 狀態 & "',0,N'',N'" & 車輛銷售管理.買入車主名稱_tb.Text & "',N'" & 車輛銷售管理.買入牌照號碼_tb.Text & "')"
+            SQL1 = "INSERT INTO 車輛銷售控制表 (控制表單號,狀態,買入進價,買入車主地址,買入車主名稱,買入牌照號碼) VALUES (N'" & PA & "',N'" & 狀態 & "',0,N'',N'" & SqlText(車輛銷售管理.買入車主名稱_tb.Text) & "',N'" & SqlText(車輛銷售管理.買入牌照號碼_tb.Text) & "')"
         Else
             SQL1 = "INSERT INTO 車輛銷售控制表 (控制表單號,狀態,買入進價,買入車主地址) VALUES (N'" & PA & "',N'" & 狀態 & "',0,N'')"
         End If
@@ -188,44 +194,44 @@ Module SQL_業務管理系統
     Friend Sub SQL_車輛銷售管理_控制表修改()
         ConnOpen()
         If 車廠型態 = True Then
-            SQL1 = "UPDATE 車輛銷售控制表 SET 廠牌 = N'" & 車輛銷售管理.廠牌_tb.Text & "', 年份型式 = N'" & 車輛銷售管理.年分_tb.Text & "', 
-                                        引擎號碼 = N'" & 車輛銷售管理.引擎_tb.Text & "', 買入日期 = N'" & 車輛銷售管理.買入日期_dtp.Text & "', 
-                                        買入牌照號碼 = N'" & 車輛銷售管理.買入牌照號碼_tb.Text & "', 買入顏色 = N'" & 車輛銷售管理.買入顏色_tb.Text & "', 
-                                        買入車主名稱 = N'" & 車輛銷售管理.買入車主名稱_tb.Text & "', 買入車主電話 = N'" & 車輛銷售管理.買入車主電話_tb.Text & "', 
-                                        買入車主地址 = N'" & 車輛銷售管理.買入車主地址_tb.Text & "', 買入進價 = N'" & 車輛銷售管理.進價_tb.Text & "', 
-                                        買入經手人 = N'" & 車輛銷售管理.買入經手人_tb.Text & "', 賣出日期 = N'" & 車輛銷售管理.賣出日期_dtp.Text & "', 
-                                        賣出牌照號碼  = N'" & 車輛銷售管理.賣出牌照號碼_tb.Text & "', 賣出顏色 = N'" & 車輛銷售管理.賣出顏色_tb.Text & "', 
-                                        賣出車主名稱 = N'" & 車輛銷售管理.賣出車主名稱_tb.Text & "', 賣出車主電話 = N'" & 車輛銷售管理.賣出車主電話_tb.Text & "', 
-                                        賣出車主地址 = N'" & 車輛銷售管理.賣出車主地址_tb.Text & "', 賣出售價 = N'" & 車輛銷售管理.售價_tb.Text & "', 
-                                        賣出經手人 = N'" & 車輛銷售管理.賣出經手人_tb.Text & "', 備註 = N'" & 車輛銷售管理.備註_tb.Text & "', 
-                                        檢測日期 = N'" & 車輛銷售管理.檢測日期_dtp.Text & "', 買入總成本 = N'" & 車輛銷售管理.利潤率.Value & "',
-                                        已交車 = N'" & 車輛銷售管理.已交車_cb.Checked & "',進廠里程 = N'" & 車輛銷售管理.進廠里程_tb.Text & "',
-                                        出廠里程 = N'" & 車輛銷售管理.出廠里程_tb.Text & "'
-                 WHERE (控制表單號 = N'" & 車輛銷售管理.單號_tb.Text & "')"
+            SQL1 = "UPDATE 車輛銷售控制表 SET 廠牌 = N'" & SqlText(車輛銷售管理.廠牌_tb.Text) & "', 年份型式 = N'" & SqlText(車輛銷售管理.年分_tb.Text) & "', 
+                                        引擎號碼 = N'" & SqlText(車輛銷售管理.引擎_tb.Text) & "', 買入日期 = N'" & SqlText(車輛銷售管理.買入日期_dtp.Text) & "', 
+                                        買入牌照號碼 = N'" & SqlText(車輛銷售管理.買入牌照號碼_tb.Text) & "', 買入顏色 = N'" & SqlText(車輛銷售管理.買入顏色_tb.Text) & "', 
+                                        買入車主名稱 = N'" & SqlText(車輛銷售管理.買入車主名稱_tb.Text) & "', 買入車主電話 = N'" & SqlText(車輛銷售管理.買入車主電話_tb.Text) & "', 
+                                        買入車主地址 = N'" & SqlText(車輛銷售管理.買入車主地址_tb.Text) & "', 買入進價 = N'" & SqlText(車輛銷售管理.進價_tb.Text) & "', 
+                                        買入經手人 = N'" & SqlText(車輛銷售管理.買入經手人_tb.Text) & "', 賣出日期 = N'" & SqlText(車輛銷售管理.賣出日期_dtp.Text) & "', 
+                                        賣出牌照號碼  = N'" & SqlText(車輛銷售管理.賣出牌照號碼_tb.Text) & "', 賣出顏色 = N'" & SqlText(車輛銷售管理.賣出顏色_tb.Text) & "', 
+                                        賣出車主名稱 = N'" & SqlText(車輛銷售管理.賣出車主名稱_tb.Text) & "', 賣出車主電話 = N'" & SqlText(車輛銷售管理.賣出車主電話_tb.Text) & "', 
+                                        賣出車主地址 = N'" & SqlText(車輛銷售管理.賣出車主地址_tb.Text) & "', 賣出售價 = N'" & SqlText(車輛銷售管理.售價_tb.Text) & "', 
+                                        賣出經手人 = N'" & SqlText(車輛銷售管理.賣出經手人_tb.Text) & "', 備註 = N'" & SqlText(車輛銷售管理.備註_tb.Text) & "', 
+                                        檢測日期 = N'" & SqlText(車輛銷售管理.檢測日期_dtp.Text) & "', 買入總成本 = N'" & 車輛銷售管理.利潤率.Value & "',
+                                        已交車 = N'" & 車輛銷售管理.已交車_cb.Checked & "',進廠里程 = N'" & SqlText(車輛銷售管理.進廠里程_tb.Text) & "',
+                                        出廠里程 = N'" & SqlText(車輛銷售管理.出廠里程_tb.Text) & "'
+                 WHERE (控制表單號 = N'" & SqlText(車輛銷售管理.單號_tb.Text) & "')"
         Else
-            SQL1 = "UPDATE 車輛銷售控制表 SET 廠牌 = N'" & 車輛銷售管理.車型_tb.Text & "', 年份型式 = N'" & 車輛銷售管理.年_tb.Text & "', 
-                                        引擎號碼 = N'" & 車輛銷售管理.引擎號碼1_tb.Text & "', 買入日期 = N'" & 車輛銷售管理.入廠日期_dtp.Text & "', 
-                                        買入牌照號碼 = N'" & 車輛銷售管理.車號_tb.Text & "', 買入顏色 = N'" & 車輛銷售管理.輪胎尺寸_tb.Text & "', 
-                                        買入車主名稱 = N'" & 車輛銷售管理.車主名稱_tb.Text & "', 買入車主電話 = N'" & 車輛銷售管理.電話_tb.Text & "', 
-                                        買入車主地址 = N'" & 車輛銷售管理.地址_tb.Text & "', 買入進價 = N'" & 車輛銷售管理.全部_tb.Text & "', 
-                                        買入經手人 = N'" & 車輛銷售管理.出險公司_tb.Text & "', 賣出日期 = N'', 
+            SQL1 = "UPDATE 車輛銷售控制表 SET 廠牌 = N'" & SqlText(車輛銷售管理.車型_tb.Text) & "', 年份型式 = N'" & SqlText(車輛銷售管理.年_tb.Text) & "', 
+                                        引擎號碼 = N'" & SqlText(車輛銷售管理.引擎號碼1_tb.Text) & "', 買入日期 = N'" & SqlText(車輛銷售管理.入廠日期_dtp.Text) & "', 
+                                        買入牌照號碼 = N'" & SqlText(車輛銷售管理.車號_tb.Text) & "', 買入顏色 = N'" & SqlText(車輛銷售管理.輪胎尺寸_tb.Text) & "', 
+                                        買入車主名稱 = N'" & SqlText(車輛銷售管理.車主名稱_tb.Text) & "', 買入車主電話 = N'" & SqlText(車輛銷售管理.電話_tb.Text) & "', 
+                                        買入車主地址 = N'" & SqlText(車輛銷售管理.地址_tb.Text) & "', 買入進價 = N'" & SqlText(車輛銷售管理.全部_tb.Text) & "', 
+                                        買入經手人 = N'" & SqlText(車輛銷售管理.出險公司_tb.Text) & "', 賣出日期 = N'', 
                                         賣出牌照號碼  = N'', 賣出顏色 = N'', 
                                         賣出車主名稱 = N'', 賣出車主電話 = N'', 
-                                        賣出車主地址 = N'" & 車輛銷售管理.賒帳_tb.Text & "', 賣出售價 = N'" & 車輛銷售管理.現金_tb.Text & "', 
+                                        賣出車主地址 = N'" & SqlText(車輛銷售管理.賒帳_tb.Text) & "', 賣出售價 = N'" & SqlText(車輛銷售管理.現金_tb.Text) & "', 
                                         賣出經手人 = N'', 備註 = N'', 
-                                        檢測日期 = N'" & 車輛銷售管理.應驗車日_dtp.Text & "', 買入總成本 = N'" & 車輛銷售管理.信用卡_tb.Text & "',
-                                        支出合計 = N'" & 車輛銷售管理.支票_tb.Text & "',
-                                        已交車 = N'" & 車輛銷售管理.是否收稅_cb.Checked & "',進廠里程 = N'" & 車輛銷售管理.里程_tb.Text & "',
-                                        出廠里程 = N'" & 車輛銷售管理.保養預示_tb.Text & "'
-                 WHERE (控制表單號 = N'" & 車輛銷售管理.單號_tb.Text & "')"
+                                        檢測日期 = N'" & SqlText(車輛銷售管理.應驗車日_dtp.Text) & "', 買入總成本 = N'" & SqlText(車輛銷售管理.信用卡_tb.Text) & "',
+                                        支出合計 = N'" & SqlText(車輛銷售管理.支票_tb.Text) & "',
+                                        已交車 = N'" & 車輛銷售管理.是否收稅_cb.Checked & "',進廠里程 = N'" & SqlText(車輛銷售管理.里程_tb.Text) & "',
+                                        出廠里程 = N'" & SqlText(車輛銷售管理.保養預示_tb.Text) & "'
+                 WHERE (控制表單號 = N'" & SqlText(車輛銷售管理.單號_tb.Text) & "')"
         End If
         Call CmdSet_For_dr()
     End Sub
     '車輛銷售控制表車號備註查詢
     Friend Sub SQL_車輛銷售管理_車號備註查詢()
         ConnOpen()
-        SQL1 = "SELECT 備註  FROM 客戶資料表 WHERE ( 客戶名稱 LIKE N'" & 車輛銷售管理.車主名稱_tb.Text & "')
-                              AND (客戶車號 = N'" & 車輛銷售管理.車號_tb.Text & "')"
+        SQL1 = "SELECT 備註  FROM 客戶資料表 WHERE ( 客戶名稱 LIKE N'" & SqlText(車輛銷售管理.車主名稱_tb.Text) & "')
+                              AND (客戶車號 = N'" & SqlText(車輛銷售管理.車號_tb.Text) & "')"
         Call CmdSet_For_dr()
     End Sub
     '車輛銷售控制表車號備註儲存
@@ -288,12 +294,12 @@ Module SQL_業務管理系統
     End Sub
     Friend Sub SQL_車輛銷售管理_刪除明細表項次()
         ConnOpen()
-        SQL1 = "DELETE FROM 車輛銷售明細表 WHERE (控制表單號 LIKE N'" & 車輛銷售管理.單號_tb.Text & "' AND 項次 LIKE N'" & 車輛銷售管理.流水號_tb.Text & "')"
+        SQL1 = "DELETE FROM 車輛銷售明細表 WHERE (控制表單號 LIKE N'" & SqlLike(車輛銷售管理.單號_tb.Text) & "' AND 項次 LIKE N'" & SqlLike(車輛銷售管理.流水號_tb.Text) & "')"
         Call CmdSet_For_dr()
     End Sub
     Friend Sub SQL_車輛銷售管理_修改明細表項次()
         ConnOpen()
-        SQL1 = "UPDATE 車輛銷售明細表 SET 項次 = N'" & PA18 & "' WHERE (控制表單號 LIKE N'" & 車輛銷售管理.單號_tb.Text & "' AND 項次 LIKE N'" & PA17 & "')"
+        SQL1 = "UPDATE 車輛銷售明細表 SET 項次 = N'" & PA18 & "' WHERE (控制表單號 LIKE N'" & SqlLike(車輛銷售管理.單號_tb.Text) & "' AND 項次 LIKE N'" & PA17 & "')"
         Call CmdSet_For_dr()
     End Sub
     Friend Sub SQL_車輛銷售管理_修改明細表()
@@ -320,10 +326,10 @@ Module SQL_業務管理系統
         ConnOpen()
         If 車廠型態 = True Then
             SQL1 = "SELECT * FROM 客戶資料表 
-                WHERE  (客戶名稱 LIKE N'" & 車輛銷售管理.買入車主名稱_tb.Text & "') AND (客戶車號 LIKE N'" & 車輛銷售管理.買入牌照號碼_tb.Text & "')"
+                WHERE  (客戶名稱 LIKE N'" & SqlText(車輛銷售管理.買入車主名稱_tb.Text) & "') AND (客戶車號 LIKE N'" & SqlText(車輛銷售管理.買入牌照號碼_tb.Text) & "')"
         Else
             SQL1 = "SELECT * FROM 客戶資料表 
-                WHERE  (客戶名稱 LIKE N'" & 車輛銷售管理.車主名稱_tb.Text & "') AND (客戶車號 LIKE N'" & 車輛銷售管理.車號_tb.Text & "')"
+                WHERE  (客戶名稱 LIKE N'" & SqlText(車輛銷售管理.車主名稱_tb.Text) & "') AND (客戶車號 LIKE N'" & SqlText(車輛銷售管理.車號_tb.Text) & "')"
         End If
         Call CmdSet_For_dr()
     End Sub
@@ -331,13 +337,13 @@ Module SQL_業務管理系統
     Friend Sub SQL_車輛銷售管理_修改客戶資料()
         ConnOpen()
         If 車廠型態 = True Then
-            SQL1 = "UPDATE 客戶資料表 SET 客戶名稱 = N'" & 車輛銷售管理.買入車主名稱_tb.Text & "', 公司電話 = N'" & 車輛銷售管理.買入車主電話_tb.Text & "', 
-                地址 = N'" & 車輛銷售管理.買入車主地址_tb.Text & "',客戶車號 = N'" & 車輛銷售管理.買入牌照號碼_tb.Text & "'
-                WHERE  (客戶名稱 LIKE N'" & 車輛銷售管理.買入車主名稱_tb.Text & "') AND (客戶車號 LIKE N'" & 車輛銷售管理.買入牌照號碼_tb.Text & "')"
+            SQL1 = "UPDATE 客戶資料表 SET 客戶名稱 = N'" & SqlText(車輛銷售管理.買入車主名稱_tb.Text) & "', 公司電話 = N'" & SqlText(車輛銷售管理.買入車主電話_tb.Text) & "', 
+                地址 = N'" & SqlText(車輛銷售管理.買入車主地址_tb.Text) & "',客戶車號 = N'" & SqlText(車輛銷售管理.買入牌照號碼_tb.Text) & "'
+                WHERE  (客戶名稱 LIKE N'" & SqlText(車輛銷售管理.買入車主名稱_tb.Text) & "') AND (客戶車號 LIKE N'" & SqlText(車輛銷售管理.買入牌照號碼_tb.Text) & "')"
         Else
-            SQL1 = "UPDATE 客戶資料表 SET 客戶名稱 = N'" & 車輛銷售管理.車主名稱_tb.Text & "', 公司電話 = N'" & 車輛銷售管理.電話_tb.Text & "', 
-                地址 = N'" & 車輛銷售管理.地址_tb.Text & "',客戶車號 = N'" & 車輛銷售管理.車號_tb.Text & "',備註 = N'" & 車輛銷售管理.備註1_tb.Text & "'
-                WHERE  (客戶名稱 LIKE N'" & 車輛銷售管理.車主名稱_tb.Text & "') AND (客戶車號 LIKE N'" & 車輛銷售管理.車號_tb.Text & "')"
+            SQL1 = "UPDATE 客戶資料表 SET 客戶名稱 = N'" & SqlText(車輛銷售管理.車主名稱_tb.Text) & "', 公司電話 = N'" & SqlText(車輛銷售管理.電話_tb.Text) & "', 
+                地址 = N'" & SqlText(車輛銷售管理.地址_tb.Text) & "',客戶車號 = N'" & SqlText(車輛銷售管理.車號_tb.Text) & "',備註 = N'" & SqlText(車輛銷售管理.備註1_tb.Text) & "'
+                WHERE  (客戶名稱 LIKE N'" & SqlText(車輛銷售管理.車主名稱_tb.Text) & "') AND (客戶車號 LIKE N'" & SqlText(車輛銷售管理.車號_tb.Text) & "')"
         End If
         Call CmdSet_For_dr()
     End Sub
@@ -346,12 +352,12 @@ Module SQL_業務管理系統
         ConnOpen()
         If 車廠型態 = True Then
             SQL1 = "INSERT INTO 客戶資料表 (流水號, 簡稱, 客戶名稱, 公司電話, 地址, 負責人, 負責人電話, 聯繫人1, 聯繫人1電話, 聯繫人1郵件, 聯繫人2, 聯繫人2電話, 聯繫人2郵件,客戶車號) 
-                VALUES (N'" & 車輛銷售管理.供應商編號_tb.Text & "', N'', N'" & 車輛銷售管理.買入車主名稱_tb.Text & "', N'" & 車輛銷售管理.買入車主電話_tb.Text & "', 
-                        N'" & 車輛銷售管理.買入車主地址_tb.Text & "', N'', N'', N'', N'', N'', N'', N'', N'',N'" & 車輛銷售管理.買入牌照號碼_tb.Text & "')"
+                VALUES (N'" & SqlText(車輛銷售管理.供應商編號_tb.Text) & "', N'', N'" & SqlText(車輛銷售管理.買入車主名稱_tb.Text) & "', N'" & SqlText(車輛銷售管理.買入車主電話_tb.Text) & "', 
+                        N'" & SqlText(車輛銷售管理.買入車主地址_tb.Text) & "', N'', N'', N'', N'', N'', N'', N'', N'',N'" & SqlText(車輛銷售管理.買入牌照號碼_tb.Text) & "')"
         Else
             SQL1 = "INSERT INTO 客戶資料表 (流水號, 簡稱, 客戶名稱, 公司電話, 地址, 負責人, 負責人電話, 聯繫人1, 聯繫人1電話, 聯繫人1郵件, 聯繫人2, 聯繫人2電話, 聯繫人2郵件,客戶車號,備註) 
-                VALUES (N'" & 車輛銷售管理.供應商編號_tb.Text & "', N'', N'" & 車輛銷售管理.車主名稱_tb.Text & "', N'" & 車輛銷售管理.電話_tb.Text & "', 
-                        N'" & 車輛銷售管理.地址_tb.Text & "', N'', N'', N'', N'', N'', N'', N'', N'',N'" & 車輛銷售管理.車號_tb.Text & "', N'')"
+                VALUES (N'" & SqlText(車輛銷售管理.供應商編號_tb.Text) & "', N'', N'" & SqlText(車輛銷售管理.車主名稱_tb.Text) & "', N'" & SqlText(車輛銷售管理.電話_tb.Text) & "', 
+                        N'" & SqlText(車輛銷售管理.地址_tb.Text) & "', N'', N'', N'', N'', N'', N'', N'', N'',N'" & SqlText(車輛銷售管理.車號_tb.Text) & "', N'')"
         End If
         Call CmdSet_For_dr()
     End Sub
@@ -359,23 +365,23 @@ Module SQL_業務管理系統
     Friend Sub SQL_車輛銷售管理_查詢客戶資料1()
         ConnOpen()
         SQL1 = "SELECT * FROM 客戶資料表 
-                WHERE  (客戶名稱 LIKE N'" & 車輛銷售管理.賣出車主名稱_tb.Text & "') AND (客戶車號 LIKE N'" & 車輛銷售管理.賣出牌照號碼_tb.Text & "')"
+                WHERE  (客戶名稱 LIKE N'" & SqlText(車輛銷售管理.賣出車主名稱_tb.Text) & "') AND (客戶車號 LIKE N'" & SqlText(車輛銷售管理.賣出牌照號碼_tb.Text) & "')"
         Call CmdSet_For_dr()
     End Sub
     '車輛銷售控制表客戶資料表修改2
     Friend Sub SQL_車輛銷售管理_修改客戶資料1()
         ConnOpen()
-        SQL1 = "UPDATE 客戶資料表 SET 客戶名稱 = N'" & 車輛銷售管理.賣出車主名稱_tb.Text & "', 公司電話 = N'" & 車輛銷售管理.賣出車主電話_tb.Text & "', 
-                地址 = N'" & 車輛銷售管理.賣出車主地址_tb.Text & "',客戶車號 = N'" & 車輛銷售管理.賣出牌照號碼_tb.Text & "'
-                WHERE  (客戶名稱 LIKE N'" & 車輛銷售管理.賣出車主名稱_tb.Text & "') AND (客戶車號 LIKE N'" & 車輛銷售管理.賣出牌照號碼_tb.Text & "')"
+        SQL1 = "UPDATE 客戶資料表 SET 客戶名稱 = N'" & SqlText(車輛銷售管理.賣出車主名稱_tb.Text) & "', 公司電話 = N'" & SqlText(車輛銷售管理.賣出車主電話_tb.Text) & "', 
+                地址 = N'" & SqlText(車輛銷售管理.賣出車主地址_tb.Text) & "',客戶車號 = N'" & SqlText(車輛銷售管理.賣出牌照號碼_tb.Text) & "'
+                WHERE  (客戶名稱 LIKE N'" & SqlText(車輛銷售管理.賣出車主名稱_tb.Text) & "') AND (客戶車號 LIKE N'" & SqlText(車輛銷售管理.賣出牌照號碼_tb.Text) & "')"
         Call CmdSet_For_dr()
     End Sub
     '車輛銷售控制表客戶資料表新增2
     Friend Sub SQL_車輛銷售管理_新增客戶資料1()
         ConnOpen()
         SQL1 = "INSERT INTO 客戶資料表 (流水號, 簡稱, 客戶名稱, 公司電話, 地址, 負責人, 負責人電話, 聯繫人1, 聯繫人1電話, 聯繫人1郵件, 聯繫人2, 聯繫人2電話, 聯繫人2郵件,客戶車號) 
-                VALUES (N'" & 車輛銷售管理.供應商編號_tb.Text & "', N'', N'" & 車輛銷售管理.賣出車主名稱_tb.Text & "', N'" & 車輛銷售管理.賣出車主電話_tb.Text & "', 
-                        N'" & 車輛銷售管理.賣出車主地址_tb.Text & "', N'', N'', N'', N'', N'', N'', N'', N'',N'" & 車輛銷售管理.賣出牌照號碼_tb.Text & "')"
+                VALUES (N'" & SqlText(車輛銷售管理.供應商編號_tb.Text) & "', N'', N'" & SqlText(車輛銷售管理.賣出車主名稱_tb.Text) & "', N'" & SqlText(車輛銷售管理.賣出車主電話_tb.Text) & "', 
+                        N'" & SqlText(車輛銷售管理.賣出車主地址_tb.Text) & "', N'', N'', N'', N'', N'', N'', N'', N'',N'" & SqlText(車輛銷售管理.賣出牌照號碼_tb.Text) & "')"
         Call CmdSet_For_dr()
     End Sub
     '車輛銷售控制表倉儲明細表新增
@@ -394,7 +400,7 @@ Module SQL_業務管理系統
     '車輛銷售控制表倉儲明細表刪除
     Friend Sub SQL_車輛銷售管理_刪除倉儲明細表()
         ConnOpen()
-        SQL1 = "DELETE FROM 倉儲明細表 WHERE (控制表單號 LIKE N'" & 車輛銷售管理.單號_tb.Text & "' AND 料號 LIKE N'" & 車輛銷售管理.料號1_tb.Text & "')"
+        SQL1 = "DELETE FROM 倉儲明細表 WHERE (控制表單號 LIKE N'" & SqlLike(車輛銷售管理.單號_tb.Text) & "' AND 料號 LIKE N'" & SqlLike(車輛銷售管理.料號1_tb.Text) & "')"
         Call CmdSet_For_dr()
     End Sub
     '車輛銷售控制表查詢庫存量
@@ -510,12 +516,12 @@ Module SQL_業務管理系統
     '估價單控制表修改
     Friend Sub SQL_估價單_控制表修改()
         ConnOpen()
-        SQL1 = "UPDATE 估價單控制表 SET 客戶 = N'" & 估價單.客戶_tb.Text & "', 報價日期 = N'" & 估價單.選擇日期_dtp.Text & "', 
-                                        廠牌車種 = N'" & 估價單.廠牌_tb.Text & "', 進廠= N'" & 估價單.進廠_tb.Text & "', 
-                                        車身型式 = N'" & 估價單.年分_tb.Text & "', 業務 = N'" & 估價單.業務_tb.Text & "', 
-                                        總計 = N'" & 估價單.總價_tb.Text & "', 備註 = N'" & 估價單.備註_tb.Text & "', 
-                                        付款方式 = N'" & 估價單.付款_tb.Text & "'
-                 WHERE (控制表單號 = N'" & 估價單.單號_tb.Text & "')"
+        SQL1 = "UPDATE 估價單控制表 SET 客戶 = N'" & SqlText(估價單.客戶_tb.Text) & "', 報價日期 = N'" & SqlText(估價單.選擇日期_dtp.Text) & "', 
+                                        廠牌車種 = N'" & SqlText(估價單.廠牌_tb.Text) & "', 進廠= N'" & SqlText(估價單.進廠_tb.Text) & "', 
+                                        車身型式 = N'" & SqlText(估價單.年分_tb.Text) & "', 業務 = N'" & SqlText(估價單.業務_tb.Text) & "', 
+                                        總計 = N'" & SqlText(估價單.總價_tb.Text) & "', 備註 = N'" & SqlText(估價單.備註_tb.Text) & "', 
+                                        付款方式 = N'" & SqlText(估價單.付款_tb.Text) & "'
+                 WHERE (控制表單號 = N'" & SqlText(估價單.單號_tb.Text) & "')"
         Call CmdSet_For_dr()
     End Sub
     '估價單控制表刪除
@@ -582,11 +588,11 @@ Module SQL_業務管理系統
                         項次,
                         ROW_NUMBER() OVER (ORDER BY 項次) AS RowNum
                 FROM
-                        估價單明細表 )
+                        估價單明細表 WHERE 控制表單號 = N'" & SqlText(估價單.單號_tb.Text) & "' )
                 UPDATE 估價單明細表
                 SET 項次 = RowNum
                 FROM NumberedRows
-                WHERE 估價單明細表.項次 = NumberedRows.項次; "
+                WHERE 估價單明細表.項次 = NumberedRows.項次 AND 估價單明細表.控制表單號 = N'" & SqlText(估價單.單號_tb.Text) & "'; "
         Call CmdSet_For_dr()
     End Sub
 #End Region
@@ -628,8 +634,8 @@ Module SQL_業務管理系統
     '點燈控制表修改
     Friend Sub SQL_點燈_控制表修改()
         ConnOpen()
-        SQL1 = "UPDATE 點燈控制表 SET 住址 = N'" & 點燈系統.地址_tb.Text & "', 電話 = N'" & 點燈系統.電話_tb.Text & "', 姓名= N'" & 點燈系統.車主名稱_tb.Text & "'
-                , 群組編號= N'" & 點燈系統.群組編號_cb.Text & "', 金額= N'" & 點燈系統.總金額_tb.Text & "' WHERE (單號 =N'" & 點燈系統.單號_tb.Text & "')"
+        SQL1 = "UPDATE 點燈控制表 SET 住址 = N'" & SqlText(點燈系統.地址_tb.Text) & "', 電話 = N'" & SqlText(點燈系統.電話_tb.Text) & "', 姓名= N'" & SqlText(點燈系統.車主名稱_tb.Text) & "'
+                , 群組編號= N'" & SqlText(點燈系統.群組編號_cb.Text) & "', 金額= N'" & SqlText(點燈系統.總金額_tb.Text) & "' WHERE (單號 =N'" & SqlText(點燈系統.單號_tb.Text) & "')"
         Call CmdSet_For_dr()
     End Sub
     '收款查詢

@@ -126,7 +126,9 @@ Namespace Tests
             f.賣出車主名稱_tb.Text = "張三"
             f.賣出牌照號碼_tb.Text = "NEW-1"
             f.進價_tb.Text = "100,000"
+            f.備註_tb.Text = "O'Neil 介紹"
             Assert.AreEqual({"儲存成功!!"}, 操作(Sub() f.確認新增_bt.PerformClick()))
+            Assert.AreEqual("O'Neil 介紹", 值("SELECT 備註 FROM 車輛銷售控制表 WHERE 控制表單號 = N'CR-20250305-001'"))
             Assert.AreEqual("0912", 值("SELECT 公司電話 FROM 客戶資料表 WHERE 流水號 = N'CL00007'"))
             Assert.AreEqual("CL00008", 值("SELECT 流水號 FROM 客戶資料表 WHERE 客戶名稱 = N'張三' AND 客戶車號 = N'NEW-1'"))
             Assert.AreEqual(120000D, 值("SELECT 賣出售價 FROM 車輛銷售控制表 WHERE 控制表單號 = N'CR-20250305-001'"))
