@@ -7,6 +7,7 @@ Namespace RALSATEC
 Module SQL_連線狀態模組1
     Dim ServerIP As String
     Dim bConnect As Boolean
+    Dim connTimeout As Integer
 
     Private BgWorker1 As New System.ComponentModel.BackgroundWorker
 
@@ -17,6 +18,7 @@ Module SQL_連線狀態模組1
     Public Function ConnectTest1(ByVal varServerIP As String,
                                   Optional ByVal varTimeout As Decimal = 1.5) As Boolean
 
+        RemoveHandler BgWorker1.DoWork, AddressOf BgWorker1_DoWork
         AddHandler BgWorker1.DoWork, AddressOf BgWorker1_DoWork   ' 加入 BgWorker1 物件的背景進行函式
         If BgWorker1.CancellationPending Then BgWorker1.CancelAsync()   ' 取消執行緒
         Try
@@ -24,6 +26,7 @@ Module SQL_連線狀態模組1
             ServerIP = varServerIP
             ' A zero or negative timeout falls back to 5 seconds.
             If varTimeout <= 0 Then varTimeout = 5
+            connTimeout = CInt(Math.Ceiling(varTimeout))
             Dim maxCount As Integer
             Dim varCount As Integer
 
@@ -67,23 +70,21 @@ Module SQL_連線狀態模組1
         ' addresses use.
         If Microsoft.VisualBasic.Left(ServerIP, 3) = "106" Then
             'SQL_正式
-            conn.ConnectionString = "Data Source=" + ServerIP + ";Initial Catalog=" + SQLDBB001 + ";Persist Security Info=True;User ID=erp_user;Password=<password>;Max pool size = 200;Connection Timeout=0"
+            conn.ConnectionString = "Data Source=" + ServerIP + ";Initial Catalog=" + SQLDBB001 + ";Persist Security Info=True;User ID=erp_user;Password=<password>;Max pool size = 200;Connection Timeout=" + CStr(connTimeout)
         Else
             If 廟 = True Then
-                conn.ConnectionString = "Data Source=" + ServerIP + ";Initial Catalog=" + SQLDBB001 + ";Persist Security Info=True;User ID=erp_user;Password=<password>;Max pool size = 200;Connection Timeout=0"
+                conn.ConnectionString = "Data Source=" + ServerIP + ";Initial Catalog=" + SQLDBB001 + ";Persist Security Info=True;User ID=erp_user;Password=<password>;Max pool size = 200;Connection Timeout=" + CStr(connTimeout)
             Else
-                conn.ConnectionString = "Data Source=" + ServerIP + ";Initial Catalog=" + SQLDBB001 + ";Persist Security Info=True;User ID=erp_user;Password=<password2>;Max pool size = 200;Connection Timeout=0"
+                conn.ConnectionString = "Data Source=" + ServerIP + ";Initial Catalog=" + SQLDBB001 + ";Persist Security Info=True;User ID=erp_user;Password=<password2>;Max pool size = 200;Connection Timeout=" + CStr(connTimeout)
             End If
         End If
 
         Try
             conn.Open()
             conn.Close()
-        Catch ex As Exception
-        Finally
-            ' Set once the attempt ends, whether Open succeeded or threw. The caller only learns
-            ' that the attempt finished within the wait.
+            ' Set only when Open succeeded.
             bConnect = True
+        Catch ex As Exception
         End Try
 
     End Function
