@@ -246,7 +246,7 @@ Module SQL_長照拆帳制計算
     End Sub
     Friend Sub SQL_碼別_新增()
         ConnOpen()
-        SQL1 = "INSERT INTO 人事拆帳制碼別 (碼別, 每小時_錢) VALUES (N'" & PA20 & "', N'" & PA21 & "')"
+        SQL1 = "INSERT INTO 人事拆帳制碼別 (碼別, 每小時_錢) VALUES (N'" & Replace(PA20, "'", "''") & "', N'" & Replace(PA21, "'", "''") & "')"
         CmdSet_For_dr()
     End Sub
     Friend Sub SQL_碼別_修改()
@@ -277,7 +277,7 @@ Module SQL_長照拆帳制計算
                           排班時間長度 AS 正常班轉場, 排班時間長度 AS 累計時間, 排班時間長度 AS 剃除金額
                 FROM      人事拆帳制服務紀錄_仁寶
                 WHERE    (流水號 LIKE '" & PA1 & "%') AND (服務項目代碼 NOT LIKE '') AND (服務項目代碼 NOT LIKE 'AA07%') AND 
-                         (服務項目代碼 NOT LIKE 'AA09')
+                         (服務項目代碼 NOT LIKE 'AA09%')
                 ORDER BY  居服員姓名, 服務日期, 排班時間, LEFT(服務項目代碼, 2) DESC"
         CmdSet_For_DGV()
     End Sub
@@ -333,7 +333,7 @@ Module SQL_長照拆帳制計算
     End Sub
     Friend Sub SQL_表頭_修改()
         ConnOpen()
-        SQL1 = "UPDATE 人事拆帳制其他表抬頭 SET 欄位名稱 = N'" & PA3 & "' WHERE  對應 LIKE N'" & PA2 & "'"
+        SQL1 = "UPDATE 人事拆帳制其他表抬頭 SET 欄位名稱 = N'" & Replace(PA3, "'", "''") & "' WHERE  對應 LIKE N'" & Replace(PA2, "'", "''") & "'"
         CmdSet_For_dr()
     End Sub
     Friend Sub SQL_BA比()
@@ -373,8 +373,8 @@ Module SQL_長照拆帳制計算
     End Sub
     Friend Sub SQL_階級加給_修改()
         ConnOpen()
-        SQL1 = "UPDATE 人事拆帳制階級津貼設定 SET 級數 = N'" & PA10 & "', 加給 = N'" & PA20 & "' 
-                WHERE 流水號 LIKE N'" & PA1 & "' AND 內容 LIKE N'" & PA30 & "'  AND  級數 = N'" & PA11 & "'"
+        SQL1 = "UPDATE 人事拆帳制階級津貼設定 SET 級數 = N'" & Replace(PA10, "'", "''") & "', 加給 = N'" & Replace(PA20, "'", "''") & "' 
+                WHERE 流水號 LIKE N'" & Replace(PA1, "'", "''") & "' AND 內容 LIKE N'" & Replace(PA30, "'", "''") & "'  AND  級數 = N'" & Replace(PA11, "'", "''") & "'"
         CmdSet_For_dr()
     End Sub
     Friend Sub SQL_資料日期01()
