@@ -85,6 +85,9 @@ Module TorridorProc
                         NewText = NewText + " "
                     End If
                 Else
+                    If NewText <> "" AndAlso Not NewText.EndsWith(" ") Then
+                        NewText = NewText + " "
+                    End If
                     NewText = NewText + words(i)
                 End If
             Next
