@@ -280,7 +280,6 @@ Partial Public Class 系統使用者管理
     End Sub
 
     Private Sub 清單_dgv_RowPostPaint(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewRowPostPaintEventArgs) Handles 清單_dgv.RowPostPaint
-        Dim pen As New Pen(Color.Blue, 2.0F)
         '如果是最后一行，就不绘制分组线
         If (e.RowIndex = 清單_dgv.Rows.Count - 1) Then
             Return
@@ -294,7 +293,9 @@ Partial Public Class 系統使用者管理
             ' The width of the visible columns is shortened by the scroll offset, so the line ends
             ' at the grid edge: header 41, columns 800, offset 100 gives 741.
             Dim right As Integer = left + 清單_dgv.Columns.GetColumnsWidth(DataGridViewElementStates.Visible) - 清單_dgv.HorizontalScrollingOffset
-            e.Graphics.DrawLine(pen, left, top, right, top)
+            Using pen As New Pen(Color.Blue, 2.0F)
+                e.Graphics.DrawLine(pen, left, top, right, top)
+            End Using
         Else
             For i = 0 To 清單_dgv.Rows.Count - 1
                 If 清單_dgv.Rows(i).Cells("級別").Value.ToString = "01" Then
