@@ -340,7 +340,9 @@ Public Class 疏文
             新增_bt.Enabled = True
         End If
         Set_清單1()
+        Dim 檔案名稱 As String
         xlApp = CreateObject("Excel.Application")
+        Try
         xlApp.Visible = True    '開啟時可以看到Excel表單結果
         xlApp.DisplayAlerts = True
         xlApp.Application.WindowState = XlWindowState.xlMaximized
@@ -354,13 +356,12 @@ Public Class 疏文
         Dim 單行索引 As Integer = 0
         說明內容 = 說明_tb.Text
         ' Each page holds 44 lines, so the page count is the ceiling of lines / 44. For example,
-        ' 50 lines give 2 pages. Empty 說明 gives 0 pages, so BB never runs, and the 擬辦 row below
-        ' becomes 1 + (0 - 1) * 30 = -29.
+        ' 50 lines give 2 pages. Empty 說明 still gives 1 page, so the 擬辦 row below is 1.
         Dim 試算數 As Integer
         Dim 目標目錄 As String
-        Dim 檔案名稱 As String
         Dim 換行符索引 As Integer
 
+        Array.Clear(疏文單行內容, 0, 疏文單行內容.Length)
         ' 使用迴圈處理說明內容
         While 說明內容.Contains(vbCrLf)
             換行符索引 = 說明內容.IndexOf(vbCrLf)
@@ -378,7 +379,7 @@ Public Class 疏文
             單行索引 += 1
         End If
 
-        試算數 = Math.Ceiling(單行索引 / 44)
+        試算數 = Math.Max(1, Math.Ceiling(單行索引 / 44))
 
         ' Column 37 is AK. BB merges it and sets it vertical at size 50, so the subject sits down
         ' the right edge of page 1.
@@ -411,15 +412,17 @@ Public Class 疏文
 
         xlApp.Cells.Select()
         xlApp.Application.WindowState = XlWindowState.xlMinimized
-        xlBook.Close(SaveChanges:=False)  '關檔,關檔時不會有警告訊息
-        System.Runtime.InteropServices.Marshal.ReleaseComObject(xlSheet)
-        System.Runtime.InteropServices.Marshal.ReleaseComObject(xlBook)
-        System.Runtime.InteropServices.Marshal.ReleaseComObject(xlApp)
+        Finally
+        If xlBook IsNot Nothing Then xlBook.Close(SaveChanges:=False)  '關檔,關檔時不會有警告訊息
         xlApp.Quit() ' 關閉 Excel 應用程式
+        If xlSheet IsNot Nothing Then System.Runtime.InteropServices.Marshal.ReleaseComObject(xlSheet)
+        If xlBook IsNot Nothing Then System.Runtime.InteropServices.Marshal.ReleaseComObject(xlBook)
+        System.Runtime.InteropServices.Marshal.ReleaseComObject(xlApp)
         xlSheet = Nothing
         xlBook = Nothing
         xlApp = Nothing
         GC.Collect()
+        End Try
 
         Try
             ' Only the existence of chrome.exe is checked. "chrome" and "msedge" are then started
@@ -569,7 +572,7 @@ Public Class 疏文
         With myExcel.ActiveSheet.PageSetup
             ' 設定頁首和頁尾
             .LeftHeader = ""          ' 頁首左側
-            .CenterHeader = ""        ' 頁首中央
+            .CenterHeader = vbLf + vbLf + vbLf + "&G"        ' 頁首中央
             .RightHeader = ""         ' 頁首右側
             .LeftFooter = ""          ' 頁尾左側
             .CenterFooter = ""        ' 頁尾中央
@@ -726,9 +729,9 @@ Public Class 疏文
 
 
         End With
-        myExcel.ActiveSheet.Shapes.AddTextbox(1, 165, 31.8749606299, 1741.8749606299, 1065).Select()
-        ' "TextBox 1" is the name Excel gives the first text box added to a sheet.
-        myExcel.ActiveSheet.Shapes.Range("TextBox 1").Select()
+        myExcel.ActiveSheet.Shapes.AddTextbox(1, 165, myExcel.Range("A" & 起始列).Top + 31.8749606299, 1741.8749606299, 1065).Select()
+        ' The text box just added is the last shape on the sheet.
+        myExcel.ActiveSheet.Shapes.Range(myExcel.ActiveSheet.Shapes.Count).Select()
         With myExcel.Selection.ShapeRange.TextFrame2.TextRange.Font
             .NameComplexScript = "標楷體"
             .NameFarEast = "標楷體"

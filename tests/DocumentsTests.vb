@@ -152,6 +152,14 @@ Namespace Tests
         <Test>
         Public Sub 疏文_print_writes_subject_plea_and_body_lines()
             Dim f As 疏文 = 開(Of 疏文)()
+            ' 50 lines take two pages of 44: each page keeps its own text box.
+            按(f.新增_bt)
+            f.檔案名稱_tb.Text = "prayer3" : f.主旨_tb.Text = "長疏"
+            f.說明_tb.Text = String.Join(vbCrLf, Enumerable.Range(1, 50).Select(Function(n) "第" & n & "行"))
+            按(f.儲存_bt)
+            按(f.列印_bt)
+            CollectionAssert.IsSubsetOf({"第1行", "第44行", "第45行", "第50行"}, 印出("prayer3"))
+            f = 開(Of 疏文)()
             按(f.新增_bt)
             f.檔案名稱_tb.Text = "prayer2" : f.主旨_tb.Text = "祈福疏文" : f.擬辦_tb.Text = "弟子叩首"
             f.說明_tb.Text = "伏以" & vbCrLf & "神恩浩蕩"

@@ -133,6 +133,17 @@ Namespace Microsoft.Office.Interop.Excel
             Next
         End Sub
 
+        ' The distance in points from the top of the sheet to the range's first row.
+        Public ReadOnly Property Top As Double
+            Get
+                Dim t As Double
+                For r = 1 To Areas(0).R1 - 1
+                    t += Sheet.RowHeightOf(r)
+                Next
+                Return t
+            End Get
+        End Property
+
         ' Excel refuses heights over 409 points and widths over 255 characters.
         Public Property RowHeight As Double
             Get

@@ -26,6 +26,12 @@ Namespace Microsoft.Office.Interop.Excel
             Return shape
         End Function
 
+        Public ReadOnly Property Count As Integer
+            Get
+                Return List.Count
+            End Get
+        End Property
+
         ' The shape with this name or number.
         Public Function Range(Index As Object) As ShapeRange
             Dim shape = If(TypeOf Index Is String, List.Find(Function(s) s.Name = CStr(Index)), List(CInt(Index) - 1))
