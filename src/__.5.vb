@@ -435,6 +435,8 @@ Partial Public Class 簽呈
         Call Set_清單1()
 
         xlApp = CreateObject("Excel.Application") '建立 Excel
+        Dim filePath As String = ""
+        Try
         xlApp.Visible = True    '呈現應用程式 Excel 的視窗
         xlApp.DisplayAlerts = True
         xlApp.Application.WindowState = Excel.XlWindowState.xlMaximized       '視窗為最大
@@ -499,8 +501,9 @@ Partial Public Class 簽呈
 
         ' N2 ends on the last description row, and every row below is placed relative to it. With
         ' three lines the description fills rows 3–5, 擬辦 goes on row 6, 敬陳/敬會 on row 7 and the
-        ' approvers on row 8. When the description is empty this loop does not run and N2 keeps
-        ' its earlier value.
+        ' approvers on row 8. When the description is empty this loop does not run and N2 stays
+        ' on the 說明 row.
+        N2 = 3
         For b As Integer = 0 To lines.Count - 1
             xlSheet.Cells(3 + b, 2) = lines(b)
             xlSheet.Cells(3 + b, 10) = lines(b)
@@ -539,21 +542,23 @@ Partial Public Class 簽呈
         End If
 
         ' The name comes from 檔案名稱_tb, which is only cleaned when the memo is saved.
-        Dim filePath As String = Path.Combine(folderPath, 檔案名稱_tb.Text + ".pdf")
+        filePath = Path.Combine(folderPath, 檔案名稱_tb.Text + ".pdf")
 
         xlBook.Sheets(1).ExportAsFixedFormat(Excel.XlFixedFormatType.xlTypePDF, filePath, Excel.XlFixedFormatQuality.xlQualityStandard, True)
 
         xlApp.Cells.Select()
         xlApp.Application.WindowState = Excel.XlWindowState.xlMinimized
-        xlBook.Close(SaveChanges:=False)  ''關閉EXCEL檔不儲存
-        Marshal.ReleaseComObject(xlSheet)
-        Marshal.ReleaseComObject(xlBook)
-        Marshal.ReleaseComObject(xlApp)
+        Finally
+        If xlBook IsNot Nothing Then xlBook.Close(SaveChanges:=False)  ''關閉EXCEL檔不儲存
         xlApp.Quit()
+        If xlSheet IsNot Nothing Then Marshal.ReleaseComObject(xlSheet)
+        If xlBook IsNot Nothing Then Marshal.ReleaseComObject(xlBook)
+        Marshal.ReleaseComObject(xlApp)
         xlSheet = Nothing              ''釋放
         xlBook = Nothing
         xlApp = Nothing
         GC.Collect()
+        End Try
         ''顯示指定檔案
         Try
             ' 定義 Chrome 瀏覽器的路徑
