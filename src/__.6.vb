@@ -682,9 +682,9 @@ Partial Public Class 簽呈
         xlSheet.Columns("I:J").Select()
         myExcel.Selection.EntireColumn.Hidden = True
         ' Adds 5 points to each of rows 1 to N2+3 after fitting, so a fitted 21.75 becomes 26.75.
-        ' Excel caps row height at 409 points, so a row already above 404 cannot take the extra.
+        ' Excel caps row height at 409 points, so a row already above 404 is held at 409.
         For i = 1 To N2 + 3
-            xlSheet.Rows(i).RowHeight = xlSheet.Rows(i).RowHeight + 5
+            xlSheet.Rows(i).RowHeight = Math.Min(CDbl(xlSheet.Rows(i).RowHeight) + 5, 409)
         Next
         ' PrintCommunication False batches PageSetup changes instead of sending each one to the
         ' printer driver. It is switched back on before PrintArea is set and again at the end,
