@@ -373,6 +373,8 @@ Partial Public Class 公函
         End If
         Set_清單1()
         xlApp = CreateObject("Excel.Application")
+        Dim pdfPath As String = ""
+        Try
         xlApp.Visible = True
         xlApp.DisplayAlerts = True
         xlApp.Application.WindowState = Excel.XlWindowState.xlMaximized
@@ -489,7 +491,7 @@ Partial Public Class 公函
             IO.Directory.CreateDirectory(sSaveDirectory)
         End If
         ' There is one file per number, so exporting the same letter again overwrites it.
-        Dim pdfPath As String = System.IO.Path.Combine(sSaveDirectory, 單號_tb.Text & "-公函.pdf") '指定檔案名稱
+        pdfPath = System.IO.Path.Combine(sSaveDirectory, 單號_tb.Text & "-公函.pdf") '指定檔案名稱
 
 
         ' The fourth argument includes the document properties in the PDF.
@@ -498,17 +500,19 @@ Partial Public Class 公函
         xlApp.Application.WindowState = Excel.XlWindowState.xlMinimized
 
 
-        xlBook.Close(False)
+        Finally
+        If xlBook IsNot Nothing Then xlBook.Close(False)
 
-        Runtime.InteropServices.Marshal.ReleaseComObject(xlSheet)
-        Runtime.InteropServices.Marshal.ReleaseComObject(xlBook)
-        Runtime.InteropServices.Marshal.ReleaseComObject(xlApp)
         xlApp.Quit()
+        If xlSheet IsNot Nothing Then Runtime.InteropServices.Marshal.ReleaseComObject(xlSheet)
+        If xlBook IsNot Nothing Then Runtime.InteropServices.Marshal.ReleaseComObject(xlBook)
+        Runtime.InteropServices.Marshal.ReleaseComObject(xlApp)
         xlSheet = Nothing
         xlBook = Nothing
         xlApp = Nothing
         ' Forces a collection so no leftover COM wrappers keep Excel running.
         GC.Collect()
+        End Try
         Try
             ' 指定Google Chrome的安裝路徑
             Dim chromePath As String = "C:\Program Files\Google\Chrome\Application\chrome.exe"
