@@ -346,6 +346,8 @@ Public Class 公告
         ''====================================================
         '啟動Excel，並取得操作Excel各物件
         xlApp = CType(CreateObject("Excel.Application", ""), Excel.Application)
+        Dim pdfFilePath As String = ""
+        Try
         ' Excel stays visible while the sheet is built.
         xlApp.Visible = True '操作的時候可以看到Excel操作的過程
         xlApp.DisplayAlerts = True '設定成是否跳掉出顯示各種警告訊息視窗。
@@ -399,11 +401,12 @@ Public Class 公告
         Next
         ''====================================================
         Dim u1 As Integer
+        N2 = 3
         For u1 = 0 To lines.Count - 1
             xlSheet.Cells(3 + u1, 2) = lines(u1)
             xlSheet.Cells(3 + u1, 3) = lines(u1)
             ' N2 ends as the last row written. BB formats rows up to it, and with no lines it
-            ' keeps its earlier value.
+            ' stays on row 3.
             N2 = u1 + 3
         Next
         ''儲存格格式及頁面設定
@@ -419,22 +422,24 @@ Public Class 公告
             Directory.CreateDirectory(folderPath)
         End If
         ' 獲取 PDF 文件的完整路徑
-        Dim pdfFilePath = Path.Combine(folderPath, 檔案名稱_tb.Text & ".pdf")
+        pdfFilePath = Path.Combine(folderPath, 檔案名稱_tb.Text & ".pdf")
         ' 導出為 PDF
         xlBook.Sheets(1).ExportAsFixedFormat(Excel.XlFixedFormatType.xlTypePDF, pdfFilePath, Excel.XlFixedFormatQuality.xlQualityStandard, True)
         ''====================================================
         xlApp.Cells.Select()
         xlApp.Application.WindowState = Excel.XlWindowState.xlMinimized
+        Finally
         ' The workbook is closed without saving, because the PDF is the only output kept.
-        xlBook.Close(False)
-        System.Runtime.InteropServices.Marshal.ReleaseComObject(xlSheet)
-        System.Runtime.InteropServices.Marshal.ReleaseComObject(xlBook)
-        System.Runtime.InteropServices.Marshal.ReleaseComObject(xlApp)
+        If xlBook IsNot Nothing Then xlBook.Close(False)
+        If xlSheet IsNot Nothing Then System.Runtime.InteropServices.Marshal.ReleaseComObject(xlSheet)
+        If xlBook IsNot Nothing Then System.Runtime.InteropServices.Marshal.ReleaseComObject(xlBook)
         xlApp.Quit()
+        System.Runtime.InteropServices.Marshal.ReleaseComObject(xlApp)
         xlSheet = Nothing
         xlBook = Nothing
         xlApp = Nothing
         GC.Collect()
+        End Try
         ''====================================================
         Try
             Dim chromePath As String = "C:\Program Files\Google\Chrome\Application\chrome.exe"
@@ -590,7 +595,7 @@ Public Class 公告
         ''設定列高
         For a1 As Integer = 1 To N2
             ' Each row gets 5 points on top of its AutoFit height.
-            xlSheet.Rows(a1).RowHeight = xlSheet.Rows(a1).RowHeight + 5
+            xlSheet.Rows(a1).RowHeight = Math.Min(CDbl(xlSheet.Rows(a1).RowHeight) + 5, 409)
         Next
         Dim 頁尾日期 As String
         ' When checked, the footer shows the date in full ROC form without padding, e.g.
