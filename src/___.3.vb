@@ -33,6 +33,7 @@ Partial Public Class 感謝狀
         Next
         'System.Drawing.Image 參數，將圖片(c)繪圖在(5,10)位置上
         e.Graphics.DrawImage(c, New Point(5, 10))
+        c.Dispose()
     End Sub
 
 End Class
