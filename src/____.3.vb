@@ -76,6 +76,7 @@ Public Class 快速加入
                     conn.Close()
                     Exit Sub
                 End If
+                conn.Close()
             Else
                 Call SQL_業務管理系統.SQL_群組編號_搜尋1()
                 ' An existing custom code means joining that group, so the user confirms first.
