@@ -109,5 +109,15 @@ Public Class 測試頁面
 
     End Sub
 
+    Private Sub 測試頁面_FormClosed(sender As Object, e As FormClosedEventArgs) Handles Me.FormClosed
+        Timer1.Stop()
+        If client IsNot Nothing Then
+            RemoveHandler client.MqttMsgPublishReceived, AddressOf OnMessageReceived
+            If client.IsConnected Then
+                client.Disconnect()
+            End If
+        End If
+    End Sub
+
 End Class
 End Namespace

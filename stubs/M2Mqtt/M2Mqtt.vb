@@ -115,6 +115,17 @@ Namespace uPLibrary.Networking.M2Mqtt
             Return id
         End Function
 
+        ' Sends DISCONNECT and closes the connection; the reader thread then ends.
+        Public Sub Disconnect()
+            connected = False
+            If pinger IsNot Nothing Then pinger.Dispose()
+            Try
+                Send(&HE0, New Byte() {})
+            Finally
+                tcp.Close()
+            End Try
+        End Sub
+
         Private Function Protocols() As SslProtocols
             Select Case sslProtocol
                 Case MqttSslProtocols.TLSv1_0 : Return SslProtocols.Tls
