@@ -58,6 +58,8 @@ Partial Public Class 簽名檔管理
         全域變數.介面 = "H711"
         載入系統語言()
         Set_清單()
+        ComboBox1下拉表單資料載入()
+        conn.Close()
     End Sub
     Private Sub DataGridView1_CellClick(sender As Object, e As DataGridViewCellEventArgs) Handles DataGridView1.CellClick
         ' Column 0 holds the image number and column 1 the holder, matching the widths set in
@@ -75,7 +77,9 @@ Partial Public Class 簽名檔管理
             img = CType(dr.Item("簽名檔圖片"), Byte())
             mstream = New System.IO.MemoryStream(img)
             ' If several rows come back, only the last one stays shown.
+            Dim oldImage As Image = Me.PictureBox1.Image
             Me.PictureBox1.Image = Image.FromStream(mstream)
+            If oldImage IsNot Nothing Then oldImage.Dispose()
         End While
         Me.PictureBox1.SizeMode = PictureBoxSizeMode.Zoom
     End Sub
@@ -119,7 +123,9 @@ Partial Public Class 簽名檔管理
             Dim mstream As System.IO.MemoryStream
             img = CType(dr.Item("簽名檔圖片"), Byte())
             mstream = New System.IO.MemoryStream(img)
+            Dim oldImage As Image = Me.PictureBox1.Image
             Me.PictureBox1.Image = Image.FromStream(mstream)
+            If oldImage IsNot Nothing Then oldImage.Dispose()
         End While
         Me.PictureBox1.SizeMode = PictureBoxSizeMode.Zoom
         '------------------------------------------------------------------------

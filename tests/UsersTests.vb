@@ -445,15 +445,16 @@ Namespace Tests
             Dim f As 簽名檔管理 = 表單.簽名檔管理
             f.Show()
             Application.DoEvents()
+            CollectionAssert.Contains(f.簽名檔持有人_cb.Items, "系統管理員") ' the holders are the users
             For i = 1 To 2
-                f.TextBox4.Text = 圖 : f.簽名檔持有人_cb.SelectedItem = "登入"
+                f.TextBox4.Text = 圖 : f.簽名檔持有人_cb.SelectedItem = "系統管理員"
                 f.簽名檔入系統_bt.PerformClick()
             Next
             Assert.AreEqual(File.ReadAllBytes(圖), 值("SELECT 簽名檔圖片 FROM GCM主管簽名檔管理 WHERE 圖片流水號 = N'PG00000002'"))
             Assert.AreEqual({"PG00000001", "PG00000002"}, f.DataGridView1.Rows.Cast(Of DataGridViewRow).Select(Function(r) r.Cells(0).Value.ToString))
             f.PictureBox1.Image = Nothing
             點選(f.DataGridView1, 0)
-            Assert.AreEqual({"PG00000001", "登入"}, {f.圖檔編號_tb.Text, f.簽名檔持有人_cb.Text})
+            Assert.AreEqual({"PG00000001", "系統管理員"}, {f.圖檔編號_tb.Text, f.簽名檔持有人_cb.Text})
             Assert.AreEqual(New Size(4, 3), f.PictureBox1.Image.Size)
             答(Sub() f.刪除簽名檔_bt.PerformClick())
             Assert.AreEqual({"PG00000002"}, f.DataGridView1.Rows.Cast(Of DataGridViewRow).Select(Function(r) r.Cells(0).Value.ToString))
