@@ -10,8 +10,8 @@ Partial Public Class 財務_決算表
     Private Sub 月2_dgv_RowPostPaint(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewRowPostPaintEventArgs) Handles 月2_dgv.RowPostPaint
         ' Blue marks a change in column 1. Red marks a change in column 2 only, when column 1 is
         ' the same on both rows.
-        Dim myBackBrush As New Pen(Color.Blue, 2)
-        Dim myBackBrush1 As New Pen(Color.Red, 2)
+        Static myBackBrush As New Pen(Color.Blue, 2)
+        Static myBackBrush1 As New Pen(Color.Red, 2)
         Dim X As Integer
         Dim Y As Integer
         Dim Z As Integer
@@ -68,8 +68,8 @@ Partial Public Class 財務_決算表
     ''' Same separator and styling rules as 月2_dgv.
     ''' </summary>
     Private Sub 月3_dgv_RowPostPaint(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewRowPostPaintEventArgs) Handles 月3_dgv.RowPostPaint
-        Dim myBackBrush As New Pen(Color.Blue, 2)
-        Dim myBackBrush1 As New Pen(Color.Red, 2)
+        Static myBackBrush As New Pen(Color.Blue, 2)
+        Static myBackBrush1 As New Pen(Color.Red, 2)
 
         ' The last row has no next row, so the e.RowIndex + 1 reads below would go out of range.
         If e.RowIndex = 月3_dgv.Rows.Count - 1 Then Exit Sub
@@ -116,8 +116,8 @@ Partial Public Class 財務_決算表
     ''' Same separator and styling rules as 月2_dgv.
     ''' </summary>
     Private Sub 月4_dgv_RowPostPaint(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewRowPostPaintEventArgs) Handles 月4_dgv.RowPostPaint
-        Dim myBackBrush As New Pen(Color.Blue, 2)
-        Dim myBackBrush1 As New Pen(Color.Red, 2)
+        Static myBackBrush As New Pen(Color.Blue, 2)
+        Static myBackBrush1 As New Pen(Color.Red, 2)
 
         ' The last row has no next row, so the e.RowIndex + 1 reads below would go out of range.
         If e.RowIndex = 月4_dgv.Rows.Count - 1 Then Exit Sub
@@ -164,8 +164,8 @@ Partial Public Class 財務_決算表
     ''' Same separator and styling rules as 月2_dgv.
     ''' </summary>
     Private Sub 月5_dgv_RowPostPaint(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewRowPostPaintEventArgs) Handles 月5_dgv.RowPostPaint
-        Dim myBackBrush As New Pen(Color.Blue, 2)
-        Dim myBackBrush1 As New Pen(Color.Red, 2)
+        Static myBackBrush As New Pen(Color.Blue, 2)
+        Static myBackBrush1 As New Pen(Color.Red, 2)
 
         ' The last row has no next row, so the e.RowIndex + 1 reads below would go out of range.
         If e.RowIndex = 月5_dgv.Rows.Count - 1 Then Exit Sub
@@ -212,8 +212,8 @@ Partial Public Class 財務_決算表
     ''' Same separator and styling rules as 月2_dgv.
     ''' </summary>
     Private Sub 月6_dgv_RowPostPaint(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewRowPostPaintEventArgs) Handles 月6_dgv.RowPostPaint
-        Dim myBackBrush As New Pen(Color.Blue, 2)
-        Dim myBackBrush1 As New Pen(Color.Red, 2)
+        Static myBackBrush As New Pen(Color.Blue, 2)
+        Static myBackBrush1 As New Pen(Color.Red, 2)
 
         ' The last row has no next row, so the e.RowIndex + 1 reads below would go out of range.
         If e.RowIndex = 月6_dgv.Rows.Count - 1 Then Exit Sub
@@ -260,8 +260,8 @@ Partial Public Class 財務_決算表
     ''' Same separator and styling rules as 月2_dgv.
     ''' </summary>
     Private Sub 月7_dgv_RowPostPaint(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewRowPostPaintEventArgs) Handles 月7_dgv.RowPostPaint
-        Dim myBackBrush As New Pen(Color.Blue, 2)
-        Dim myBackBrush1 As New Pen(Color.Red, 2)
+        Static myBackBrush As New Pen(Color.Blue, 2)
+        Static myBackBrush1 As New Pen(Color.Red, 2)
 
         ' The last row has no next row, so the e.RowIndex + 1 reads below would go out of range.
         If e.RowIndex = 月7_dgv.Rows.Count - 1 Then Exit Sub
@@ -308,8 +308,8 @@ Partial Public Class 財務_決算表
     ''' Same separator and styling rules as 月2_dgv.
     ''' </summary>
     Private Sub 月8_dgv_RowPostPaint(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewRowPostPaintEventArgs) Handles 月8_dgv.RowPostPaint
-        Dim myBackBrush As New Pen(Color.Blue, 2)
-        Dim myBackBrush1 As New Pen(Color.Red, 2)
+        Static myBackBrush As New Pen(Color.Blue, 2)
+        Static myBackBrush1 As New Pen(Color.Red, 2)
 
         ' The last row has no next row, so the e.RowIndex + 1 reads below would go out of range.
         If e.RowIndex = 月8_dgv.Rows.Count - 1 Then Exit Sub
@@ -356,8 +356,8 @@ Partial Public Class 財務_決算表
     ''' Same separator and styling rules as 月2_dgv.
     ''' </summary>
     Private Sub 月9_dgv_RowPostPaint(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewRowPostPaintEventArgs) Handles 月9_dgv.RowPostPaint
-        Dim myBackBrush As New Pen(Color.Blue, 2)
-        Dim myBackBrush1 As New Pen(Color.Red, 2)
+        Static myBackBrush As New Pen(Color.Blue, 2)
+        Static myBackBrush1 As New Pen(Color.Red, 2)
 
         ' The last row has no next row, so the e.RowIndex + 1 reads below would go out of range.
         If e.RowIndex = 月9_dgv.Rows.Count - 1 Then Exit Sub
