@@ -10,10 +10,10 @@ Partial Public Class 財務_決算表
     Private Sub 月10_dgv_RowPostPaint(sender As Object, e As DataGridViewRowPostPaintEventArgs) Handles 月10_dgv.RowPostPaint
 
         'csdn 画分割线的方法
-        Dim 階x As New Pen(Color.Blue, 2)
+        Static 階x As New Pen(Color.Blue, 2)
         ' Blue (階x) marks a change in column 1, and red (階y) marks a change in column 2 alone.
         ' Both pens are 2 pixels wide.
-        Dim 階y As New Pen(Color.Red, 2)
+        Static 階y As New Pen(Color.Red, 2)
 
         ' The last row has no following row to compare with, so reading RowIndex + 1 would be out
         ' of range. That row gets no divider and never starts the colouring pass.
@@ -75,8 +75,8 @@ Partial Public Class 財務_決算表
     Private Sub 月11_dgv_RowPostPaint(sender As Object, e As DataGridViewRowPostPaintEventArgs) Handles 月11_dgv.RowPostPaint
 
         'csdn 画分割线的方法
-        Dim 階x As New Pen(Color.Blue, 2)
-        Dim 階y As New Pen(Color.Red, 2)
+        Static 階x As New Pen(Color.Blue, 2)
+        Static 階y As New Pen(Color.Red, 2)
 
         If e.RowIndex = 月11_dgv.Rows.Count - 1 Then Exit Sub   '最后一行
 
@@ -119,8 +119,8 @@ Partial Public Class 財務_決算表
     Private Sub 月12_dgv_RowPostPaint(sender As Object, e As DataGridViewRowPostPaintEventArgs) Handles 月12_dgv.RowPostPaint
 
         'csdn 画分割线的方法
-        Dim 階x As New Pen(Color.Blue, 2)
-        Dim 階y As New Pen(Color.Red, 2)
+        Static 階x As New Pen(Color.Blue, 2)
+        Static 階y As New Pen(Color.Red, 2)
 
         If e.RowIndex = 月12_dgv.Rows.Count - 1 Then Exit Sub   '最后一行
 
