@@ -52,7 +52,10 @@ Partial Public Class 財務_決算表
     End Sub
     Private Sub 支付單列印成EXCEL_Click(sender As Object, e As EventArgs) Handles 支付單列印成EXCEL.Click
 
+        Dim str1 As String = ""
+        Dim ff2 As String = ""
         xlApp = CreateObject("Excel.Application")          '開啟EXCEL OBJECT格式
+        Try
         xlBook = xlApp.Workbooks.Add()                     '開啟新工作表
         xlApp.DisplayAlerts = True                         '啟動警告視窗顯示
         xlBook.Activate()                                  '工作表作用狀態為已開啟
@@ -62,7 +65,7 @@ Partial Public Class 財務_決算表
         xlApp.Application.WindowState = Excel.XlWindowState.xlMaximized '開啟時畫面最大化
         ' The selected year is Gregorian; subtracting 1911 gives the Republic of China year used
         ' in the titles, e.g. 2024 gives 113. str10 is the year before, 112, and labels row 4.
-        Dim str1 As String = 年份_cb.SelectedItem - 1911
+        str1 = 年份_cb.SelectedItem - 1911
         Dim str10 As String = 年份_cb.SelectedItem - 1912
         xlSheet.Cells(1, 1) = 公司名稱.Text + "" + str1 + "年度收支報告表"
         xlSheet.Cells(2, 1) = "1-12月經費收支月報告"
@@ -207,23 +210,25 @@ Partial Public Class 財務_決算表
         End If
         ' The file name depends only on the company name and year, so repeated exports write to
         ' the same path.
-        Dim ff2 As String = System.IO.Path.Combine(folderPath, 公司名稱.Text + "" + str1 + "年度收支報告表.pdf")
+        ff2 = System.IO.Path.Combine(folderPath, 公司名稱.Text + "" + str1 + "年度收支報告表.pdf")
         '路徑改到建立的PDF資料夾
         xlBook.Sheets(1).ExportAsFixedFormat(Excel.XlFixedFormatType.xlTypePDF, ff2, Excel.XlFixedFormatQuality.xlQualityStandard, True)
         xlApp.Cells.Select() '選擇頁面
         xlApp.Application.WindowState = Excel.XlWindowState.xlMinimized '最小化
+        Finally
         ' The workbook is closed without saving, so the PDF is the only output kept.
-        xlBook.Close(False)
+        If xlBook IsNot Nothing Then xlBook.Close(False)
         xlApp.Quit() '關閉excel
         ' The sheet, book and application references are released so the Excel process can exit
         ' after Quit.
-        System.Runtime.InteropServices.Marshal.ReleaseComObject(xlSheet)
-        System.Runtime.InteropServices.Marshal.ReleaseComObject(xlBook)
+        If xlSheet IsNot Nothing Then System.Runtime.InteropServices.Marshal.ReleaseComObject(xlSheet)
+        If xlBook IsNot Nothing Then System.Runtime.InteropServices.Marshal.ReleaseComObject(xlBook)
         System.Runtime.InteropServices.Marshal.ReleaseComObject(xlApp)
         xlSheet = Nothing   '釋放資源
         xlBook = Nothing
         xlApp = Nothing
         GC.Collect()
+        End Try
         Try
                 ' Only the install paths are checked. The process is started by the bare name
                 ' "chrome" or "msedge", which the shell resolves. The quotes keep a path with
