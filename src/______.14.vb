@@ -120,8 +120,8 @@ Public Class 燈位基本資料
         Dim row As Integer = Convert.ToInt32(行)
         Dim col As Integer = Convert.ToInt32(列)
 
-        ' Stays Nothing when the clicked cell has no detail row. In that case PA20 to PA28 keep
-        ' the values from the previous click, and the edit form still opens.
+        ' Stays Nothing when the clicked cell has no detail row. In that case PA20, PA21 and PA27
+        ' are cleared, and the edit form still opens.
         Dim 目標Row As DataGridViewRow = Nothing
         '紀錄目標資料行
         '資料表若明細資料表沒有該列則表示不存在，可新設定該信眾於其上
@@ -149,6 +149,16 @@ Public Class 燈位基本資料
             PA26 = 燈種_bt.Text
             PA27 = 目標Row.Cells("姓名").Value.ToString()
             PA28 = 金額_tb.Text
+        Else
+            PA20 = ""
+            PA22 = 年度_cb.Text
+            PA23 = 殿_tb.Text
+            PA24 = 區編_tb.Text
+            PA21 = ""
+            PA25 = 牆位_bt.Text
+            PA26 = 燈種_bt.Text
+            PA27 = ""
+            PA28 = 金額_tb.Text
         End If
 
 
@@ -165,7 +175,7 @@ Public Class 燈位基本資料
 
     Private Sub 控制表_dgv_RowPostPaint(sender As Object, e As DataGridViewRowPostPaintEventArgs) Handles 控制表_dgv.RowPostPaint
         '建立寬度 2 像素的紅色畫筆
-        Dim rowPen As New Pen(Color.Red, 2)
+        Using rowPen As New Pen(Color.Red, 2)
         '判斷資料行是否 已到行末
         If e.RowIndex = 控制表_dgv.Rows.Count - 1 Then Exit Sub
         ' A red line is drawn under a row only when the next row's column 0 differs, so the list
@@ -179,6 +189,7 @@ Public Class 燈位基本資料
             Dim w As Integer = x + 控制表_dgv.Columns.GetColumnsWidth(DataGridViewElementStates.Visible) - 控制表_dgv.HorizontalScrollingOffset
             e.Graphics.DrawLine(rowPen, x, y, w, y)
         End If
+        End Using
     End Sub
 
     Private Sub 控制表_dgv_CellClick(sender As Object, e As DataGridViewCellEventArgs) Handles 控制表_dgv.CellClick

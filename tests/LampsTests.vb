@@ -193,6 +193,8 @@ Namespace Tests
             確認(Sub() e.存檔_bt.PerformClick())
             Assert.AreEqual("王大明", 值("SELECT 姓名 FROM 點燈明細表 WHERE 流水號 = N'D00000001'"))
             Assert.AreEqual("王大明", f.燈位_dgv(2, 1).Value)
+            點(f.燈位_dgv, 0, 1) ' the tier column is no position: nothing of the last one stays to be saved
+            Assert.AreEqual({"", ""}, {e.流水號_tb.Text, e.編號_tb.Text})
             e.Close()
             Assert.IsTrue(f.年度_cb.Enabled)
         End Sub
