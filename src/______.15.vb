@@ -30,13 +30,14 @@ Public Class 自動點燈系統
 
 
     ''' <summary>
-    ''' Changing the year refreshes the remaining counts, lamp types and accounts, but not 明細表_dgv.
+    ''' Changing the year refreshes the remaining counts, lamp types and accounts, and rebuilds 明細表_dgv.
     ''' </summary>
     Private Sub 年度_cb_SelectedIndexChanged(sender As Object, e As EventArgs) Handles 年度_cb.SelectedIndexChanged
         PA = 年度_cb.Text
         Set_清單7()  '-------------------------------------------------------------->剩餘燈數
         Set_清單3()  '-------------------------------------------------------------->自動點燈用燈種
         Set_清單4()  '-------------------------------------------------------------->自動點燈用科目
+        Set_清單2()  '-------------------------------------------------------------->明細表data
     End Sub
 
 
@@ -546,8 +547,8 @@ Public Class 自動點燈系統
                         Call SQL_業務管理系統.SQL_點燈自動搜尋位置()                                     '-----點燈編號
                         If dr.Read Then
                             PA5 = dr("編號").ToString
+                            Call SQL_業務管理系統.SQL_點燈明細新增()
                         End If
-                        Call SQL_業務管理系統.SQL_點燈明細新增()
                         conn.Close()
                     End If
                 Next
