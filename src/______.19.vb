@@ -32,11 +32,11 @@ Partial Public Class 車輛銷售管理
             明細表_dgv.DataSource = ds2.Tables(0)
             conn.Close()
 
-            For Each 列 In 明細表1_dgv.Rows
+            For Each 列 In 明細表_dgv.Rows
                 列.Height = 30
             Next
             Dim rowsFont As New Font("微軟正黑體", 9)
-            明細表1_dgv.RowsDefaultCellStyle.Font = rowsFont
+            明細表_dgv.RowsDefaultCellStyle.Font = rowsFont
             明細表_dgv.Columns("總售價").ReadOnly = True
             明細表_dgv.Columns("項次").ReadOnly = True
             明細表_dgv.Columns("總成本").ReadOnly = True
@@ -149,7 +149,7 @@ Partial Public Class 車輛銷售管理
             明細表1_dgv.Columns(11).Visible = False
             明細表1_dgv.Columns(12).FillWeight = 60
             明細表1_dgv.Columns(13).Visible = True
-            If 隱藏成本_cb.Checked = True Then
+            If 隱藏成本_cb.Checked = False Then
                 明細表1_dgv.Columns(4).FillWeight = 100
                 明細表1_dgv.Columns(6).FillWeight = 100
                 明細表1_dgv.Columns(8).Visible = True
@@ -181,6 +181,9 @@ Partial Public Class 車輛銷售管理
             Dim 零件 As Integer = 0
             Dim 工資 As Integer = 0
             For K As Integer = 0 To 明細表1_dgv.Rows.Count - 1 Step +1
+                If 明細表1_dgv.Rows(K).Cells("成本").Value Is Nothing OrElse IsDBNull(明細表1_dgv.Rows(K).Cells("成本").Value) Then
+                    明細表1_dgv.Rows(K).Cells("成本").Value = 0
+                End If
                 明細表1_dgv.Rows(K).Cells("總售價").Value = 明細表1_dgv.Rows(K).Cells("數量").Value * 明細表1_dgv.Rows(K).Cells("售價").Value
                 明細表1_dgv.Rows(K).Cells("總成本").Value = 明細表1_dgv.Rows(K).Cells("數量").Value * 明細表1_dgv.Rows(K).Cells("成本").Value
                 明細表1_dgv.Rows(K).Cells("利潤").Value = (明細表1_dgv.Rows(K).Cells("數量").Value * 明細表1_dgv.Rows(K).Cells("售價").Value) - (明細表1_dgv.Rows(K).Cells("數量").Value * 明細表1_dgv.Rows(K).Cells("成本").Value)
@@ -208,16 +211,16 @@ Partial Public Class 車輛銷售管理
         End If
     End Sub
     ''' <summary>
-    ''' The tax is taken from whatever 總計 shows at the moment, so its base depends on what Set_清單3
-    ''' or an earlier toggle left there.
+    ''' The tax is taken from 零件 plus 工資 as Set_清單3 left them, so toggling does not change its
+    ''' base.
     ''' </summary>
     Private Sub 是否收稅_cb_CheckedChanged(sender As Object, e As EventArgs) Handles 是否收稅_cb.CheckedChanged
         If 總計_tb.Text <> "" Then
             Dim ST As Integer
-            ' Assigning the product to an Integer rounds halves to even, so a 總計 of 4990 gives 250
+            ' Assigning the product to an Integer rounds halves to even, so a base of 4990 gives 250
             ' and 4970 gives 248.
             Dim 稅 As Integer
-            ST = 總計_tb.Text
+            ST = CInt(零件_tb.Text) + CInt(工資_tb.Text)
             稅 = ST * 0.05
             If 是否收稅_cb.Checked = True Then
                 稅金_tb.Text = Format(Val(稅), "#,##0")
@@ -226,6 +229,7 @@ Partial Public Class 車輛銷售管理
             Else
                 稅金_tb.Text = "0"
                 應收合計_tb.Text = Format(Val(ST), "#,##0")
+                總計_tb.Text = Format(Val(ST), "#,##0")
             End If
         End If
     End Sub

@@ -294,8 +294,14 @@ Namespace Tests
             記錄("CR-20250305-002", "保養維修", "XYZ-2", "李四", 0, 1)
             明細("CR-20250305-002", "001", "板金", 1, 2000, 0, "", "承修項目", 1)
             明細("CR-20250305-002", "002", "來令片", 2, 1500, 800, "", "物料", 1)
+            執行("UPDATE 車輛銷售明細表 SET 成本 = NULL WHERE 各項支出名稱 = N'板金'")
             開啟記錄(False)
             Assert.AreEqual({"2,000", "3,000", "250", "5,250"}, {f.工資_tb.Text, f.零件_tb.Text, f.稅金_tb.Text, f.應收合計_tb.Text})
+            ' The tax is taken off and put back on the same base.
+            f.是否收稅_cb.Checked = False
+            Assert.AreEqual({"0", "5,000", "5,000"}, {f.稅金_tb.Text, f.應收合計_tb.Text, f.總計_tb.Text})
+            f.是否收稅_cb.Checked = True
+            Assert.AreEqual({"250", "5,250"}, {f.稅金_tb.Text, f.應收合計_tb.Text})
         End Sub
 
         <Test>
