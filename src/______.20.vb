@@ -196,6 +196,7 @@ Partial Public Class 車輛銷售管理
                 買入車主名稱_tb.Text = 控制表_dgv.Item(7, e.RowIndex).Value.ToString
                 買入車主電話_tb.Text = 控制表_dgv.Item(8, e.RowIndex).Value.ToString
                 買入車主地址_tb.Text = 控制表_dgv.Item(9, e.RowIndex).Value.ToString
+                售價_tb.Text = Format(Val(控制表_dgv.Item(20, e.RowIndex).Value), "#,##0")
                 進價_tb.Text = Format(Val(控制表_dgv.Item(10, e.RowIndex).Value), "#,##0")
                 買入經手人_tb.Text = 控制表_dgv.Item(11, e.RowIndex).Value.ToString
                 賣出牌照號碼_tb.Text = 控制表_dgv.Item(15, e.RowIndex).Value.ToString
@@ -206,7 +207,6 @@ Partial Public Class 車輛銷售管理
                 利潤率.Value = Format(Val(控制表_dgv.Item(13, e.RowIndex).Value), "")
                 賣出經手人_tb.Text = 控制表_dgv.Item(21, e.RowIndex).Value.ToString
                 備註_tb.Text = 控制表_dgv.Item(22, e.RowIndex).Value.ToString
-                售價_tb.Text = Format(Val(控制表_dgv.Item(20, e.RowIndex).Value), "#,##0")
                 進廠里程_tb.Text = 控制表_dgv.Item(25, e.RowIndex).Value.ToString
                 出廠里程_tb.Text = 控制表_dgv.Item(26, e.RowIndex).Value.ToString
                 ' The cell may hold DBNull, which cannot be assigned to Checked, so it falls back
@@ -550,7 +550,7 @@ Partial Public Class 車輛銷售管理
             y = y.Replace(",", "")
             z = z.Replace(",", "")
 
-            A = Integer.Parse(x)
+            A = CInt(Val(x))
             B = Integer.Parse(y)
             C = Integer.Parse(z)
 
@@ -580,8 +580,8 @@ Partial Public Class 車輛銷售管理
             y = y.Replace(",", "")
             z = z.Replace(",", "")
 
-            A = Integer.Parse(x)
-            B = Integer.Parse(y)
+            A = CInt(Val(x))
+            B = CInt(Val(y))
             C = Integer.Parse(z)
 
             Dim total As Integer
