@@ -7,6 +7,8 @@ Partial Public Class 車輛銷售管理
 
         ' 建立 EXCEL
         xlApp = CreateObject("Excel.Application")
+        Dim pdfFullPath As String = ""
+        Try
 
 
         xlApp.Visible = True                                        ' 顯示 EXCEL 視窗
@@ -75,6 +77,7 @@ Partial Public Class 車輛銷售管理
             xlSheet.Cells(8, 5) = "備註 "
 
             '總行數-1=列數
+            N2 = 9
             For i = 0 To 明細表_dgv.Rows.Count - 1
                 xlSheet.Cells(i + 9, 1) = 明細表_dgv.Rows(i).Cells("各項支出名稱").Value
                 xlSheet.Cells(i + 9, 3) = 明細表_dgv.Rows(i).Cells("數量").Value
@@ -90,8 +93,8 @@ Partial Public Class 車輛銷售管理
                 N2 = 10 + i   '最後一行的資料所在行數
             Next
 
-            ' N2 is a form field that is not reset here. With no grid rows it keeps the value from
-            ' the previous export, which is 0 on the first run.
+            ' N2 is a form field set to 9 before the loop, so with no grid rows the totals go on
+            ' row 10.
             xlSheet.Cells(N2 + 1, 1) = "物料總支出 "
             xlSheet.Cells(N2 + 1, 2) = 支出合計_tb.Text
             xlSheet.Cells(N2 + 1, 4) = "物料總成本 "
@@ -165,6 +168,7 @@ Partial Public Class 車輛銷售管理
             Dim countType2 As Integer = 0
 
             ' 遍歷 DataGridView 的行
+            N2 = 7
             For i = 0 To 明細表1_dgv.Rows.Count - 1
                 ' 檢查狀態單元格的值，判斷型態
                 If 明細表1_dgv.Rows(i).Cells("狀態").Value.ToString() = "承修項目" Then
@@ -238,8 +242,8 @@ Partial Public Class 車輛銷售管理
             BB1(xlApp, xlSheet)
 
         End If
-        ' The workbook must have a second sheet. This call is outside the Try, so an error here
-        ' ends the handler before the PDF is written.
+        ' The workbook must have a second sheet. An error here ends the handler before the PDF
+        ' is written.
         xlApp.Sheets(2).Delete()
 
         ' Clearing the print area makes the PDF cover the sheet's used range rather than any area
@@ -255,7 +259,7 @@ Partial Public Class 車輛銷售管理
 
         ' The file name comes straight from 單號_tb. An empty order number gives "-結帳單.pdf", and
         ' characters not allowed in paths make Path.Combine throw.
-        Dim pdfFullPath As String = System.IO.Path.Combine(pdfFolder, 單號_tb.Text & "-結帳單.pdf")
+        pdfFullPath = System.IO.Path.Combine(pdfFolder, 單號_tb.Text & "-結帳單.pdf")
 
         ' Sheets(1) is exported after the delete above. The fourth argument, True, includes
         ' document properties in the PDF.
@@ -278,6 +282,10 @@ Partial Public Class 車輛銷售管理
         xlBook = Nothing
         xlApp = Nothing
         GC.Collect()
+        Catch
+            釋放Excel()
+            Throw
+        End Try
 
 
         ' Only opening the PDF is guarded. Errors in the Excel steps above are not caught here.
@@ -311,6 +319,27 @@ Partial Public Class 車輛銷售管理
             MsgBox("以存檔至桌面 。" & vbCrLf & "檔案名稱：" & 單號_tb.Text & "-結帳單.pdf")
         End Try
 
+    End Sub
+
+    Private Sub 釋放Excel()
+        Try
+            If xlBook IsNot Nothing Then xlBook.Close(False)
+        Catch
+        End Try
+        Try
+            If xlApp IsNot Nothing Then xlApp.Quit()
+        Catch
+        End Try
+        Try
+            If xlSheet IsNot Nothing Then System.Runtime.InteropServices.Marshal.ReleaseComObject(xlSheet)
+            If xlBook IsNot Nothing Then System.Runtime.InteropServices.Marshal.ReleaseComObject(xlBook)
+            If xlApp IsNot Nothing Then System.Runtime.InteropServices.Marshal.ReleaseComObject(xlApp)
+        Catch
+        End Try
+        xlSheet = Nothing
+        xlBook = Nothing
+        xlApp = Nothing
+        GC.Collect()
     End Sub
 End Class
 End Namespace
