@@ -235,7 +235,6 @@ Public Class 部門權限設定
 
     Private Sub 清單_dgv_RowPostPaint(sender As Object, e As DataGridViewRowPostPaintEventArgs) Handles 清單_dgv.RowPostPaint        '資料橫列
         '橫列間的一個橫線製作(主要是可以明確找到相同的橫列變化)
-        Dim v_dv3 As New Pen(Color.Blue, 2)
         If e.RowIndex = 清單_dgv.Rows.Count - 1 Then
             Exit Sub
         End If
@@ -249,7 +248,9 @@ Public Class 部門權限設定
             ' offset. For example, header 5, columns 400 and scrolled 50 give a line from x 5 to x
             ' 355.
             Dim v_r4 As Integer = v_x3 + 清單_dgv.Columns.GetColumnsWidth(DataGridViewElementStates.Visible) - 清單_dgv.HorizontalScrollingOffset
-            e.Graphics.DrawLine(v_dv3, v_x3, v_y3, v_r4, v_y3)
+            Using v_dv3 As New Pen(Color.Blue, 2)
+                e.Graphics.DrawLine(v_dv3, v_x3, v_y3, v_r4, v_y3)
+            End Using
         Else
             For v1 = 0 To 清單_dgv.Rows.Count - 1
                 If 清單_dgv.Rows(v1).Cells(表頭(138)).Value.ToString = "01" Then
@@ -312,7 +313,6 @@ Public Class 部門權限設定
     End Sub                                      '設定部門、處別、組別、課別、帳號
     Private Sub 設定_dgv_RowPostPaint(sender As Object, e As DataGridViewRowPostPaintEventArgs) Handles 設定_dgv.RowPostPaint    '設定橫列
         '橫列間的一個橫線製作(主要是可以明確找到相同的橫列變化)
-        Dim v_dv3 As New Pen(Color.Blue, 2)
         ' The last row is skipped because the test below reads row e.RowIndex + 1.
         If e.RowIndex = 設定_dgv.Rows.Count - 1 Then
             Exit Sub
@@ -325,7 +325,9 @@ Public Class 部門權限設定
             Dim v_x3 As Integer = IIf(設定_dgv.RowHeadersVisible, 設定_dgv.RowHeadersWidth, 0)
             Dim v_y3 As Integer = e.RowBounds.Top + e.RowBounds.Height - 1
             Dim v_r4 As Integer = v_x3 + 設定_dgv.Columns.GetColumnsWidth(DataGridViewElementStates.Visible) - 設定_dgv.HorizontalScrollingOffset
-            e.Graphics.DrawLine(v_dv3, v_x3, v_y3, v_r4, v_y3)
+            Using v_dv3 As New Pen(Color.Blue, 2)
+                e.Graphics.DrawLine(v_dv3, v_x3, v_y3, v_r4, v_y3)
+            End Using
         End If
     End Sub                                '橫列間置入橫線
     ''' <summary>
