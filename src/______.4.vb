@@ -133,14 +133,14 @@ Partial Public Class 財務_決算表
                 TextBox63.Text = Val(TextBox63.Text) + 主表_dgv.Rows(i).Cells("主項金額").Value
             End If
 
-            If 主表_dgv.Item("子項", i).Value.ToString.Length >= 4 Then
-                ' Only strips when the first four characters are numeric, and then the value must
-                ' be at least seven characters long or Substring throws. For example, "1101 - 現金"
+            If 主表_dgv.Item("子項", i).Value.ToString.Length >= 7 Then
+                ' Only strips when the first four characters are numeric and the value is at
+                ' least seven characters long. For example, "1101 - 現金"
                 ' becomes "現金", since "1101 - " is seven characters.
                 If IsNumeric(主表_dgv.Item("子項", i).Value.ToString.Substring(0, 4)) Then 主表_dgv.Item("子項", i).Value = 主表_dgv.Item("子項", i).Value.ToString.Substring(7)
             End If
 
-            If 主表_dgv.Item("子細項", i).Value.ToString.Length >= 4 Then
+            If 主表_dgv.Item("子細項", i).Value.ToString.Length >= 7 Then
                 If IsNumeric(主表_dgv.Item("子細項", i).Value.ToString.Substring(0, 4)) Then 主表_dgv.Item("子細項", i).Value = 主表_dgv.Item("子細項", i).Value.ToString.Substring(7)
             End If
 
