@@ -30,7 +30,7 @@ Public Class 財務_選擇帳本
 
             For i = 0 To 清單_dgv.Rows.Count - 1
 
-                For j = 0 To 清單_dgv.Rows.Count - 1
+                For j = 1 To 帳本數量
                     If 清單_dgv.Rows(i).Cells("帳本").Value = 帳本內容(j) Then
                         清單_dgv.Rows(i).Cells("選擇").Value = True
                     End If
