@@ -81,7 +81,7 @@ Partial Public Class 系統權限預設表
 
 
     Private Sub 職稱_dgv_RowPostPaint(sender As Object, e As DataGridViewRowPostPaintEventArgs) Handles 清單1_dgv.RowPostPaint
-        Dim B = New Pen(Color.Blue, 2)
+        Using B = New Pen(Color.Blue, 2)
         ' The last row gets no separator line.
         If e.RowIndex = 清單1_dgv.Rows.Count - 1 Then
             Exit Sub
@@ -107,12 +107,20 @@ Partial Public Class 系統權限預設表
                 Next
             End If
         End If
+        End Using
     End Sub
 
     Private Sub 清單1_dgv_CellContentClick(sender As Object, e As DataGridViewCellEventArgs) Handles 清單1_dgv.CellClick
         ' A header click gives -1.
         If e.RowIndex = -1 Then Exit Sub
         職稱 = 清單1_dgv.Rows(e.RowIndex).Cells("職稱").Value
+        Dim 列 As DataGridViewRow = Nothing
+        For Each r As DataGridViewRow In 清單_dgv.Rows
+            If Object.Equals(r.Cells("職稱").Value, 清單1_dgv.Rows(e.RowIndex).Cells("職稱").Value) Then
+                列 = r
+                Exit For
+            End If
+        Next
         ' Column names are zero-padded to two digits. For example, i = 3 reads "CC03" and i = 12
         ' reads "CC12".
         For i As Integer = 1 To 權限數量
@@ -122,10 +130,9 @@ Partial Public Class 系統權限預設表
                 HH = i
             End If
             Dim cb = DirectCast(Me.Controls.Find("CheckBox" & i.ToString, True)(0), CheckBox)
-            ' 清單_dgv is indexed with a row number from 清單1_dgv. Both grids are filled by the same
-            ' query, so their rows must stay in the same order. The flag is read from 清單_dgv's
-            ' hidden CC column.
-            cb.Checked = 清單_dgv.Rows(e.RowIndex).Cells("CC" & HH).Value
+            ' The matching 清單_dgv row is found by 職稱, so the two grids may be sorted
+            ' differently. The flag is read from 清單_dgv's hidden CC column.
+            cb.Checked = 列.Cells("CC" & HH).Value
         Next
     End Sub
 

@@ -277,6 +277,10 @@ Namespace Tests
             Assert.AreEqual(DirectCast(表單.系統使用者管理, 系統使用者管理).CheckBox88.Text, f.CheckBox88.Text)
             點選(f.清單1_dgv, 列(f.清單1_dgv, "職稱", "人事專員"))
             Assert.AreEqual({True, True, False}, {f.CheckBox3.Checked, f.CheckBox88.Checked, f.CheckBox5.Checked})
+            ' After a sort by header the click still shows the clicked title's defaults.
+            f.清單1_dgv.Sort(f.清單1_dgv.Columns("職稱"), System.ComponentModel.ListSortDirection.Descending)
+            點選(f.清單1_dgv, 列(f.清單1_dgv, "職稱", "人事專員"))
+            Assert.AreEqual({True, True, False}, {f.CheckBox3.Checked, f.CheckBox88.Checked, f.CheckBox5.Checked})
         End Sub
 
         <Test>
