@@ -40,7 +40,7 @@ Public Class 供應商類別管理
         Next
     End Sub
     Private Sub 類別清單_dgv_RowPostPaint(sender As Object, e As DataGridViewRowPostPaintEventArgs) Handles 類別清單_dgv.RowPostPaint
-        Dim linePen As Pen = New Pen(Color.Blue, 2)
+        Using linePen As Pen = New Pen(Color.Blue, 2)
 
         '确定最后一行的话直接返回
         If e.RowIndex = 類別清單_dgv.Rows.Count - 1 Then
@@ -57,6 +57,7 @@ Public Class 供應商類別管理
             Dim lineLength As Integer = startX + 類別清單_dgv.Columns.GetColumnsWidth(DataGridViewElementStates.Visible) - 類別清單_dgv.HorizontalScrollingOffset
             e.Graphics.DrawLine(linePen, startX, startY, lineLength, startY)
         End If
+        End Using
     End Sub
 
     Private Sub 新增_bt_Click(sender As Object, e As EventArgs) Handles 新增_bt.Click
