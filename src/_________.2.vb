@@ -35,7 +35,7 @@ Partial Public Class 財務_收支單一覽表
         日期彙總_dgv.DataSource = ds3.Tables(0)
         conn.Close()
 
-        單據彙總_dgv.Columns(0).FillWeight = 100
+        日期彙總_dgv.Columns(0).FillWeight = 100
     End Sub
     ''' <summary>
     ''' Loads the voucher list, filtered by company only. The tax checkboxes are not applied here.
