@@ -688,12 +688,16 @@ Partial Public Class 財務_收支單一覽表
                                                         ' gives 壹兆貳仟參百肆拾伍億陸仟柒百捌拾玖萬零壹百貳拾參.
                                                         If t = 13 Then
                                                             str1 = s1(v(1)) + str7
-                                                            str1 = str1 + s1(v(2)) + str5
+                                                            If v(2) <> "0" Then
+                                                                str1 = str1 + s1(v(2)) + str5
+                                                            ElseIf v(3) <> "0" Then
+                                                                str1 = str1 + str2
+                                                            End If
                                                             ' This handles the hundreds, tens and units of the 億
-                                                            ' group. 億 is appended in every case here, including
-                                                            ' when all three are zero.
+                                                            ' group. 億 is appended in every case here, except
+                                                            ' when the whole 億 group is zero.
                                                             If v(3) = "0" And v(4) = "0" And v(5) = "0" Then
-                                                                str1 = str1 + str9
+                                                                If v(2) <> "0" Then str1 = str1 + str9
                                                             ElseIf v(3) = "0" And v(4) = "0" And v(5) <> "0" Then
                                                                 str1 = str1 + str2 + s1(v(5)) + str9
                                                             ElseIf v(3) = "0" And v(4) <> "0" And v(5) <> "0" Then
@@ -791,12 +795,16 @@ Partial Public Class 財務_收支單一覽表
                                                                 Else
                                                                     str1 = s1(v(1)) + str3 + s1(v(2)) + str7
                                                                 End If
-                                                                str1 = str1 + s1(v(3)) + str5
+                                                                If v(3) <> "0" Then
+                                                                    str1 = str1 + s1(v(3)) + str5
+                                                                ElseIf v(4) <> "0" Then
+                                                                    str1 = str1 + str2
+                                                                End If
                                                                 ' This handles the hundreds, tens and units of the 億
                                                                 ' group for fourteen digits. 億 is appended in every
-                                                                ' case here.
+                                                                ' case here, except when the whole 億 group is zero.
                                                                 If v(4) = "0" And v(5) = "0" And v(6) = "0" Then
-                                                                    str1 = str1 + str9
+                                                                    If v(3) <> "0" Then str1 = str1 + str9
                                                                 ElseIf v(4) = "0" And v(5) = "0" And v(6) <> "0" Then
                                                                     str1 = str1 + str2 + s1(v(6)) + str9
                                                                 ElseIf v(4) = "0" And v(5) <> "0" And v(6) <> "0" Then
