@@ -162,6 +162,7 @@ Public Class 系統執行檔版本管理
                 '取資訊的最後一欄
 
                 TextBox4.Text = fileNames(fileNames.Length - 1)
+                TextBox1.Text = TextBox4.Text
 
             Catch ex As Exception
 
@@ -257,9 +258,11 @@ Public Class 系統執行檔版本管理
         '上傳FTP
         Dim request As FtpWebRequest = WebRequest.Create(Target & AA(0) & "/" & TextBox4.Text)
 
-        ' The local path joins the dialog's SelectedPath with the bare file name, so the file is
-        ' read from that folder, not from where it was dragged.
-        TextBox1.Text = FolderBrowserDialog1.SelectedPath & "\" & TextBox4.Text
+        ' The local path is the full path kept when the file was dragged in; only when none was
+        ' kept does it join the dialog's SelectedPath with the bare file name.
+        If TextBox1.Text = "" Then
+            TextBox1.Text = FolderBrowserDialog1.SelectedPath & "\" & TextBox4.Text
+        End If
         '指定登入遠端 FTP 伺服器的認證: the account of the login's server region (FTP資料庫管理)
         SQL_登入與主程式.SQL_FTP伺服器登入位置()
         If dr.Read Then
@@ -275,12 +278,14 @@ Public Class 系統執行檔版本管理
         Dim buffer As Byte() = System.IO.File.ReadAllBytes(TextBox1.Text)
         Dim reqStream As IO.Stream = request.GetRequestStream()
 
-        '送出要求資訊
-        reqStream.Write(buffer, 0, buffer.Length)
-
-        '關閉資源
-        reqStream.Close()
-        reqStream.Dispose()
+        Try
+            '送出要求資訊
+            reqStream.Write(buffer, 0, buffer.Length)
+        Finally
+            '關閉資源
+            reqStream.Close()
+            reqStream.Dispose()
+        End Try
         ' Clearing the name makes the empty check refuse a repeat upload until a new file is
         ' dropped.
         TextBox4.Text = ""

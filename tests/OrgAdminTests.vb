@@ -305,9 +305,8 @@ Namespace Tests
                 Target = $"ftp://127.0.0.1:{號}/ERP/"
                 Dim f As 系統執行檔版本管理 = 表單.系統執行檔版本管理
                 f.Show()
-                f.FolderBrowserDialog1.SelectedPath = 根
                 Assert.AreEqual(1, 回應(Of 通知視窗)(Sub() f.Button3.PerformClick(), Sub(m) m.確定_rbt.PerformClick()))
-                Dim 拖放 As New DataObject(DataFormats.FileDrop, New String() {"C:\Users\USER\Desktop\GF00-ERP-UPDATE.exe"})
+                Dim 拖放 As New DataObject(DataFormats.FileDrop, New String() {根 & "\GF00-ERP-UPDATE.exe"})
                 GetType(Control).GetMethod("OnDragEnter", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(f.TextBox4, {New DragEventArgs(拖放, 0, 0, 0, DragDropEffects.Copy, DragDropEffects.None)})
                 Assert.AreEqual("GF00-ERP-UPDATE.exe", f.TextBox4.Text)
                 f.Button3.PerformClick()
