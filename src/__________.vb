@@ -81,11 +81,11 @@ Partial Public Class 財務_收支單一覽表
             已超出 = False
         End If
         If 財務彙總_dgv.SelectedCells.Count > 0 Then
-            ' Only SelectedCells(0) is checked against the column range, not every selected cell.
+            ' SelectedCells(0) picks the branch, and only cells in columns 4–7 are added to the sum.
             If (財務彙總_dgv.SelectedCells(0).ColumnIndex >= 4 And 財務彙總_dgv.SelectedCells(0).ColumnIndex <= 7) Then
                 If Not 已超出 Then
                     For i As Integer = 0 To 財務彙總_dgv.SelectedCells.Count - 1
-                        合計 += Val(財務彙總_dgv.Rows(財務彙總_dgv.SelectedCells(i).RowIndex).Cells(財務彙總_dgv.SelectedCells(i).ColumnIndex).Value)
+                        If 財務彙總_dgv.SelectedCells(i).ColumnIndex >= 4 And 財務彙總_dgv.SelectedCells(i).ColumnIndex <= 7 Then 合計 += Val(財務彙總_dgv.Rows(財務彙總_dgv.SelectedCells(i).RowIndex).Cells(財務彙總_dgv.SelectedCells(i).ColumnIndex).Value)
                     Next
                     ' "#,##0" rounds to whole units, so 1234.6 shows as 1,235.
                     RALSATEC.合計_TSSL.Text = "合計 : " & Format(合計, "#,##0")
@@ -111,7 +111,7 @@ Partial Public Class 財務_收支單一覽表
             If (明細_dgv.SelectedCells(0).ColumnIndex >= 4 And 明細_dgv.SelectedCells(0).ColumnIndex <= 7) Then
                 If Not 已超出 Then
                     For i As Integer = 0 To 明細_dgv.SelectedCells.Count - 1
-                        合計 += Val(明細_dgv.Rows(明細_dgv.SelectedCells(i).RowIndex).Cells(明細_dgv.SelectedCells(i).ColumnIndex).Value)
+                        If 明細_dgv.SelectedCells(i).ColumnIndex >= 4 And 明細_dgv.SelectedCells(i).ColumnIndex <= 7 Then 合計 += Val(明細_dgv.Rows(明細_dgv.SelectedCells(i).RowIndex).Cells(明細_dgv.SelectedCells(i).ColumnIndex).Value)
                     Next
                     RALSATEC.合計_TSSL.Text = "合計 : " & Format(合計, "#,##0")
                 Else
@@ -177,9 +177,7 @@ Partial Public Class 財務_收支單一覽表
     End Sub
 
     Private Sub 單據彙總_dgv_RowPostPaint(sender As Object, e As DataGridViewRowPostPaintEventArgs) Handles 單據彙總_dgv.RowPostPaint
-        Dim given As New Pen(Color.Blue, 2)
-        Dim whatdate As New Pen(Color.Red, 2)
-        Dim [single] As New Pen(Color.Green, 2)
+        Using given As New Pen(Color.Blue, 2), whatdate As New Pen(Color.Red, 2), [single] As New Pen(Color.Green, 2)
         ' The last row has no next row to compare with, so no separator is drawn under it.
         If e.RowIndex = 單據彙總_dgv.Rows.Count - 1 Then
             Exit Sub
@@ -195,13 +193,12 @@ Partial Public Class 財務_收支單一覽表
             e.Graphics.DrawLine(given, lineX, lineY, width, lineY) 'DrawLine
             Exit Sub
         End If
+        End Using
 
     End Sub
 
     Private Sub 財務彙總_dgv_RowPostPaint(sender As Object, e As DataGridViewRowPostPaintEventArgs) Handles 財務彙總_dgv.RowPostPaint
-        Dim given As New Pen(Color.Blue, 2)
-        Dim whatdate As New Pen(Color.Red, 2)
-        Dim [single] As New Pen(Color.Green, 2)
+        Using given As New Pen(Color.Blue, 2), whatdate As New Pen(Color.Red, 2), [single] As New Pen(Color.Green, 2)
         If e.RowIndex = 財務彙總_dgv.Rows.Count - 1 Then
             Exit Sub
         End If
@@ -230,6 +227,7 @@ Partial Public Class 財務_收支單一覽表
                 End If
             End If
         End If
+        End Using
 
     End Sub
 
@@ -465,6 +463,11 @@ Partial Public Class 財務_收支單一覽表
         台幣現金餘額_tb.Text = "0"
         台幣零用金_tb.Text = "0"
         台幣支票_tb.Text = "0"
+        人民幣零用金_tb.Text = "0"
+        人民幣支票_tb.Text = "0"
+        人民幣現金_tb.Text = "0"
+        人民幣支出_tb.Text = "0"
+        人民幣現金餘額_tb.Text = "0"
     End Sub
     Private Sub 彙總_rb_CheckedChanged(sender As Object, e As EventArgs) Handles 彙總_rb.Click
         明細_dgv.Visible = False
@@ -482,14 +485,17 @@ Partial Public Class 財務_收支單一覽表
 
     Private Sub 圖片編碼_tb_TextChanged(sender As Object, e As EventArgs) Handles 圖片編碼_tb.TextChanged
         ' Runs one query on every text change. Each row overwrites the image, so the last row
-        ' wins, and with no rows the previous image stays.
+        ' wins, and with no rows the box is left empty.
         SQL_營運成本收支單一覽表_查詢簽名檔圖片()
+        If 簽名圖_pb.Image IsNot Nothing Then 簽名圖_pb.Image.Dispose()
+        簽名圖_pb.Image = Nothing
         While dr.Read
             Dim bytes() = New Byte(-1) {}
             bytes = dr("簽名檔圖片")
             ' The stream is left open because Image.FromStream needs it for as long as the image
             ' is used.
             Dim ms As MemoryStream = New MemoryStream(bytes)
+            If 簽名圖_pb.Image IsNot Nothing Then 簽名圖_pb.Image.Dispose()
             簽名圖_pb.Image = Image.FromStream(ms)
         End While
         conn.Close()
