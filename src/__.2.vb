@@ -381,6 +381,8 @@ Public Class 文件
         Set_清單1()
         ' Starts a new, late-bound Excel instance for this export.
         xlApp = CreateObject("Excel.Application", ) '載入Excel
+        Dim filePath As String = ""
+        Try
 
         xlApp.Visible = True
         xlApp.DisplayAlerts = True
@@ -446,7 +448,8 @@ Public Class 文件
         Next i
 
         ' Lines start in row 3, the same row as the "說明：" label. When 說明 is empty this loop never
-        ' runs and N2 keeps its earlier value (0 on first use), which bounds the row loops in BB.
+        ' runs and N2 stays on row 3, which bounds the row loops in BB.
+        N2 = 3
         For i As Integer = 0 To 保留行.Count - 1
             xlSheet.Cells(3 + i, 2) = 保留行(i)
             xlSheet.Cells(3 + i, 3) = 保留行(i)
@@ -466,7 +469,7 @@ Public Class 文件
 
 
         ' An empty 檔案名稱 gives a file named only ".pdf".
-        Dim filePath As String = Path.Combine(desktopFolder, 檔案名稱_tb.Text & ".pdf")
+        filePath = Path.Combine(desktopFolder, 檔案名稱_tb.Text & ".pdf")
 
         ' 转换为 PDF
         xlBook.Sheets(1).ExportAsFixedFormat(Microsoft.Office.Interop.Excel.XlFixedFormatType.xlTypePDF, filePath, Microsoft.Office.Interop.Excel.XlFixedFormatQuality.xlQualityStandard, True)
@@ -475,16 +478,18 @@ Public Class 文件
         xlApp.Cells.Select()        ' 選擇所有儲存格
         xlApp.Application.WindowState = Microsoft.Office.Interop.Excel.XlWindowState.xlMinimized '設定視窗值
         ' The PDF is already written, so the workbook is discarded.
-        xlBook.Close(SaveChanges:=False) ' 關閉工作簿不保存更改
-        Runtime.InteropServices.Marshal.ReleaseComObject(xlSheet)
-        Runtime.InteropServices.Marshal.ReleaseComObject(xlBook)
-        Runtime.InteropServices.Marshal.ReleaseComObject(xlApp)
+        Finally
+        If xlBook IsNot Nothing Then xlBook.Close(SaveChanges:=False) ' 關閉工作簿不保存更改
         xlApp.Quit() '关闭Excel
+        If xlSheet IsNot Nothing Then Runtime.InteropServices.Marshal.ReleaseComObject(xlSheet)
+        If xlBook IsNot Nothing Then Runtime.InteropServices.Marshal.ReleaseComObject(xlBook)
+        Runtime.InteropServices.Marshal.ReleaseComObject(xlApp)
         xlSheet = Nothing
         xlBook = Nothing
         xlApp = Nothing
         '強制回收資源
         GC.Collect()
+        End Try
         '----------
 
         Try
@@ -651,7 +656,7 @@ Public Class 文件
         myExcel.Selection.EntireColumn.Hidden = True ' 隱藏第 C 欄
 
         For i As Integer = 1 To N2
-            xlSheet.Rows(i).RowHeight += 5
+            xlSheet.Rows(i).RowHeight = Math.Min(CDbl(xlSheet.Rows(i).RowHeight) + 5, 409)
         Next
 
         Dim footer As String
