@@ -480,6 +480,7 @@ Partial Public Class 車輛銷售管理
 
                 ' The sheet totals are summed from the grid's stored 總成本, 總售價 and 利潤 cells, not
                 ' recomputed from 數量, 成本 and 售價.
+                N2 = 7
                 For index As Integer = 0 To 明細表1_dgv.Rows.Count - 1
 
                     xlSheet.Cells(index + 7, 1) = 明細表1_dgv.Rows(index).Cells("項次").Value
@@ -509,8 +510,8 @@ Partial Public Class 車輛銷售管理
                     xlSheet.Cells(index + 7, 9) = 明細表1_dgv.Rows(index).Cells("備註").Value
 
                     ' Items start at row 7, so the totals row falls directly under the last item.
-                    ' With 3 items they fill rows 7 to 9 and the totals go in row 10. N2 is set
-                    ' only inside the loop, so with no rows it keeps its previous value.
+                    ' With 3 items they fill rows 7 to 9 and the totals go in row 10. With no rows
+                    ' N2 stays 7, so the totals go in row 7.
                     N2 = index + 8
 
                 Next
