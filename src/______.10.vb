@@ -417,8 +417,8 @@ Partial Public Class 財務_決算表
     ''' column 1; otherwise a red line marks a change in column 2.
     ''' </summary>
     Private Sub 主表_dgv_RowPostPaint(sender As Object, e As DataGridViewRowPostPaintEventArgs) Handles 主表_dgv.RowPostPaint
-        Dim linePen As New Pen(Color.Blue, 2)
-        Dim linePen1 As New Pen(Color.Red, 2)
+        Static linePen As New Pen(Color.Blue, 2)
+        Static linePen1 As New Pen(Color.Red, 2)
         ' The last row has no next row to compare with, and reading RowIndex + 1 would go out of
         ' range.
         If e.RowIndex = Me.主表_dgv.Rows.Count - 1 Then
@@ -473,8 +473,8 @@ Partial Public Class 財務_決算表
     ''' </summary>
     Private Sub 月1_dgv_RowPostPaint(sender As Object, e As DataGridViewRowPostPaintEventArgs) Handles 月1_dgv.RowPostPaint
 
-        Dim linePen As New Pen(Color.Blue, 2)
-        Dim linePen1 As New Pen(Color.Red, 2)
+        Static linePen As New Pen(Color.Blue, 2)
+        Static linePen1 As New Pen(Color.Red, 2)
         If e.RowIndex = Me.月1_dgv.Rows.Count - 1 Then
             Exit Sub
         End If
