@@ -134,7 +134,7 @@ Public Class 系統組織架構設定
     '
     Private Sub 職稱_dgv_RowPostPaint(sender As Object, e As DataGridViewRowPostPaintEventArgs) Handles 職稱_dgv.RowPostPaint
         '列嚴格的說總是從0索引開始
-        Dim pen As New Pen(Color.Blue, 2.0F)
+        Static pen As New Pen(Color.Blue, 2.0F)
         '
         If e.RowIndex <> 職稱_dgv.Rows.Count - 1 Then
             '
