@@ -126,7 +126,9 @@ Namespace Tests
             f.賣出車主名稱_tb.Text = "張三"
             f.賣出牌照號碼_tb.Text = "NEW-1"
             f.進價_tb.Text = "100,000"
+            f.備註_tb.Text = "O'Neil 介紹"
             Assert.AreEqual({"儲存成功!!"}, 操作(Sub() f.確認新增_bt.PerformClick()))
+            Assert.AreEqual("O'Neil 介紹", 值("SELECT 備註 FROM 車輛銷售控制表 WHERE 控制表單號 = N'CR-20250305-001'"))
             Assert.AreEqual("0912", 值("SELECT 公司電話 FROM 客戶資料表 WHERE 流水號 = N'CL00007'"))
             Assert.AreEqual("CL00008", 值("SELECT 流水號 FROM 客戶資料表 WHERE 客戶名稱 = N'張三' AND 客戶車號 = N'NEW-1'"))
             Assert.AreEqual(120000D, 值("SELECT 賣出售價 FROM 車輛銷售控制表 WHERE 控制表單號 = N'CR-20250305-001'"))
@@ -292,8 +294,14 @@ Namespace Tests
             記錄("CR-20250305-002", "保養維修", "XYZ-2", "李四", 0, 1)
             明細("CR-20250305-002", "001", "板金", 1, 2000, 0, "", "承修項目", 1)
             明細("CR-20250305-002", "002", "來令片", 2, 1500, 800, "", "物料", 1)
+            執行("UPDATE 車輛銷售明細表 SET 成本 = NULL WHERE 各項支出名稱 = N'板金'")
             開啟記錄(False)
             Assert.AreEqual({"2,000", "3,000", "250", "5,250"}, {f.工資_tb.Text, f.零件_tb.Text, f.稅金_tb.Text, f.應收合計_tb.Text})
+            ' The tax is taken off and put back on the same base.
+            f.是否收稅_cb.Checked = False
+            Assert.AreEqual({"0", "5,000", "5,000"}, {f.稅金_tb.Text, f.應收合計_tb.Text, f.總計_tb.Text})
+            f.是否收稅_cb.Checked = True
+            Assert.AreEqual({"250", "5,250"}, {f.稅金_tb.Text, f.應收合計_tb.Text})
         End Sub
 
         <Test>
