@@ -1,4 +1,4 @@
--- Official documents (issue 5): 公告, 文件, 疏文 and 簽呈 keep their rows in 簽呈控制表 (told apart by
+-- Official documents: 公告, 文件, 疏文 and 簽呈 keep their rows in 簽呈控制表 (told apart by
 -- 文件類型), 公函 in 公函控制表; 簽呈 takes its approver lists from 公司稱謂清單. Dates are ROC text
 -- "yyy/MM/dd"; serials are the ROC date and a counter.
 CREATE TABLE 簽呈控制表 (

@@ -1,4 +1,4 @@
--- 系統組織架構設定 (issue 7): the organisation chart (titles with their grade and units; departments, divisions,
+-- 系統組織架構設定: the organisation chart (titles with their grade and units; departments, divisions,
 -- sections, groups) and the per-title permission rows that a new title gets.
 CREATE TABLE GCM職稱清單 (
     部 nvarchar(50), 處 nvarchar(50), 課 nvarchar(50), 組 nvarchar(50),

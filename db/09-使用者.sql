@@ -1,4 +1,4 @@
--- Users and permissions (issue 9): the organisation lists the user screen cascades through, the title defaults,
+-- Users and permissions: the organisation lists the user screen cascades through, the title defaults,
 -- the cross-department grants of 部門權限設定, and the code tables of 系統編碼規則 (years, company codes; its titles
 -- table 公司稱謂清單 comes from 05-公文.sql). GCM*清單, 系統權限預設表 and 系統跨部門權限表 come from 07-組織.sql,
 -- 年份清單 from 08-車輛.sql.

@@ -1,4 +1,4 @@
--- Temple lamps (issue 10): the lamp wall, the yearly lamp types per wall section, lamp orders and
+-- Temple lamps: the lamp wall, the yearly lamp types per wall section, lamp orders and
 -- their lit positions. The believers are in 客戶資料表 (db/08-車輛.sql) and the lamp accounting
 -- subjects in 會計科目 (db/11-財務.sql).
 CREATE TABLE 燈位資料 (

@@ -1,4 +1,4 @@
--- Admin screens (issue 12): the list of company databases (read in catalog TORRIDOR-IP-DATE02) whose
+-- Admin screens: the list of company databases (read in catalog TORRIDOR-IP-DATE02) whose
 -- 版本號管理 系統執行檔版本管理 sets, the update site's FTP account per server region, and the
 -- language of the supplier categories.
 CREATE TABLE GF資料庫清單 (資料庫 nvarchar(100))

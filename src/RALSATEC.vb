@@ -16,14 +16,14 @@ Namespace RALSATEC
             StatusStrip1.Items.AddRange({合計_TSSL, ToolStripProgressBar1})
             MenuStrip1.Items.Add(New ToolStripControlHost(字體_NUD) With {.AutoSize = False, .Width = 60})
             選單("系統", "鎖定視窗", Sub() 鎖定視窗.ShowDialog())
-            ' 感謝狀 (issue 6)
+            ' 感謝狀
             選單("章程管理", "感謝狀", Sub()
                                        感謝狀.MdiParent = Me
                                        感謝狀.Show()
                                    End Sub)
-            ' 測試頁面 (issue 13)
+            ' 測試頁面
             選單("系統", "測試頁面", Sub() 測試頁面.Show())
-            ' Official documents (issue 5). MdiParent set first, as for 車輛, so Mono does not run Load a second time.
+            ' Official documents. MdiParent set first, as for 車輛, so Mono does not run Load a second time.
             選單("章程管理", "公告", Sub()
                                      公告.MdiParent = Me
                                      公告.Show()
@@ -44,7 +44,7 @@ Namespace RALSATEC
                                      公函.MdiParent = Me
                                      公函.Show()
                                  End Sub)
-            ' 車輛 (vehicle sales and repair, issue 8). Their Load sets MdiParent too; set first, Mono does
+            ' 車輛 (vehicle sales and repair). Their Load sets MdiParent too; set first, Mono does
             ' not recreate the window there and run Load (and 線路選擇) a second time.
             選單("車輛", "車輛銷售管理", Sub()
                                          車輛銷售管理.MdiParent = Me
@@ -54,10 +54,10 @@ Namespace RALSATEC
                                          車輛銷售報表.MdiParent = Me
                                          車輛銷售報表.Show()
                                      End Sub)
-            ' Temple lamps (issue 10): 燈種編輯, 查看燈位, 連動模組 and 信眾燈位編輯 are opened from these
+            ' Temple lamps: 燈種編輯, 查看燈位, 連動模組 and 信眾燈位編輯 are opened from these
             選單("點燈", "燈位基本資料", Sub() 燈位基本資料.Show())
             選單("點燈", "自動點燈系統", Sub() 自動點燈系統.Show())
-            ' Finance (issue 11): 財務_選擇帳本 opens from 財務_決算表. MdiParent set first, as for 車輛, so
+            ' Finance: 財務_選擇帳本 opens from 財務_決算表. MdiParent set first, as for 車輛, so
             ' Mono does not run Load a second time.
             選單("財務", "財務決算表", Sub()
                                        財務_決算表.MdiParent = Me
@@ -68,7 +68,7 @@ Namespace RALSATEC
                                          財務_收支單一覽表.Show()
                                      End Sub)
             選單("財務", "匯率管理", Sub() 匯率管理.Show())
-            ' Users and permissions (issue 9). MdiParent set first, as for 車輛, so Mono does not run Load a second time.
+            ' Users and permissions. MdiParent set first, as for 車輛, so Mono does not run Load a second time.
             選單("使用者", "系統使用者管理", Sub()
                                            系統使用者管理.MdiParent = Me
                                            系統使用者管理.Show()
@@ -83,7 +83,7 @@ Namespace RALSATEC
                                      End Sub)
             選單("使用者", "系統編碼規則", Sub() 系統編碼規則.ShowDialog())
             選單("使用者", "簽名檔管理", Sub() 簽名檔管理.ShowDialog())
-            ' 組織 (issue 7) and 管理 (issue 12). The MDI children get their parent before Show: set in
+            ' 組織 and 管理. The MDI children get their parent before Show: set in
             ' their Load, Mono makes the window anew and runs Load a second time.
             選單("系統", "系統組織架構設定", Sub()
                                           系統組織架構設定.MdiParent = Me

@@ -1,7 +1,7 @@
 Imports System.Reflection
 
 Namespace Tests
-    ' Official documents (issue 5): 公告, 文件, 疏文, 簽呈 and 公函 — keep, void, print to PDF.
+    ' Official documents: 公告, 文件, 疏文, 簽呈 and 公函 — keep, void, print to PDF.
     <TestFixture>
     Public Class DocumentsTests
         <SetUp>

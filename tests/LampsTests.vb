@@ -1,7 +1,7 @@
 Imports System.Reflection
 
 Namespace Tests
-    ' Temple lamps (issue 10) on catalog GF10-ERP-SYS: a hall 前殿 with two walls of 3 columns x 2 tiers,
+    ' Temple lamps on catalog GF10-ERP-SYS: a hall 前殿 with two walls of 3 columns x 2 tiers,
     ' A1 (左牆) holding 光明燈 and A2 (右牆) holding 太歲燈 this year; 王小明 of group GR000001 has a
     ' 太歲燈 lit at 前殿-A2-右牆-2-1.
     <TestFixture>

@@ -209,7 +209,7 @@ Namespace Tests
             Assert.AreEqual("000000", 間距列())
             Assert.AreEqual(ConnectionState.Closed, Access1.State)
         End Sub
-        ' 管理 (issue 12)
+        ' 管理
 
         Private Function 子視窗(Of T As Form)(f As T) As T
             表單.RALSATEC.Show()

@@ -1,7 +1,7 @@
 Imports System.Reflection
 
 Namespace Tests
-    ' Users and permissions (issue 9): 系統使用者管理, 系統權限預設表, 部門權限設定, 系統編碼規則, 簽名檔管理.
+    ' Users and permissions: 系統使用者管理, 系統權限預設表, 部門權限設定, 系統編碼規則, 簽名檔管理.
     <TestFixture>
     Public Class UsersTests
         Private 訊息 As New List(Of String)
