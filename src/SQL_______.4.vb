@@ -1,10 +1,10 @@
 Namespace RALSATEC
 Module SQL_業務管理系統
-    Private Function SqlText(s As String) As String
-        Return If(s, "").Replace("'", "''")
+    Private Function SqlText(value As String) As String
+        Return Replace(value, "'", "''")
     End Function
-    Private Function SqlLike(s As String) As String
-        Return SqlText(s).Replace("[", "[[]").Replace("%", "[%]").Replace("_", "[_]")
+    Private Function SqlLike(value As String) As String
+        Return Replace(Replace(Replace(SqlText(value), "[", "[[]"), "%", "[%]"), "_", "[_]")
     End Function
 #Region "客戶資料表"
     '客戶資料表查詢
