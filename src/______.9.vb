@@ -161,8 +161,8 @@ Partial Public Class 財務_決算表
 
 
         ' The sign flip must come before the next two lines, which both read the flipped
-        ' TextBox48. Expenditure rows summing to 300 leave -300 here, so subtracting it adds 300
-        ' to TextBox47 and to TextBox67.
+        ' TextBox48. Expenditure rows are 收入 − 支出, so 300 spent sums to -300; flipped to 300, it
+        ' is taken off TextBox47 and TextBox67.
         TextBox48.Text = Val(TextBox48.Text) * -1
         ' TextBox47 = current assets + capital + revenue − TextBox48 + previous balance.
         TextBox47.Text = Val(TextBox91.Text) + Val(TextBox50.Text) + Val(TextBox49.Text) - Val(TextBox48.Text) + Val(TextBox46.Text)
