@@ -269,11 +269,12 @@ Partial Public Class 車輛銷售管理
 
         '視窗狀態改為“最小化”
         xlApp.Application.WindowState = Microsoft.Office.Interop.Excel.XlWindowState.xlMinimized
+        Finally
         '關閉活頁簿
-        xlBook.Close(False)
+        If xlBook IsNot Nothing Then xlBook.Close(False)
         ' 釋放COM資源
-        System.Runtime.InteropServices.Marshal.ReleaseComObject(xlSheet)
-        System.Runtime.InteropServices.Marshal.ReleaseComObject(xlBook)
+        If xlSheet IsNot Nothing Then System.Runtime.InteropServices.Marshal.ReleaseComObject(xlSheet)
+        If xlBook IsNot Nothing Then System.Runtime.InteropServices.Marshal.ReleaseComObject(xlBook)
         '關閉Excel應用程式
         xlApp.Quit()
         System.Runtime.InteropServices.Marshal.ReleaseComObject(xlApp)
@@ -282,9 +283,6 @@ Partial Public Class 車輛銷售管理
         xlBook = Nothing
         xlApp = Nothing
         GC.Collect()
-        Catch
-            釋放Excel()
-            Throw
         End Try
 
 
@@ -319,27 +317,6 @@ Partial Public Class 車輛銷售管理
             MsgBox("以存檔至桌面 。" & vbCrLf & "檔案名稱：" & 單號_tb.Text & "-結帳單.pdf")
         End Try
 
-    End Sub
-
-    Private Sub 釋放Excel()
-        Try
-            If xlBook IsNot Nothing Then xlBook.Close(False)
-        Catch
-        End Try
-        Try
-            If xlApp IsNot Nothing Then xlApp.Quit()
-        Catch
-        End Try
-        Try
-            If xlSheet IsNot Nothing Then System.Runtime.InteropServices.Marshal.ReleaseComObject(xlSheet)
-            If xlBook IsNot Nothing Then System.Runtime.InteropServices.Marshal.ReleaseComObject(xlBook)
-            If xlApp IsNot Nothing Then System.Runtime.InteropServices.Marshal.ReleaseComObject(xlApp)
-        Catch
-        End Try
-        xlSheet = Nothing
-        xlBook = Nothing
-        xlApp = Nothing
-        GC.Collect()
     End Sub
 End Class
 End Namespace
