@@ -26,7 +26,7 @@ Namespace Tests
             Dim f As New 測試頁面
             f.Show()
             Dim 計時 = Stopwatch.StartNew()
-            While f.TextBox1.Text = "" AndAlso 計時.Elapsed.TotalSeconds < 等候秒數
+            While f.TextBox2.Text = "" AndAlso 計時.Elapsed.TotalSeconds < 等候秒數 ' TextBox2 is set after TextBox1
                 Application.DoEvents()
                 Threading.Thread.Sleep(50)
             End While
