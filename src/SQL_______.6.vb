@@ -1,5 +1,26 @@
 Namespace RALSATEC
 Module SQL_財務管理系統
+    ' The rate boxes of 匯率管理 as the parameters of its saves.
+    Private Sub 匯率參數()
+        cmd.Parameters.Clear()
+        cmd.Parameters.AddWithValue("@年", 匯率管理.年_tb.Text)
+        cmd.Parameters.AddWithValue("@月", 匯率管理.月_tb.Text)
+        cmd.Parameters.AddWithValue("@買進匯率", 匯率管理.買進匯率_tb.Text)
+        cmd.Parameters.AddWithValue("@賣出匯率", 匯率管理.賣出匯率_tb.Text)
+        cmd.Parameters.AddWithValue("@中心匯率", 匯率管理.目前匯率_tb.Text)
+        cmd.Parameters.AddWithValue("@美金匯率", 匯率管理.美金匯率_tb.Text)
+    End Sub
+    ' The text fields of 會計科目管理 as the parameters of its update, delete and inserts.
+    Private Sub 會計科目參數()
+        cmd.Parameters.Clear()
+        cmd.Parameters.AddWithValue("@會計科目", 會計科目管理.TextBox8.Text)
+        cmd.Parameters.AddWithValue("@編號", 會計科目管理.TextBox16.Text)
+        cmd.Parameters.AddWithValue("@層級", 會計科目管理.ComboBox6.Text)
+        cmd.Parameters.AddWithValue("@英文名稱", 會計科目管理.英文名稱_tb.Text)
+        cmd.Parameters.AddWithValue("@附註", 會計科目管理.TextBox18.Text)
+        cmd.Parameters.AddWithValue("@第一階", 會計科目管理.ComboBox1.Text)
+        cmd.Parameters.AddWithValue("@第二階", 會計科目管理.ComboBox3.Text)
+    End Sub
     Friend Sub SQL_營運成本收支單申請_審核人1()
         PA20 = "WHERE (公帳控制表.審核人 LIKE N'') AND (公帳控制表.流動 LIKE N'0')"
 
@@ -75,7 +96,9 @@ Module SQL_財務管理系統
     Friend Sub SQL_營運成本收支單申請_營運成本會計科目查詢()
 
         ConnOpen()
-        SQL1 = "SELECT 會計科目, 編號 FROM 會計科目 WHERE (會計科目 LIKE N'%" & 財務_收支單申請.關鍵字查詢會計科目_tb.Text & "%') AND (停用 = 0) AND (統制科目 = 0) ORDER BY 編號"
+        SQL1 = "SELECT 會計科目, 編號 FROM 會計科目 WHERE (會計科目 LIKE N'%' + @關鍵字 + N'%') AND (停用 = 0) AND (統制科目 = 0) ORDER BY 編號"
+        cmd.Parameters.Clear()
+        cmd.Parameters.AddWithValue("@關鍵字", 財務_收支單申請.關鍵字查詢會計科目_tb.Text)
         CmdSet_For_dr()
 
     End Sub
@@ -115,7 +138,9 @@ Module SQL_財務管理系統
     Friend Sub SQL_營運成本收支單申請_修改公帳控制表憑證()
 
         ConnOpen()
-        SQL1 = "UPDATE 公帳控制表 SET  備註 = N'" & 財務_收支單申請.憑證_tb.Text & "' WHERE ( 支付單號 LIKE N'" & PA & "')"
+        SQL1 = "UPDATE 公帳控制表 SET  備註 = @備註 WHERE ( 支付單號 LIKE N'" & PA & "')"
+        cmd.Parameters.Clear()
+        cmd.Parameters.AddWithValue("@備註", 財務_收支單申請.憑證_tb.Text)
         CmdSet_For_dr()
 
     End Sub
@@ -150,14 +175,18 @@ Module SQL_財務管理系統
     Friend Sub SQL_營運成本收支單申請_刪除公帳控制表()
 
         ConnOpen()
-        SQL1 = "DELETE FROM 公帳控制表 WHERE (支付單號 LIKE N'" & 財務_收支單申請.營運成本收支單號_tb.Text & "')"
+        SQL1 = "DELETE FROM 公帳控制表 WHERE (支付單號 = @支付單號)"
+        cmd.Parameters.Clear()
+        cmd.Parameters.AddWithValue("@支付單號", 財務_收支單申請.營運成本收支單號_tb.Text)
         CmdSet_For_dr()
 
     End Sub
     Friend Sub SQL_營運成本收支單申請_刪除公帳流水帳()
 
         ConnOpen()
-        SQL1 = "DELETE FROM 公帳流水帳 WHERE (支付單號 LIKE N'" & 財務_收支單申請.營運成本收支單號_tb.Text & "')"
+        SQL1 = "DELETE FROM 公帳流水帳 WHERE (支付單號 = @支付單號)"
+        cmd.Parameters.Clear()
+        cmd.Parameters.AddWithValue("@支付單號", 財務_收支單申請.營運成本收支單號_tb.Text)
         CmdSet_For_dr()
 
     End Sub
@@ -165,14 +194,19 @@ Module SQL_財務管理系統
 
         ConnOpen()
 
-        SQL1 = "DELETE FROM 公帳流水帳 WHERE (支付單號 LIKE N'" & 財務_收支單申請.營運成本收支單號_tb.Text & "' AND 項次 LIKE N'" & 財務_收支單申請.選擇項次_tb.Text & "')"
+        SQL1 = "DELETE FROM 公帳流水帳 WHERE (支付單號 = @支付單號 AND 項次 = @項次)"
+        cmd.Parameters.Clear()
+        cmd.Parameters.AddWithValue("@支付單號", 財務_收支單申請.營運成本收支單號_tb.Text)
+        cmd.Parameters.AddWithValue("@項次", 財務_收支單申請.選擇項次_tb.Text)
         CmdSet_For_dr()
 
     End Sub
     Friend Sub SQL_營運成本收支單申請_修改公帳流水帳支付單號()
 
         ConnOpen()
-        SQL1 = "UPDATE 公帳流水帳 SET 項次 = N'" & PA18 & "' WHERE (支付單號 LIKE N'" & 財務_收支單申請.營運成本收支單號_tb.Text & "' AND 項次 LIKE N'" & PA17 & "')"
+        SQL1 = "UPDATE 公帳流水帳 SET 項次 = N'" & PA18 & "' WHERE (支付單號 = @支付單號 AND 項次 LIKE N'" & PA17 & "')"
+        cmd.Parameters.Clear()
+        cmd.Parameters.AddWithValue("@支付單號", 財務_收支單申請.營運成本收支單號_tb.Text)
         CmdSet_For_dr()
 
     End Sub
@@ -213,9 +247,10 @@ Module SQL_財務管理系統
 
         ConnOpen()
 
-        SQL1 = "UPDATE 歷史匯率表 SET 買進匯率 = N'" & 匯率管理.買進匯率_tb.Text & "', 賣出匯率 = N'" & 匯率管理.賣出匯率_tb.Text & "', 中心匯率 = N'" & 匯率管理.目前匯率_tb.Text & "', 
-                                      美金匯率 = N'" & 匯率管理.美金匯率_tb.Text & "'  
-                WHERE (年 LIKE N'" & 匯率管理.年_tb.Text & "%') AND (月 LIKE N'" & 匯率管理.月_tb.Text & "%')"
+        SQL1 = "UPDATE 歷史匯率表 SET 買進匯率 = @買進匯率, 賣出匯率 = @賣出匯率, 中心匯率 = @中心匯率, 
+                                      美金匯率 = @美金匯率  
+                WHERE (年 LIKE @年 + N'%') AND (月 LIKE @月 + N'%')"
+        匯率參數()
         CmdSet_For_dr()
 
     End Sub
@@ -223,8 +258,9 @@ Module SQL_財務管理系統
 
         ConnOpen()
 
-        SQL1 = "INSERT INTO 歷史匯率表 (年, 月, 買進匯率, 賣出匯率, 中心匯率, 美金匯率) VALUES ('" & 匯率管理.年_tb.Text & "','" & 匯率管理.月_tb.Text & "',
-                          '" & 匯率管理.買進匯率_tb.Text & "', '" & 匯率管理.賣出匯率_tb.Text & "', '" & 匯率管理.目前匯率_tb.Text & "', '" & 匯率管理.美金匯率_tb.Text & "')"
+        SQL1 = "INSERT INTO 歷史匯率表 (年, 月, 買進匯率, 賣出匯率, 中心匯率, 美金匯率) VALUES (@年, @月,
+                          @買進匯率, @賣出匯率, @中心匯率, @美金匯率)"
+        匯率參數()
         CmdSet_For_dr()
 
     End Sub
@@ -238,7 +274,8 @@ Module SQL_財務管理系統
     Friend Sub SQL_匯率管理_修改人民幣匯率()
 
         ConnOpen()
-        SQL1 = "UPDATE 匯率表 SET 匯率 = N'" & 匯率管理.目前匯率_tb.Text & "' WHERE (對應 = N'人民幣兌台幣')"
+        SQL1 = "UPDATE 匯率表 SET 匯率 = @中心匯率 WHERE (對應 = N'人民幣兌台幣')"
+        匯率參數()
         CmdSet_For_dr()
 
     End Sub
@@ -290,12 +327,13 @@ Module SQL_財務管理系統
 
         ConnOpen()
 
-        SQL1 = "UPDATE 會計科目 SET 會計科目 = N'" & 會計科目管理.TextBox8.Text & "', 層級 = N'" & 會計科目管理.ComboBox6.Text & "', 
-                                    英文名稱 = N'" & 會計科目管理.英文名稱_tb.Text & "', 統制科目 = N'" & 會計科目管理.統制科目_cb.Checked & "',   
+        SQL1 = "UPDATE 會計科目 SET 會計科目 = @會計科目, 層級 = @層級, 
+                                    英文名稱 = @英文名稱, 統制科目 = N'" & 會計科目管理.統制科目_cb.Checked & "',   
                                     抵銷科目 = N'" & 會計科目管理.抵銷科目_cb.Checked & "', 停用 = N'" & 會計科目管理.停用_cb.Checked & "', 
-                                    附註 = N'" & 會計科目管理.TextBox18.Text & "', 第一階 = N'" & 會計科目管理.ComboBox1.Text & "', 第二階 = N'" & 會計科目管理.ComboBox3.Text & "' 
+                                    附註 = @附註, 第一階 = @第一階, 第二階 = @第二階 
                                     
-                WHERE 編號 LIKE N'" & 會計科目管理.TextBox16.Text & "'"
+                WHERE 編號 = @編號"
+        會計科目參數()
         CmdSet_For_dr()
 
     End Sub
@@ -303,7 +341,8 @@ Module SQL_財務管理系統
 
         ConnOpen()
 
-        SQL1 = "DELETE FROM 會計科目 WHERE (編號 = N'" & 會計科目管理.TextBox16.Text & "')"
+        SQL1 = "DELETE FROM 會計科目 WHERE (編號 = @編號)"
+        會計科目參數()
         CmdSet_For_dr()
 
     End Sub
@@ -328,7 +367,8 @@ Module SQL_財務管理系統
 
         ConnOpen()
         SQL1 = "INSERT INTO 會計科目 (會計科目, 編號, 層級, 英文名稱, 統制科目, 抵銷科目, 停用, 附註, 第一階, 第二階, 顯示, 顯示_1) 
-                                  VALUES (N'" & 會計科目管理.TextBox8.Text & "', N'" & 會計科目管理.TextBox16.Text & "', N'" & 會計科目管理.ComboBox6.Text & "', N'" & 會計科目管理.英文名稱_tb.Text & "', N'" & 會計科目管理.統制科目_cb.Checked & "', N'" & 會計科目管理.抵銷科目_cb.Checked & "', N'" & 會計科目管理.停用_cb.Checked & "', N'" & 會計科目管理.TextBox18.Text & "', N'" & 會計科目管理.TextBox8.Text & "', N'" & 會計科目管理.TextBox8.Text & "', '1', '1')"
+                                  VALUES (@會計科目, @編號, @層級, @英文名稱, N'" & 會計科目管理.統制科目_cb.Checked & "', N'" & 會計科目管理.抵銷科目_cb.Checked & "', N'" & 會計科目管理.停用_cb.Checked & "', @附註, @會計科目, @會計科目, '1', '1')"
+        會計科目參數()
         CmdSet_For_dr()
 
     End Sub
@@ -336,14 +376,16 @@ Module SQL_財務管理系統
 
         ConnOpen()
         SQL1 = "INSERT INTO 會計科目 (會計科目, 編號, 層級, 英文名稱, 統制科目, 抵銷科目, 停用, 附註, 第一階, 第二階, 顯示, 顯示_1) 
-                                  VALUES (N'" & 會計科目管理.TextBox8.Text & "', N'" & 會計科目管理.TextBox16.Text & "', N'" & 會計科目管理.ComboBox6.Text & "', N'" & 會計科目管理.英文名稱_tb.Text & "', N'" & 會計科目管理.統制科目_cb.Checked & "', N'" & 會計科目管理.抵銷科目_cb.Checked & "', N'" & 會計科目管理.停用_cb.Checked & "', N'" & 會計科目管理.TextBox18.Text & "', N'" & 會計科目管理.ComboBox1.Text & "', N'" & 會計科目管理.TextBox8.Text & "', '1', '1' )"
+                                  VALUES (@會計科目, @編號, @層級, @英文名稱, N'" & 會計科目管理.統制科目_cb.Checked & "', N'" & 會計科目管理.抵銷科目_cb.Checked & "', N'" & 會計科目管理.停用_cb.Checked & "', @附註, @第一階, @會計科目, '1', '1' )"
+        會計科目參數()
         CmdSet_For_dr()
     End Sub
     Friend Sub SQL_會計科目管理_新增會計科目編號3()
 
         ConnOpen()
         SQL1 = "INSERT INTO 會計科目 (會計科目, 編號, 層級, 英文名稱, 統制科目, 抵銷科目, 停用, 附註, 第一階, 第二階, 顯示, 顯示_1) 
-                                  VALUES (N'" & 會計科目管理.TextBox8.Text & "', N'" & 會計科目管理.TextBox16.Text & "', N'" & 會計科目管理.ComboBox6.Text & "', N'" & 會計科目管理.英文名稱_tb.Text & "', N'" & 會計科目管理.統制科目_cb.Checked & "', N'" & 會計科目管理.抵銷科目_cb.Checked & "', N'" & 會計科目管理.停用_cb.Checked & "', N'" & 會計科目管理.TextBox18.Text & "', N'" & 會計科目管理.ComboBox1.Text & "', N'" & 會計科目管理.ComboBox3.Text & "', '1', '1' )"
+                                  VALUES (@會計科目, @編號, @層級, @英文名稱, N'" & 會計科目管理.統制科目_cb.Checked & "', N'" & 會計科目管理.抵銷科目_cb.Checked & "', N'" & 會計科目管理.停用_cb.Checked & "', @附註, @第一階, @第二階, '1', '1' )"
+        會計科目參數()
         CmdSet_For_dr()
 
     End Sub
@@ -403,7 +445,9 @@ Module SQL_財務管理系統
     Friend Sub SQL_營運成本收支單審核_查詢簽名編碼()
 
         ConnOpen()
-        SQL1 = "SELECT 簽名編碼 FROM 公帳控制表 WHERE 簽名編碼 LIKE N'" & 財務_收支單審核.驗證碼_tb.Text & "'"
+        SQL1 = "SELECT 簽名編碼 FROM 公帳控制表 WHERE 簽名編碼 = @簽名編碼"
+        cmd.Parameters.Clear()
+        cmd.Parameters.AddWithValue("@簽名編碼", 財務_收支單審核.驗證碼_tb.Text)
         CmdSet_For_dr()
 
     End Sub
@@ -411,8 +455,12 @@ Module SQL_財務管理系統
 
         ConnOpen()
 
-        SQL1 = "UPDATE 公帳控制表 SET 審核人 = N'" & PA & "', 審核日期 = N'" & DTP & "', 核准圖檔 = N'" & 財務_收支單審核.圖片編碼_tb.Text & "', 簽名編碼 = N'" & 財務_收支單審核.驗證碼_tb.Text & "', 出納 = N'" & gUserName & "', 出納日期 = N'" & DTP & "'
-                WHERE (支付單號 = N'" & 財務_收支單審核.營運成本收支單號_tb.Text & "')"
+        SQL1 = "UPDATE 公帳控制表 SET 審核人 = N'" & PA & "', 審核日期 = N'" & DTP & "', 核准圖檔 = @核准圖檔, 簽名編碼 = @簽名編碼, 出納 = N'" & gUserName & "', 出納日期 = N'" & DTP & "'
+                WHERE (支付單號 = @支付單號)"
+        cmd.Parameters.Clear()
+        cmd.Parameters.AddWithValue("@核准圖檔", 財務_收支單審核.圖片編碼_tb.Text)
+        cmd.Parameters.AddWithValue("@簽名編碼", 財務_收支單審核.驗證碼_tb.Text)
+        cmd.Parameters.AddWithValue("@支付單號", 財務_收支單審核.營運成本收支單號_tb.Text)
         CmdSet_For_dr()
 
     End Sub
