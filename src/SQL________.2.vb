@@ -308,7 +308,11 @@ Module SQL_長照拆帳制計算
     End Sub
     Friend Sub SQL_最低薪資修改(ByVal 日期 As String, ByVal 最低薪資 As String, ByVal AA扣除 As String)
         ConnOpen()
-        SQL1 = "UPDATE 人事拆帳制最低工資 SET 最低薪資 = N'" & 最低薪資 & "', AA扣除 = N'" & AA扣除 & "' WHERE 日期 LIKE N'" & 日期 & "'"
+        SQL1 = "UPDATE 人事拆帳制最低工資 SET 最低薪資 = @最低薪資, AA扣除 = @AA扣除 WHERE 日期 LIKE @日期"
+        cmd.Parameters.Clear()
+        cmd.Parameters.AddWithValue("@最低薪資", 最低薪資)
+        cmd.Parameters.AddWithValue("@AA扣除", AA扣除)
+        cmd.Parameters.AddWithValue("@日期", 日期)
         CmdSet_For_dr()
     End Sub
     Friend Sub SQL_差額刪除()
