@@ -180,6 +180,8 @@ Partial Public Class 系統使用者管理
         BBNN1 = 0
         If Me.OpenFileDialog1.ShowDialog = Windows.Forms.DialogResult.OK Then
             file_name = Me.OpenFileDialog1.FileName
+        Else
+            Exit Sub
         End If
         xlApp = CType(CreateObject("Excel.Application", ""), Excel.Application)
         xlApp.DisplayAlerts = True

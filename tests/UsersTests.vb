@@ -253,6 +253,12 @@ Namespace Tests
             Assert.AreEqual({"1總部", "111人事課", "1111招募組", "陳一", "人事專員"}, {表.Cells(2, 4).Value, 表.Cells(2, 11).Value, 表.Cells(2, 18).Value, 表.Cells(3, 4).Value, 表.Cells(3, 11).Value})
             Assert.AreEqual({"CC05", "V", "CC06", Nothing}, {表.Cells(9, 5).Value, 表.Cells(9, 8).Value, 表.Cells(10, 5).Value, 表.Cells(10, 8).Value})
             Assert.AreEqual({"CC88", "V", "CC128"}, {表.Cells(6, 19).Value, 表.Cells(6, 22).Value, 表.Cells(46, 19).Value})
+            ' Cancelling the file dialog exports nothing, not even into the workbook picked last time.
+            訊息.Clear()
+            回應(Of Form)(Sub() 答(Sub() f.導出_bt.PerformClick()), Sub(w)
+                                                                       If w.Text = "Open" Then w.Controls.OfType(Of Button).First(Function(b) b.Text = "Cancel").PerformClick()
+                                                                   End Sub)
+            Assert.IsEmpty(訊息)
         End Sub
 
         <Test>
