@@ -321,9 +321,6 @@ Public Class 登入畫面
             End If
             conn.Close()
 
-
-            PA = "1"
-
             filename = System.IO.Path.Combine(Application.StartupPath, "GF00UPDATE.txt")
             If System.IO.File.Exists(filename) = True Then
                 System.IO.File.Delete(filename)

@@ -107,9 +107,10 @@ Namespace Tests
             Dim 下載 = Path.Combine(Application.StartupPath, "GF00-ERP-UPDATE.exe")
             File.Delete(下載)
             Try
-                Dim f = 開啟登入("43", "UPDATE 版本號管理 SET 系統認證版本號 = N'2099010101'")
+                ' This build's version is listed as a medium update, so the updater is asked for level 2.
+                Dim f = 開啟登入("43", "UPDATE 版本號管理 SET 系統認證版本號 = N'2099010101', 中更新1 = N'" & Microsoft.VisualBasic.Right(版本, 10) & "'")
                 Assert.AreEqual(更新檔, File.ReadAllBytes(下載))
-                Assert.AreEqual("1", File.ReadAllText(Path.Combine(Application.StartupPath, "GF00UPDATE.txt")).Trim())
+                Assert.AreEqual("2", File.ReadAllText(Path.Combine(Application.StartupPath, "GF00UPDATE.txt")).Trim())
                 Assert.IsFalse(f.Visible)
             Finally
                 服務.Stop()
