@@ -177,9 +177,9 @@ Public Class 文件
     End Sub
 
     Private Sub 檔案名稱_tb_KeyPress(sender As Object, e As KeyPressEventArgs) Handles 檔案名稱_tb.KeyPress
-        ' The text becomes the PDF file name, so typed input is limited to letters, digits and
-        ' whitespace.
-        If Not Char.IsLetterOrDigit(e.KeyChar) AndAlso Not Char.IsWhiteSpace(e.KeyChar) Then
+        ' The text becomes the PDF file name, so typed input is limited to letters, digits,
+        ' whitespace and control keys such as Backspace.
+        If Not Char.IsLetterOrDigit(e.KeyChar) AndAlso Not Char.IsWhiteSpace(e.KeyChar) AndAlso Not Char.IsControl(e.KeyChar) Then
             e.Handled = True
         End If
     End Sub

@@ -118,6 +118,10 @@ Namespace Tests
         Public Sub 文件_new_save_and_delete()
             Dim f As 文件 = 開(Of 文件)()
             按(f.新增_bt)
+            ' The file name box takes Backspace.
+            Dim 退格 As New KeyPressEventArgs(ChrW(Keys.Back))
+            GetType(Control).GetMethod("OnKeyPress", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(f.檔案名稱_tb, {退格})
+            Assert.IsFalse(退格.Handled)
             f.檔案名稱_tb.Text = "file1" : f.主旨_tb.Text = "會議紀錄"
             按(f.儲存_bt)
             Assert.AreEqual("文件", 查("SELECT 文件類型 FROM 簽呈控制表 WHERE 主旨 = N'會議紀錄'").Rows(0)(0))
