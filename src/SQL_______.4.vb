@@ -645,15 +645,17 @@ Module SQL_業務管理系統
                 FROM    點燈收款資料  WHERE    (單號 LIKE N'" & PA1 & "')  ORDER BY  項 DESC"
         Call CmdSet_For_DGV()
     End Sub
-    '未安燈位查詢
+    '未安燈位查詢: every free position of the year PA, of every lamp type
     Friend Sub SQL_點燈_未安查詢()
         ConnOpen()
         SQL1 = "SELECT    燈區年度分配.年度, 燈區年度分配.區編, 燈區年度分配.燈種, 燈位資料.牆柱位, 燈位資料.列位, 
                           燈位資料.層位, 燈位資料.編號
                 FROM      燈區年度分配 INNER JOIN 燈位資料 ON 燈區年度分配.區編 = 燈位資料.區編
-                WHERE    (燈區年度分配.年度 LIKE N'110') AND (燈區年度分配.燈種 LIKE N'解厄燈') AND (NOT EXISTS
-                         (SELECT  1 AS Expr1  FROM  點燈明細表  WHERE  (年度 LIKE N'110') AND (燈位資料.編號 = 位置)))
+                WHERE    (燈區年度分配.年度 LIKE @年度) AND (NOT EXISTS
+                         (SELECT  1 AS Expr1  FROM  點燈明細表  WHERE  (年度 LIKE @年度) AND (燈位資料.編號 = 位置)))
                 ORDER BY  燈位資料.層位, 燈區年度分配.區編, 燈位資料.列位"
+        cmd.Parameters.Clear()
+        cmd.Parameters.AddWithValue("@年度", PA)
         Call CmdSet_For_DGV()
     End Sub
     '剩餘總燈數

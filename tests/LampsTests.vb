@@ -207,6 +207,8 @@ Namespace Tests
             f.Show()
             Application.DoEvents()
             Assert.AreEqual(1, f.控制表_dgv.Rows.Count)
+            ' This year's free positions of both lamp types: twelve, less the one lit in 準備.
+            Assert.AreEqual(11, f.未安燈_dgv.Rows.Count)
             點(f.控制表_dgv, 0, 0)
             Assert.AreEqual("李四", f.明細表_dgv("姓名", 0).Value)
             Assert.AreEqual({True, True}, {f.明細表_dgv("光明燈", 0).Value, f.明細表_dgv("太歲燈", 0).Value})
